@@ -33,7 +33,7 @@ Public Class ExportWiZ
     Private Sub ExportWiZ_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'Populate the ListBox1 upon Load
-        Dim strPath As String = "C:\LLOrganizer"
+        Dim strPath As String = "\LLOrganizer"
         ' CreateDirectory returns the existing folder or creates it, so an empty or missing
         ' root gives an empty list instead of an exception.
         Dim dirCreate As IO.DirectoryInfo = IO.Directory.CreateDirectory(strPath)
@@ -103,9 +103,9 @@ Public Class ExportWiZ
 
         Dim AllDriv As String
         For Each MyDriv In MyFSO.Drives
-            ' Each letter gets a colon plus the "=" separator. For drives C, D and E this
-            ' builds "C:=D:=E:=".
-            MyStrngBld.Append(MyDriv.DriveLetter & ":=")
+            ' Each drive's path ("C:" on Windows, a mount's root folder elsewhere) gets the "="
+            ' separator. For drives C, D and E this builds "C:=D:=E:=".
+            MyStrngBld.Append(MyDriv.Path & "=")
         Next MyDriv
 
         ' TextBox2 is hidden in the designer and only carries the joined text to the split
@@ -157,7 +157,7 @@ Public Class ExportWiZ
         TextBox3.Text = MyDrvCol
 
         ' Source folder for the selected profile. It must match the name listed in step one.
-        Dim strFolder As String = "C:\LLOrganizer\" & MyProfCol & bs
+        Dim strFolder As String = "\LLOrganizer\" & MyProfCol & bs
         Dim dirFolder As New IO.DirectoryInfo(strFolder)
 
         'Show the Progress Bar while exporting
@@ -175,7 +175,7 @@ Public Class ExportWiZ
         ' Each block below pairs one fixed file name with its local source path, a FileInfo
         ' for the existence test, and its path on the drive. Only names listed in these blocks
         ' are ever copied.
-        Dim strHdr As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjHdr)
+        Dim strHdr As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjHdr)
         Dim DcmntHdr As New IO.FileInfo(strHdr)
         Dim HdrTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjHdr
 
@@ -183,277 +183,277 @@ Public Class ExportWiZ
         ' down. Otherwise it is not copied, yet it is still removed by the local delete at the
         ' end.
         Dim FlObjBnkng As String = "Banking-Checking.txt"
-        Dim strBnkng As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjBnkng)
+        Dim strBnkng As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjBnkng)
         Dim DcmntBnkng As New IO.FileInfo(strBnkng)
         Dim BnkngTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjBnkng
 
         Dim FlObjBnkngSafe As String = "Banking-SafetyDepBox.txt"
-        Dim strBnkngSafe As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjBnkngSafe)
+        Dim strBnkngSafe As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjBnkngSafe)
         Dim DcmntBnkngSafe As New IO.FileInfo(strBnkngSafe)
         Dim BnkngSafeTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjBnkngSafe
 
         Dim FlObjBnkngCred As String = "Banking-CreditCard.txt"
-        Dim strBnkngCred As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjBnkngCred)
+        Dim strBnkngCred As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjBnkngCred)
         Dim DcmntBnkngCred As New IO.FileInfo(strBnkngCred)
         Dim BnkngCredTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjBnkngCred
 
         Dim FlObjBnkngSav As String = "Banking-Savings.txt"
-        Dim strBnkngSav As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjBnkngSav)
+        Dim strBnkngSav As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjBnkngSav)
         Dim DcmntBnkngSav As New IO.FileInfo(strBnkngSav)
         Dim BnkngSavTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjBnkngSav
 
         Dim FlObjBnkngMisc As String = "Banking-Misc.txt"
-        Dim strBnkngMisc As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjBnkngMisc)
+        Dim strBnkngMisc As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjBnkngMisc)
         Dim DcmntBnkngMisc As New IO.FileInfo(strBnkngMisc)
         Dim BnkngMiscTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjBnkngMisc
 
         Dim FlObjBusOwns As String = "Business-Ownerships.txt"
-        Dim strBusOwns As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjBusOwns)
+        Dim strBusOwns As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjBusOwns)
         Dim DcmntBusOwns As New IO.FileInfo(strBusOwns)
         Dim BusOwnsTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjBusOwns
 
         Dim FlObjBusPart As String = "Business-Partnerships.txt"
-        Dim strBusPart As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjBusPart)
+        Dim strBusPart As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjBusPart)
         Dim DcmntBusPart As New IO.FileInfo(strBusPart)
         Dim BusPartTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjBusPart
 
         Dim FlObjHouseCell As String = "Household-CellPhone.txt"
-        Dim strHouseCell As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjHouseCell)
+        Dim strHouseCell As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjHouseCell)
         Dim DcmntHouseCell As New IO.FileInfo(strHouseCell)
         Dim HouseCellTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjHouseCell
 
         Dim FlObjHouseSafe As String = "Household-FireSafe.txt"
-        Dim strHouseSafe As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjHouseSafe)
+        Dim strHouseSafe As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjHouseSafe)
         Dim DcmntHouseSafe As New IO.FileInfo(strHouseSafe)
         Dim HouseSafeTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjHouseSafe
 
         Dim FlObjHouseCont As String = "Household-Contracts.txt"
-        Dim strHouseCont As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjHouseCont)
+        Dim strHouseCont As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjHouseCont)
         Dim DcmntHouseCont As New IO.FileInfo(strHouseCont)
         Dim HouseContTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjHouseCont
 
         Dim FlObjHouseOwn As String = "Household-HomeownersAssns.txt"
-        Dim strHouseOwn As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjHouseOwn)
+        Dim strHouseOwn As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjHouseOwn)
         Dim DcmntHouseOwn As New IO.FileInfo(strHouseOwn)
         Dim HouseOwnTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjHouseOwn
 
         Dim FlObjHousePest As String = "Household-PestControl.txt"
-        Dim strHousePest As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjHousePest)
+        Dim strHousePest As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjHousePest)
         Dim DcmntHousePest As New IO.FileInfo(strHousePest)
         Dim HousePestTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjHousePest
 
         Dim FlObjHouseUtil As String = "Household-Utilities.txt"
-        Dim strHouseUtil As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjHouseUtil)
+        Dim strHouseUtil As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjHouseUtil)
         Dim DcmntHouseUtil As New IO.FileInfo(strHouseUtil)
         Dim HouseUtilTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjHouseUtil
 
         Dim FlObjHouseSubs As String = "Household-Subscriptions.txt"
-        Dim strHouseSubs As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjHouseSubs)
+        Dim strHouseSubs As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjHouseSubs)
         Dim DcmntHouseSubs As New IO.FileInfo(strHouseSubs)
         Dim HouseSubsTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjHouseSubs
 
         Dim FlObjHouseMisc As String = "Household-Misc.txt"
-        Dim strHouseMisc As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjHouseMisc)
+        Dim strHouseMisc As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjHouseMisc)
         Dim DcmntHouseMisc As New IO.FileInfo(strHouseMisc)
         Dim HouseMiscTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjHouseMisc
 
         Dim FlObjInvReal As String = "Investments-RealEstate.txt"
-        Dim strInvReal As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjInvReal)
+        Dim strInvReal As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjInvReal)
         Dim DcmntInvReal As New IO.FileInfo(strInvReal)
         Dim InvRealTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjInvReal
 
         Dim FlObjInvFin As String = "Investments-Financial.txt"
-        Dim strInvFin As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjInvFin)
+        Dim strInvFin As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjInvFin)
         Dim DcmntInvFin As New IO.FileInfo(strInvFin)
         Dim InvFinTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjInvFin
 
         Dim FlObjInvVal As String = "Investments-Valuables.txt"
-        Dim strInvVal As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjInvVal)
+        Dim strInvVal As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjInvVal)
         Dim DcmntInvVal As New IO.FileInfo(strInvVal)
         Dim InvValTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjInvVal
 
         Dim FlObjInvMisc As String = "Investments-Misc.txt"
-        Dim strInvMisc As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjInvMisc)
+        Dim strInvMisc As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjInvMisc)
         Dim DcmntInvMisc As New IO.FileInfo(strInvMisc)
         Dim InvMiscTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjInvMisc
 
         Dim FlObjInvTrust As String = "Investments-Trusts.txt"
-        Dim strInvTrust As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjInvTrust)
+        Dim strInvTrust As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjInvTrust)
         Dim DcmntInvTrust As New IO.FileInfo(strInvTrust)
         Dim InvTrustTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjInvTrust
 
         Dim FlObjInsAuto As String = "Insurance-Auto.txt"
-        Dim strInsAuto As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjInsAuto)
+        Dim strInsAuto As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjInsAuto)
         Dim DcmntInsAuto As New IO.FileInfo(strInsAuto)
         Dim InsAutoTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjInsAuto
 
         Dim FlObjInsRecr As String = "Insurance-Recreational.txt"
-        Dim strInsRecr As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjInsRecr)
+        Dim strInsRecr As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjInsRecr)
         Dim DcmntInsRecr As New IO.FileInfo(strInsRecr)
         Dim InsRecrTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjInsRecr
 
         Dim FlObjInsLife As String = "Insurance-Life.txt"
-        Dim strInsLife As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjInsLife)
+        Dim strInsLife As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjInsLife)
         Dim DcmntInsLife As New IO.FileInfo(strInsLife)
         Dim InsLifeTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjInsLife
 
         Dim FlObjInsHome As String = "Insurance-Homeowners.txt"
-        Dim strInsHome As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjInsHome)
+        Dim strInsHome As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjInsHome)
         Dim DcmntInsHome As New IO.FileInfo(strInsHome)
         Dim InsHomeTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjInsHome
 
         Dim FlObjInsMisc As String = "Insurance-Misc.txt"
-        Dim strInsMisc As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjInsMisc)
+        Dim strInsMisc As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjInsMisc)
         Dim DcmntInsMisc As New IO.FileInfo(strInsMisc)
         Dim InsMiscTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjInsMisc
 
         Dim FlObjEmployer As String = "Employment-Employer.txt"
-        Dim StrEmployer As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjEmployer)
+        Dim StrEmployer As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjEmployer)
         Dim DcmntEmployer As New IO.FileInfo(StrEmployer)
         Dim EmployerTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjEmployer
 
         Dim FlObjEmployBen As String = "Employment-Benefits.txt"
-        Dim strEmployBen As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjEmployBen)
+        Dim strEmployBen As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjEmployBen)
         Dim DcmntEmployBen As New IO.FileInfo(strEmployBen)
         Dim EmployBenTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjEmployBen
 
         Dim FlObjEmployCon As String = "Employment-Contract.txt"
-        Dim strEmployCon As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjEmployCon)
+        Dim strEmployCon As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjEmployCon)
         Dim DcmntEmployCon As New IO.FileInfo(strEmployCon)
         Dim EmployConTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjEmployCon
 
         Dim FlObjEmployMisc As String = "Employment-Misc.txt"
-        Dim strEmployMisc As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjEmployMisc)
+        Dim strEmployMisc As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjEmployMisc)
         Dim DcmntEmployMisc As New IO.FileInfo(strEmployMisc)
         Dim EmployMiscTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjEmployMisc
 
         Dim FlObjIncmSun As String = "Income-Sundry.txt"
-        Dim strIncmSun As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjIncmSun)
+        Dim strIncmSun As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjIncmSun)
         Dim DcmntIncmSun As New IO.FileInfo(strIncmSun)
         Dim IncmSunTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjIncmSun
 
         Dim FlObjIncmSecSec As String = "Income-SocSec.txt"
-        Dim strIncmSocSec As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjIncmSecSec)
+        Dim strIncmSocSec As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjIncmSecSec)
         Dim DcmntIncmSecSec As New IO.FileInfo(strIncmSocSec)
         Dim IncmSockSexTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjIncmSecSec
 
         Dim FlObjLeg As String = "Legal-LifeLine.txt"
-        Dim strLeg As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjLeg)
+        Dim strLeg As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjLeg)
         Dim DcmntLeg As New IO.FileInfo(strLeg)
         Dim LegTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjLeg
 
         Dim FlObjLegDiv As String = "Legal-Divorce.txt"
-        Dim strLegDv As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjLegDiv)
+        Dim strLegDv As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjLegDiv)
         Dim DcmntLegDv As New IO.FileInfo(strLegDv)
         Dim LegDvTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjLegDiv
 
         Dim FlObjLegTtl As String = "Legal-TitlesDeeds.txt"
-        Dim strLegTtl As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjLegTtl)
+        Dim strLegTtl As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjLegTtl)
         Dim DcmntLegTtl As New IO.FileInfo(strLegTtl)
         Dim LegTtlTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjLegTtl
 
         Dim FlObjLegPd As String = "Legal-Pending.txt"
-        Dim strLegPd As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjLegPd)
+        Dim strLegPd As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjLegPd)
         Dim DcmntLegPd As New IO.FileInfo(strLegPd)
         Dim LegPdTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjLegPd
 
         Dim FlObjLegCld As String = "Legal-ChildCare.txt"
-        Dim strLegCld As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjLegCld)
+        Dim strLegCld As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjLegCld)
         Dim DcmntLegCld As New IO.FileInfo(strLegCld)
         Dim LegCldTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjLegCld
 
         Dim FlObjLiabMort As String = "Liabilities-Mortgage.txt"
-        Dim strLiabMort As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjLiabMort)
+        Dim strLiabMort As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjLiabMort)
         Dim DcmntLiabMort As New IO.FileInfo(strLiabMort)
         Dim LiabMortTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjLiabMort
 
         Dim FlObjLiabLegal As String = "Liabilities-Legal.txt"
-        Dim strLiabLeg As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjLiabLegal)
+        Dim strLiabLeg As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjLiabLegal)
         Dim DcmntLiabLegal As New IO.FileInfo(strLiabLeg)
         Dim LiabLegalTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjLiabLegal
 
         Dim FlObjLiabLoan As String = "Liabilities-Loans.txt"
-        Dim strLiabLoan As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjLiabLoan)
+        Dim strLiabLoan As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjLiabLoan)
         Dim DcmntLiabLoan As New IO.FileInfo(strLiabLoan)
         Dim LiabLoanTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjLiabLoan
 
         Dim FlObjMedMed As String = "Medical-Medication.txt"
-        Dim strMedMed As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjMedMed)
+        Dim strMedMed As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjMedMed)
         Dim DcmntMedMed As New IO.FileInfo(strMedMed)
         Dim MedMedTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjMedMed
 
         Dim FlObjMedPhy As String = "Medical-Physicians.txt"
-        Dim strMedPhy As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjMedPhy)
+        Dim strMedPhy As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjMedPhy)
         Dim DcmntMedPhy As New IO.FileInfo(strMedPhy)
         Dim MedPhyTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjMedPhy
 
         Dim FlObjMedIns As String = "Medical-Insurance.txt"
-        Dim strMedIns As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjMedIns)
+        Dim strMedIns As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjMedIns)
         Dim DcmntMedIns As New IO.FileInfo(strMedIns)
         Dim MedInsTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjMedIns
 
         Dim FlObjMedHop As String = "Medical-Hospital.txt"
-        Dim strMedHop As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjMedHop)
+        Dim strMedHop As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjMedHop)
         Dim DcmntMedHop As New IO.FileInfo(strMedHop)
         Dim MedHopTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjMedHop
 
         Dim FlObjPrsnlObit As String = "Personal-Obit.txt"
-        Dim strPrsnlObit As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjPrsnlObit)
+        Dim strPrsnlObit As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjPrsnlObit)
         Dim DcmntPrsnlObit As New IO.FileInfo(strPrsnlObit)
         Dim PrsnlObitTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjPrsnlObit
 
         Dim FlObjPrsnlMisc As String = "Personal-Misc.txt"
-        Dim strPrsnlMisc As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjPrsnlMisc)
+        Dim strPrsnlMisc As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjPrsnlMisc)
         Dim DcmntPrsnlMisc As New IO.FileInfo(strPrsnlMisc)
         Dim PrsnlMiscTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjPrsnlMisc
 
         Dim FlObjPrsnlBurial As String = "Personal-Burial.txt"
-        Dim strPrsnlBurial As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjPrsnlBurial)
+        Dim strPrsnlBurial As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjPrsnlBurial)
         Dim DcmntPrsnlBurial As New IO.FileInfo(strPrsnlBurial)
         Dim PrsnlBurialTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjPrsnlBurial
 
         Dim FlObjAffChurch As String = "Affiliations-Church.txt"
-        Dim strAffChurch As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjAffChurch)
+        Dim strAffChurch As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjAffChurch)
         Dim DcmntAffChurch As New IO.FileInfo(strAffChurch)
         Dim AffChurchTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjAffChurch
 
         Dim FlObjAffClub As String = "Affiliations-Clubs.txt"
-        Dim strAffClub As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjAffClub)
+        Dim strAffClub As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjAffClub)
         Dim DcmntAffClub As New IO.FileInfo(strAffClub)
         Dim AffClubTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjAffClub
 
         Dim FlObjAffAssn As String = "Affiliations-Assns.txt"
-        Dim strAffAssn As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjAffAssn)
+        Dim strAffAssn As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjAffAssn)
         Dim DcmntAffAssn As New IO.FileInfo(strAffAssn)
         Dim AffAssnTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjAffAssn
 
         Dim FlObjTaxGov As String = "Taxes-Gov.txt"
-        Dim strTaxGov As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjTaxGov)
+        Dim strTaxGov As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjTaxGov)
         Dim DcmntTaxGov As New IO.FileInfo(strTaxGov)
         Dim TaxGovTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjTaxGov
 
         Dim FlObjTaxReal As String = "Taxes-Real.txt"
-        Dim strTaxReal As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjTaxReal)
+        Dim strTaxReal As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjTaxReal)
         Dim DcmntTaxReal As New IO.FileInfo(strTaxReal)
         Dim TaxRealTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjTaxReal
 
         Dim FlObjCntctList As String = "Contact-List.txt"
-        Dim strCntctList As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjCntctList)
+        Dim strCntctList As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjCntctList)
         Dim DcmntCntctList As New IO.FileInfo(strCntctList)
         Dim CntctListTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjCntctList
 
         Dim FlObjOthrA As String = "Other-MiscA.txt"
-        Dim strOthrA As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjOthrA)
+        Dim strOthrA As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjOthrA)
         Dim DcmntOthrA As New IO.FileInfo(strOthrA)
         Dim OthrATarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjOthrA
 
         Dim FlObjOthrB As String = "Other-MiscB.txt"
-        Dim strOthrB As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjOthrB)
+        Dim strOthrB As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjOthrB)
         Dim DcmntOthrB As New IO.FileInfo(strOthrB)
         Dim OthrBTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjOthrB
 
         Dim FlObjOthrC As String = "Other-MiscC.txt"
-        Dim strOthrC As String = ("C:\LLOrganizer\" & MyProfCol & bs & FlObjOthrC)
+        Dim strOthrC As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjOthrC)
         Dim DcmntOthrC As New IO.FileInfo(strOthrC)
         Dim OthrCTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjOthrC
 
@@ -778,7 +778,7 @@ Public Class ExportWiZ
 
         ' From here on the work is on the local side. This code is reached only if every copy
         ' above returned without an exception.
-        Dim DirFols As New IO.DirectoryInfo("C:\LLOrganizer\")
+        Dim DirFols As New IO.DirectoryInfo("\LLOrganizer\")
 
         'Create the export source folder if it doesn't exist
         If DirFols.Exists = False Then

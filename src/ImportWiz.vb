@@ -886,7 +886,7 @@ Public Class ImportWiz
                 ' TempFolder is deleted with everything in it at the start of each import, after a
                 ' count mismatch and after a successful import. Nothing other than these temp
                 ' copies should be kept under it.
-                Dim TempFolder As String = "C:\LLOTemp"
+                Dim TempFolder As String = "\LLOTemp"
                 ' Path2 has at least three characters here, because a shorter path was turned into
                 ' an empty name above. Chars(0) therefore exists.
                 Dim DriveChar As Char = Path2.Chars(0)
@@ -902,7 +902,7 @@ Public Class ImportWiz
                 Dim CurrTemp As String = Drive + LLOStub + ImportFile + LLOStub
                 ' For "Smith" this is C:\LLOTemp\Smith followed by LLOStub. The count check later
                 ' reads this folder.
-                Dim NewMinTemp As String = "C:\LLOTemp\" & ImportFile & LLOStub
+                Dim NewMinTemp As String = "\LLOTemp\" & ImportFile & LLOStub
                 ' Source folder for the import. If it has gone since it was browsed, GetFiles
                 ' throws below and nothing is copied.
                 Dim dir2 As New System.IO.DirectoryInfo(CurrTemp)
@@ -932,7 +932,7 @@ Public Class ImportWiz
                 ' Temp paths use the literal "C:\LLOTemp\" rather than TempFolder. Both must name
                 ' the same folder for the cleanup, the count and the final delete to cover these
                 ' copies.
-                Dim PHStRt As String = "C:\LLOTemp\" & ImportFile & LLOStub & PrsHdr
+                Dim PHStRt As String = "\LLOTemp\" & ImportFile & LLOStub & PrsHdr
                 ' mystringph and the other temp-side FileInfo objects are built here, before the
                 ' temp folder is cleared and refilled. Their Exists is first read only in the
                 ' final copy step. FileInfo loads its state on the first read and keeps it, so
@@ -942,7 +942,7 @@ Public Class ImportWiz
                 ' name is created later, after the count check and the replace prompt. The same
                 ' literal prefix is used again in the existence check and the folder creation, so
                 ' all of them must agree.
-                Dim ChHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & PrsHdr
+                Dim ChHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & PrsHdr
 
                 'declare paths for Banking-Checking file
                 Dim BkCk As String = "Banking-Checking.txt"
@@ -950,396 +950,396 @@ Public Class ImportWiz
                 ' after the temp folder is cleared. They therefore reflect the drive as it is at
                 ' copy time.
                 Dim BnCk As New System.IO.FileInfo(Drive + LLOStub + ImportFile + LLOStub + BkCk)
-                Dim BckStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & BkCk
+                Dim BckStrt As String = "\LLOTemp\" & ImportFile & LLOStub & BkCk
                 Dim mystringbc As New System.IO.FileInfo(BckStrt)
-                Dim CkHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & BkCk
+                Dim CkHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & BkCk
 
                 'declare paths for Banking-SafetyDepBox file
                 Dim BkSD As String = "Banking-SafetyDepBox.txt"
                 Dim BnSD As New System.IO.FileInfo(Drive + LLOStub + ImportFile + LLOStub + BkSD)
-                Dim BSDSte As String = "C:\LLOTemp\" & ImportFile & LLOStub & BkSD
+                Dim BSDSte As String = "\LLOTemp\" & ImportFile & LLOStub & BkSD
                 Dim mystringsd As New System.IO.FileInfo(BSDSte)
-                Dim SDHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & BkSD
+                Dim SDHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & BkSD
 
                 'declare paths for Banking-CreditCard File
                 Dim BkCC As String = "Banking-CreditCard.txt"
                 Dim BnCC As New System.IO.FileInfo(Drive + LLOStub + ImportFile + LLOStub + BkCC)
-                Dim BCCStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & BkCC
+                Dim BCCStrt As String = "\LLOTemp\" & ImportFile & LLOStub & BkCC
                 Dim mystringcc As New System.IO.FileInfo(BCCStrt)
-                Dim CCHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & BkCC
+                Dim CCHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & BkCC
 
                 'declare paths for Banking-Savings File
                 Dim BkSv As String = "Banking-Savings.txt"
                 Dim BnSv As New System.IO.FileInfo(Drive + LLOStub + ImportFile + LLOStub + BkSv)
-                Dim BSvStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & BkSv
+                Dim BSvStrt As String = "\LLOTemp\" & ImportFile & LLOStub & BkSv
                 Dim mystringsv As New System.IO.FileInfo(BSvStrt)
-                Dim SvHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & BkSv
+                Dim SvHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & BkSv
 
                 'declare paths for Banking-Misc File
                 Dim BkMz As String = "Banking-Misc.txt"
                 ' From here the parts are joined with & instead of +. All operands are Strings, so
                 ' both operators concatenate the same way.
                 Dim BnMz As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & BkMz)
-                Dim BMzStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & BkMz
+                Dim BMzStrt As String = "\LLOTemp\" & ImportFile & LLOStub & BkMz
                 Dim mystringmz As New System.IO.FileInfo(BMzStrt)
-                Dim MzHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & BkMz
+                Dim MzHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & BkMz
 
                 'declare paths for Business-Ownerships file
                 Dim BusOs As String = "Business-Ownerships.txt"
                 Dim BuOs As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & BusOs)
-                Dim BsOsStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & BusOs
+                Dim BsOsStrt As String = "\LLOTemp\" & ImportFile & LLOStub & BusOs
                 Dim mystringos As New System.IO.FileInfo(BsOsStrt)
-                Dim OsHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & BusOs
+                Dim OsHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & BusOs
 
                 'declare paths for Business-Partnership file
                 Dim BusPs As String = "Business-Partnerships.txt"
                 Dim BuPs As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & BusPs)
-                Dim BsPsStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & BusPs
+                Dim BsPsStrt As String = "\LLOTemp\" & ImportFile & LLOStub & BusPs
                 Dim mystringps As New System.IO.FileInfo(BsPsStrt)
-                Dim PsHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & BusPs
+                Dim PsHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & BusPs
 
                 'declare paths for Household-CellPhone file
                 Dim HsCP As String = "Household-CellPhone.txt"
                 Dim HuCP As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & HsCP)
-                Dim HuCPStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & HsCP
+                Dim HuCPStrt As String = "\LLOTemp\" & ImportFile & LLOStub & HsCP
                 Dim mystringcp As New System.IO.FileInfo(HuCPStrt)
-                Dim CpHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & HsCP
+                Dim CpHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & HsCP
 
                 'declare paths for Household-FireSafe file
                 Dim HsFS As String = "Household-FireSafe.txt"
                 Dim HuFS As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & HsFS)
-                Dim HuFSStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & HsFS
+                Dim HuFSStrt As String = "\LLOTemp\" & ImportFile & LLOStub & HsFS
                 Dim mystringfs As New System.IO.FileInfo(HuFSStrt)
-                Dim FsHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & HsFS
+                Dim FsHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & HsFS
 
                 'declare paths for Household-Contracts file
                 Dim HsCs As String = "Household-Contracts.txt"
                 Dim HuCs As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & HsCs)
-                Dim HuCsStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & HsCs
+                Dim HuCsStrt As String = "\LLOTemp\" & ImportFile & LLOStub & HsCs
                 Dim mystringcs As New System.IO.FileInfo(HuCsStrt)
-                Dim CsHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & HsCs
+                Dim CsHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & HsCs
 
                 'declare paths for Household-HOA file
                 Dim HsHO As String = "Household-HomeownersAssns.txt"
                 ' The file name on disk is Household-HomeownersAssns.txt. The HOA in the block
                 ' comment appears in no path.
                 Dim HuHO As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & HsHO)
-                Dim HuHOStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & HsHO
+                Dim HuHOStrt As String = "\LLOTemp\" & ImportFile & LLOStub & HsHO
                 Dim mystringho As New System.IO.FileInfo(HuHOStrt)
-                Dim HoHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & HsHO
+                Dim HoHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & HsHO
 
                 'declare paths for Household-PestControl file
                 Dim HsPC As String = "Household-PestControl.txt"
                 Dim HuPC As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & HsPC)
-                Dim HuPCStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & HsPC
+                Dim HuPCStrt As String = "\LLOTemp\" & ImportFile & LLOStub & HsPC
                 Dim mystringpc As New System.IO.FileInfo(HuPCStrt)
-                Dim PcHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & HsPC
+                Dim PcHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & HsPC
 
                 'declare paths for Household-Utility file
                 Dim HsUt As String = "Household-Utilities.txt"
                 Dim HuUt As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & HsUt)
-                Dim HuUtStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & HsUt
+                Dim HuUtStrt As String = "\LLOTemp\" & ImportFile & LLOStub & HsUt
                 Dim mystringut As New System.IO.FileInfo(HuUtStrt)
-                Dim UtHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & HsUt
+                Dim UtHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & HsUt
 
                 'declare paths for Household-Subscriptions file
                 Dim HsSb As String = "Household-Subscriptions.txt"
                 Dim HuSb As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & HsSb)
-                Dim HuSbStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & HsSb
+                Dim HuSbStrt As String = "\LLOTemp\" & ImportFile & LLOStub & HsSb
                 Dim mystringsb As New System.IO.FileInfo(HuSbStrt)
-                Dim SbHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & HsSb
+                Dim SbHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & HsSb
 
                 'declare paths for Household-Misc file
                 Dim HsMz As String = "Household-Misc.txt"
                 Dim HuMz As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & HsMz)
-                Dim HuMzStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & HsMz
+                Dim HuMzStrt As String = "\LLOTemp\" & ImportFile & LLOStub & HsMz
                 Dim mystringmz2 As New System.IO.FileInfo(HuMzStrt)
-                Dim MzHDST2 As String = "C:\LLOrganizer\" & ImportFile & LLOStub & HsMz
+                Dim MzHDST2 As String = "\LLOrganizer\" & ImportFile & LLOStub & HsMz
 
                 'declare paths for Investments-RealEstate file
                 Dim InRE As String = "Investments-RealEstate.txt"
                 Dim InvRE As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & InRE)
-                Dim InReStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & InRE
+                Dim InReStrt As String = "\LLOTemp\" & ImportFile & LLOStub & InRE
                 Dim mystringre As New System.IO.FileInfo(InReStrt)
-                Dim ReHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & InRE
+                Dim ReHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & InRE
 
                 'declare paths for Investments-OtherFin file
                 Dim InOF As String = "Investments-Financial.txt"
                 ' The file name on disk is Investments-Financial.txt. OtherFin from the block
                 ' comment appears in no path.
                 Dim InvOF As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & InOF)
-                Dim InOFStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & InOF
+                Dim InOFStrt As String = "\LLOTemp\" & ImportFile & LLOStub & InOF
                 Dim mystringof As New System.IO.FileInfo(InOFStrt)
-                Dim OfHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & InOF
+                Dim OfHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & InOF
 
                 'declare paths for Investments-Valuables file
                 Dim InVa As String = "Investments-Valuables.txt"
                 Dim InvVa As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & InVa)
-                Dim InVaStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & InVa
+                Dim InVaStrt As String = "\LLOTemp\" & ImportFile & LLOStub & InVa
                 Dim mystringva As New System.IO.FileInfo(InVaStrt)
-                Dim VaHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & InVa
+                Dim VaHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & InVa
 
                 'declare paths for Investments-Misc file
                 Dim InMz As String = "Investments-Misc.txt"
                 Dim InvMz As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & InMz)
-                Dim InMzStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & InMz
+                Dim InMzStrt As String = "\LLOTemp\" & ImportFile & LLOStub & InMz
                 Dim mystringmz3 As New System.IO.FileInfo(InMzStrt)
-                Dim MzHDST3 As String = "C:\LLOrganizer\" & ImportFile & LLOStub & InMz
+                Dim MzHDST3 As String = "\LLOrganizer\" & ImportFile & LLOStub & InMz
 
                 'declare paths for Investments-Trusts file
                 Dim InTr As String = "Investments-Trusts.txt"
                 Dim InvTr As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & InTr)
-                Dim InTrStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & InTr
+                Dim InTrStrt As String = "\LLOTemp\" & ImportFile & LLOStub & InTr
                 Dim mystringtr As New System.IO.FileInfo(InTrStrt)
-                Dim TrHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & InTr
+                Dim TrHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & InTr
 
                 'declare paths for Insurance-Auto file
                 Dim InAu As String = "Insurance-Auto.txt"
                 Dim InvAu As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & InAu)
-                Dim InAuStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & InAu
+                Dim InAuStrt As String = "\LLOTemp\" & ImportFile & LLOStub & InAu
                 Dim mystringau As New System.IO.FileInfo(InAuStrt)
-                Dim AuHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & InAu
+                Dim AuHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & InAu
 
                 'declare paths for Insurance-Recreational file
                 Dim InRt As String = "Insurance-Recreational.txt"
                 Dim InvRt As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & InRt)
-                Dim InRtStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & InRt
+                Dim InRtStrt As String = "\LLOTemp\" & ImportFile & LLOStub & InRt
                 Dim mystringrt As New System.IO.FileInfo(InRtStrt)
-                Dim RtHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & InRt
+                Dim RtHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & InRt
 
                 'declare paths for Insurance-Life file
                 Dim InLi As String = "Insurance-Life.txt"
                 Dim InvLi As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & InLi)
-                Dim InLiStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & InLi
+                Dim InLiStrt As String = "\LLOTemp\" & ImportFile & LLOStub & InLi
                 Dim mystringli As New System.IO.FileInfo(InLiStrt)
-                Dim LiHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & InLi
+                Dim LiHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & InLi
 
                 'declare paths for Insurance-Homeowners file
                 Dim InHo As String = "Insurance-Homeowners.txt"
                 Dim InvHo As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & InHo)
-                Dim InHoStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & InHo
+                Dim InHoStrt As String = "\LLOTemp\" & ImportFile & LLOStub & InHo
                 Dim mystringho2 As New System.IO.FileInfo(InHoStrt)
-                Dim HoHDST2 As String = "C:\LLOrganizer\" & ImportFile & LLOStub & InHo
+                Dim HoHDST2 As String = "\LLOrganizer\" & ImportFile & LLOStub & InHo
 
                 'declare paths for Insurance-Misc file
                 Dim InMz2 As String = "Insurance-Misc.txt"
                 Dim InvMz2 As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & InMz2)
-                Dim InMzStrt2 As String = "C:\LLOTemp\" & ImportFile & LLOStub & InMz2
+                Dim InMzStrt2 As String = "\LLOTemp\" & ImportFile & LLOStub & InMz2
                 Dim mystringmz4 As New System.IO.FileInfo(InMzStrt2)
-                Dim MzHDST4 As String = "C:\LLOrganizer\" & ImportFile & LLOStub & InMz2
+                Dim MzHDST4 As String = "\LLOrganizer\" & ImportFile & LLOStub & InMz2
 
                 'declare paths for Employment-Employer file
                 Dim EmEr As String = "Employment-Employer.txt"
                 Dim EmpEr As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & EmEr)
-                Dim EmErStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & EmEr
+                Dim EmErStrt As String = "\LLOTemp\" & ImportFile & LLOStub & EmEr
                 Dim mystringer As New System.IO.FileInfo(EmErStrt)
-                Dim ErHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & EmEr
+                Dim ErHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & EmEr
 
                 'declare paths for Employment-Benefits file
                 Dim EmBe As String = "Employment-Benefits.txt"
                 Dim EmpBe As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & EmBe)
-                Dim EmBeStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & EmBe
+                Dim EmBeStrt As String = "\LLOTemp\" & ImportFile & LLOStub & EmBe
                 Dim mystringbe As New System.IO.FileInfo(EmBeStrt)
-                Dim BeHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & EmBe
+                Dim BeHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & EmBe
 
                 'declare paths for Employment-Contract file
                 Dim EmCo As String = "Employment-Contract.txt"
                 Dim EmpCo As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & EmCo)
-                Dim EmCoStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & EmCo
+                Dim EmCoStrt As String = "\LLOTemp\" & ImportFile & LLOStub & EmCo
                 Dim mystringco As New System.IO.FileInfo(EmCoStrt)
-                Dim CoHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & EmCo
+                Dim CoHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & EmCo
 
                 'declare paths for Employment-Misc file
                 Dim EmMz As String = "Employment-Misc.txt"
                 Dim EmpMz As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & EmMz)
-                Dim EmMzStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & EmMz
+                Dim EmMzStrt As String = "\LLOTemp\" & ImportFile & LLOStub & EmMz
                 Dim mystringmz5 As New System.IO.FileInfo(EmMzStrt)
-                Dim MzHDST5 As String = "C:\LLOrganizer\" & ImportFile & LLOStub & EmMz
+                Dim MzHDST5 As String = "\LLOrganizer\" & ImportFile & LLOStub & EmMz
 
                 'declare paths for Income-Sundry file
                 Dim InSu As String = "Income-Sundry.txt"
                 Dim InSum As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & InSu)
-                Dim InSuStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & InSu
+                Dim InSuStrt As String = "\LLOTemp\" & ImportFile & LLOStub & InSu
                 Dim mystringsu As New System.IO.FileInfo(InSuStrt)
-                Dim SuHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & InSu
+                Dim SuHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & InSu
 
                 'declare paths for Income-SocSec file
                 Dim InSs As String = "Income-SocSec.txt"
                 Dim InSsa As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & InSs)
-                Dim InSsaStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & InSs
+                Dim InSsaStrt As String = "\LLOTemp\" & ImportFile & LLOStub & InSs
                 Dim mystringss As New System.IO.FileInfo(InSsaStrt)
-                Dim SsHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & InSs
+                Dim SsHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & InSs
 
                 'declare paths for Legal-LifeLine file
                 Dim LgLL As String = "Legal-LifeLine.txt"
                 Dim LgalLL As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & LgLL)
-                Dim LgLLStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & LgLL
+                Dim LgLLStrt As String = "\LLOTemp\" & ImportFile & LLOStub & LgLL
                 Dim mystringll As New System.IO.FileInfo(LgLLStrt)
-                Dim LLHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & LgLL
+                Dim LLHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & LgLL
 
                 'declare paths for Legal-Divorce file
                 Dim LgDr As String = "Legal-Divorce.txt"
                 Dim LgalDr As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & LgDr)
-                Dim LgDrStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & LgDr
+                Dim LgDrStrt As String = "\LLOTemp\" & ImportFile & LLOStub & LgDr
                 Dim mystringdr As New System.IO.FileInfo(LgDrStrt)
-                Dim DrHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & LgDr
+                Dim DrHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & LgDr
 
                 'declare paths for Legal-TitlesDeeds file
                 Dim LgTD As String = "Legal-TitlesDeeds.txt"
                 Dim LgalTD As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & LgTD)
-                Dim LgTDStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & LgTD
+                Dim LgTDStrt As String = "\LLOTemp\" & ImportFile & LLOStub & LgTD
                 Dim mystringtd As New System.IO.FileInfo(LgTDStrt)
-                Dim TDHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & LgTD
+                Dim TDHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & LgTD
 
                 'declare paths for Legal-Pending file
                 Dim LgPn As String = "Legal-Pending.txt"
                 Dim LgalPn As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & LgPn)
-                Dim LgPnStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & LgPn
+                Dim LgPnStrt As String = "\LLOTemp\" & ImportFile & LLOStub & LgPn
                 Dim mystringpn As New System.IO.FileInfo(LgPnStrt)
-                Dim PnHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & LgPn
+                Dim PnHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & LgPn
 
                 'declare paths for Legal-ChildCare file
                 Dim LgCs As String = "Legal-ChildCare.txt"
                 Dim LgalCs As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & LgCs)
-                Dim LgCsStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & LgCs
+                Dim LgCsStrt As String = "\LLOTemp\" & ImportFile & LLOStub & LgCs
                 Dim mystringcs2 As New System.IO.FileInfo(LgCsStrt)
-                Dim CsHDST2 As String = "C:\LLOrganizer\" & ImportFile & LLOStub & LgCs
+                Dim CsHDST2 As String = "\LLOrganizer\" & ImportFile & LLOStub & LgCs
 
                 'declare paths for Liabilities-Mortgage file
                 Dim LiMt As String = "Liabilities-Mortgage.txt"
                 Dim LiaMt As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & LiMt)
-                Dim LiMtStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & LiMt
+                Dim LiMtStrt As String = "\LLOTemp\" & ImportFile & LLOStub & LiMt
                 Dim mystringmt As New System.IO.FileInfo(LiMtStrt)
-                Dim MtHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & LiMt
+                Dim MtHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & LiMt
 
                 'declare paths for Liabilities-Legal file
                 Dim LiLg As String = "Liabilities-Legal.txt"
                 Dim LiaLg As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & LiLg)
-                Dim LiLgStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & LiLg
+                Dim LiLgStrt As String = "\LLOTemp\" & ImportFile & LLOStub & LiLg
                 Dim mystringlg As New System.IO.FileInfo(LiLgStrt)
-                Dim LgHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & LiLg
+                Dim LgHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & LiLg
 
                 'declare paths for Liabilities-Loans file
                 Dim LiLs As String = "Liabilities-Loans.txt"
                 Dim LiaLs As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & LiLs)
-                Dim LiLsStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & LiLs
+                Dim LiLsStrt As String = "\LLOTemp\" & ImportFile & LLOStub & LiLs
                 Dim mystringls As New System.IO.FileInfo(LiLsStrt)
-                Dim LsHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & LiLs
+                Dim LsHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & LiLs
 
                 'declare paths for Medical-Medication file
                 Dim MeMe As String = "Medical-Medication.txt"
                 Dim MeMed As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & MeMe)
-                Dim MeMeStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & MeMe
+                Dim MeMeStrt As String = "\LLOTemp\" & ImportFile & LLOStub & MeMe
                 Dim mystringme As New System.IO.FileInfo(MeMeStrt)
-                Dim MeHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & MeMe
+                Dim MeHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & MeMe
 
                 'declare paths for Medical-Physicians file
                 Dim MePy As String = "Medical-Physicians.txt"
                 Dim MePhys As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & MePy)
-                Dim MePyStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & MePy
+                Dim MePyStrt As String = "\LLOTemp\" & ImportFile & LLOStub & MePy
                 Dim mystringpy As New System.IO.FileInfo(MePyStrt)
-                Dim PyHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & MePy
+                Dim PyHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & MePy
 
                 'declare paths for Medical-Insurance file
                 Dim MeIc As String = "Medical-Insurance.txt"
                 Dim MeIcs As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & MeIc)
-                Dim MeIcsStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & MeIc
+                Dim MeIcsStrt As String = "\LLOTemp\" & ImportFile & LLOStub & MeIc
                 Dim mystringic As New System.IO.FileInfo(MeIcsStrt)
-                Dim IcHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & MeIc
+                Dim IcHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & MeIc
 
                 'declare paths for Medical-Hospital file
                 Dim MeHl As String = "Medical-Hospital.txt"
                 Dim MeHosp As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & MeHl)
-                Dim MeHlStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & MeHl
+                Dim MeHlStrt As String = "\LLOTemp\" & ImportFile & LLOStub & MeHl
                 Dim mystringhl As New System.IO.FileInfo(MeHlStrt)
-                Dim HlHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & MeHl
+                Dim HlHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & MeHl
 
                 'declare paths for Personal-Obit file
                 Dim PeOb As String = "Personal-Obit.txt"
                 Dim PBO As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & PeOb)
-                Dim PeObStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & PeOb
+                Dim PeObStrt As String = "\LLOTemp\" & ImportFile & LLOStub & PeOb
                 Dim mystringob As New System.IO.FileInfo(PeObStrt)
-                Dim ObHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & PeOb
+                Dim ObHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & PeOb
 
                 'declare paths for Personal-Misc file
                 Dim PeMz As String = "Personal-Misc.txt"
                 Dim PBMz As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & PeMz)
-                Dim PeMzStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & PeMz
+                Dim PeMzStrt As String = "\LLOTemp\" & ImportFile & LLOStub & PeMz
                 Dim mystringmz6 As New System.IO.FileInfo(PeMzStrt)
-                Dim MzHDST6 As String = "C:\LLOrganizer\" & ImportFile & LLOStub & PeMz
+                Dim MzHDST6 As String = "\LLOrganizer\" & ImportFile & LLOStub & PeMz
 
                 'declare paths for Personal-Burial file
                 Dim PeBu As String = "Personal-Burial.txt"
                 Dim PeBur As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & PeBu)
-                Dim PeBuStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & PeBu
+                Dim PeBuStrt As String = "\LLOTemp\" & ImportFile & LLOStub & PeBu
                 Dim mystringbu As New System.IO.FileInfo(PeBuStrt)
-                Dim BuHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & PeBu
+                Dim BuHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & PeBu
 
                 'declare paths for Affiliations-Church  file
                 Dim AfCh As String = "Affiliations-Church.txt"
                 Dim AfCh2 As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & AfCh)
-                Dim AfChStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & AfCh
+                Dim AfChStrt As String = "\LLOTemp\" & ImportFile & LLOStub & AfCh
                 Dim mystringch As New System.IO.FileInfo(AfChStrt)
-                Dim ChHDST2 As String = "C:\LLOrganizer\" & ImportFile & LLOStub & AfCh
+                Dim ChHDST2 As String = "\LLOrganizer\" & ImportFile & LLOStub & AfCh
 
                 'declare paths for Affiliations-Clubs  file
                 Dim AfCb As String = "Affiliations-Clubs.txt"
                 Dim AfCb2 As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & AfCb)
-                Dim AfCbStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & AfCb
+                Dim AfCbStrt As String = "\LLOTemp\" & ImportFile & LLOStub & AfCb
                 Dim mystringcb As New System.IO.FileInfo(AfCbStrt)
-                Dim CbHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & AfCb
+                Dim CbHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & AfCb
 
                 'declare paths for Affiliations-Assns  file
                 Dim AfAs As String = "Affiliations-Assns.txt"
                 Dim AfAs2 As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & AfAs)
-                Dim AfAsStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & AfAs
+                Dim AfAsStrt As String = "\LLOTemp\" & ImportFile & LLOStub & AfAs
                 Dim mystringas As New System.IO.FileInfo(AfAsStrt)
-                Dim AsHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & AfAs
+                Dim AsHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & AfAs
 
                 'declare paths for Taxes-Gov  file
                 Dim TxGv As String = "Taxes-Gov.txt"
                 Dim TxGv2 As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & TxGv)
-                Dim TxGvStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & TxGv
+                Dim TxGvStrt As String = "\LLOTemp\" & ImportFile & LLOStub & TxGv
                 Dim mystringxg As New System.IO.FileInfo(TxGvStrt)
-                Dim XgHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & TxGv
+                Dim XgHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & TxGv
 
                 'declare paths for Taxes-Real  file
                 Dim TxRe As String = "Taxes-Real.txt"
                 Dim TxRe2 As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & TxRe)
-                Dim TxReStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & TxRe
+                Dim TxReStrt As String = "\LLOTemp\" & ImportFile & LLOStub & TxRe
                 Dim mystringxr As New System.IO.FileInfo(TxReStrt)
-                Dim XrHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & TxRe
+                Dim XrHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & TxRe
 
                 'declare paths for Contacts-List  file
                 Dim CoLi As String = "Contact-List.txt"
                 ' The file name is Contact-List.txt, singular, whatever the block comment says.
                 Dim CoLi2 As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & CoLi)
-                Dim CoLiStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & CoLi
+                Dim CoLiStrt As String = "\LLOTemp\" & ImportFile & LLOStub & CoLi
                 Dim mystringcl As New System.IO.FileInfo(CoLiStrt)
-                Dim ClHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & CoLi
+                Dim ClHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & CoLi
 
                 'declare paths for Custom-Misc-ItemA  file
                 Dim CmA As String = "Other-MiscA.txt"
                 ' The three Custom-Misc blocks map to the files Other-MiscA.txt, Other-MiscB.txt
                 ' and Other-MiscC.txt.
                 Dim CmA2 As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & CmA)
-                Dim CmAStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & CmA
+                Dim CmAStrt As String = "\LLOTemp\" & ImportFile & LLOStub & CmA
                 Dim mystringma As New System.IO.FileInfo(CmAStrt)
-                Dim MaHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & CmA
+                Dim MaHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & CmA
 
                 'declare paths for Custom-Misc-ItemB  file
                 Dim CmB As String = "Other-MiscB.txt"
                 Dim CmB2 As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & CmB)
-                Dim CmBStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & CmB
+                Dim CmBStrt As String = "\LLOTemp\" & ImportFile & LLOStub & CmB
                 Dim mystringmb As New System.IO.FileInfo(CmBStrt)
-                Dim MbHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & CmB
+                Dim MbHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & CmB
 
                 'declare paths for Custom-Misc-ItemC  file
                 Dim CmC As String = "Other-MiscC.txt"
                 Dim CmC2 As New System.IO.FileInfo(Drive & LLOStub & ImportFile & LLOStub & CmC)
-                Dim CmCStrt As String = "C:\LLOTemp\" & ImportFile & LLOStub & CmC
+                Dim CmCStrt As String = "\LLOTemp\" & ImportFile & LLOStub & CmC
                 Dim mystringmc As New System.IO.FileInfo(CmCStrt)
-                Dim McHDST As String = "C:\LLOrganizer\" & ImportFile & LLOStub & CmC
+                Dim McHDST As String = "\LLOrganizer\" & ImportFile & LLOStub & CmC
 
                 'clear TempFolder
                 Try
@@ -1621,8 +1621,8 @@ Public Class ImportWiz
                 Else
                     ' Windows paths ignore case, so "smith" and "Smith" name the same existing
                     ' profile.
-                    Dim Existing As System.IO.DirectoryInfo = New System.IO.DirectoryInfo("C:\LLOrganizer\" & ImportFile)
-                    Dim ChDrt As System.IO.DirectoryInfo = New System.IO.DirectoryInfo("C:\LLOrganizer\")
+                    Dim Existing As System.IO.DirectoryInfo = New System.IO.DirectoryInfo("\LLOrganizer\" & ImportFile)
+                    Dim ChDrt As System.IO.DirectoryInfo = New System.IO.DirectoryInfo("\LLOrganizer\")
 
                     ' Asks only when the profile folder exists. A new name goes straight to the
                     ' copy.
@@ -1658,7 +1658,7 @@ Public Class ImportWiz
                     End If
 
                     'create the destination folder if needed
-                    Dim LLOPub As New System.IO.DirectoryInfo("C:\LLOrganizer\")
+                    Dim LLOPub As New System.IO.DirectoryInfo("\LLOrganizer\")
                     ' Creates the top folder on a first import, before the profile folder is made
                     ' inside it.
                     If LLOPub.Exists = False Then

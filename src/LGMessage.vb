@@ -13,7 +13,7 @@ Partial Class LGMessage
     Private Sub LGMessage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         RichTextBox1.Clear()
         ' PlainText loads the file as plain text rather than parsing it as RTF.
-        RichTextBox1.LoadFile("C:\Program Files\Common Files\Wiz Templates\LGFormInfo.txt", System.Windows.Forms.RichTextBoxStreamType.PlainText)
+        RichTextBox1.LoadFile("\Program Files\Common Files\Wiz Templates\LGFormInfo.txt", System.Windows.Forms.RichTextBoxStreamType.PlainText)
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click

@@ -51,7 +51,7 @@ Partial Public Class MainMenu
                     ' The path is the fixed root, then SharedValue, BkSlsh and the file name. With
                     ' SharedValue "Profile1" and BkSlsh "\" it reads
                     ' C:\LLOrganizer\Profile1\Personal-Obit.txt.
-                    objReader = New System.IO.StreamReader("C:\LLOrganizer\" & StrDat & BkSlsh & LGFile)
+                    objReader = New System.IO.StreamReader("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                     ' ReadToEnd returns the whole file on the first pass and an empty string on
                     ' the next. In Visual Basic an empty string equals Nothing, so the loop stops
                     ' after the second pass. A 40-character file thus yields CRLF, the 40
@@ -68,7 +68,7 @@ Partial Public Class MainMenu
                 End Try
                 ' Read after the reader is closed. Because Option Strict is Off, the Date is
                 ' turned into text for the message in the current culture's format.
-                Dim LstWrtTyp As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & StrDat & BkSlsh & LGFile)
+                Dim LstWrtTyp As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                 ' The message is modal, so the view box is filled only after the user dismisses
                 ' it.
                 MessageBox.Show(LstWrtTyp, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -99,7 +99,7 @@ Partial Public Class MainMenu
                         Try
                             ' Templates come from a fixed shared folder with no profile subfolder,
                             ' and no last-update date is shown for them.
-                            objReader2 = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & LGFile)
+                            objReader2 = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGFile)
                             Do
                                 sLine2 = objReader2.ReadToEnd()
                                 ' Same two-pass read as above, so the template text is wrapped in
@@ -175,7 +175,7 @@ Partial Public Class MainMenu
                 Dim objReader As System.IO.StreamReader
                 Dim sLine As String
                 Try
-                    objReader = New System.IO.StreamReader("C:\LLOrganizer\" & StrDat & BkSlsh & LGFile)
+                    objReader = New System.IO.StreamReader("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                     ' Two passes: the whole file, then an empty string that equals Nothing; the
                     ' text gains a CRLF before and after.
                     Do
@@ -185,7 +185,7 @@ Partial Public Class MainMenu
                 Finally
                     objReader.Close()
                 End Try
-                Dim LstWrtTyp As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & StrDat & BkSlsh & LGFile)
+                Dim LstWrtTyp As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                 MessageBox.Show(LstWrtTyp, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 'view screen
                 ViewBox.Clear()
@@ -212,7 +212,7 @@ Partial Public Class MainMenu
                         Try
                             ' Template read from the shared folder; no last-update date is shown
                             ' on this path.
-                            objReader2 = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & LGFile)
+                            objReader2 = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGFile)
                             Do
                                 sLine2 = objReader2.ReadToEnd()
                                 SrM = SrM & vbCrLf & sLine2
@@ -282,7 +282,7 @@ Partial Public Class MainMenu
                 Dim objReader As System.IO.StreamReader
                 Dim sLine As String
                 Try
-                    objReader = New System.IO.StreamReader("C:\LLOrganizer\" & StrDat & BkSlsh & LGFile)
+                    objReader = New System.IO.StreamReader("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                     ' Two passes: the whole file, then an empty string that equals Nothing; the
                     ' text gains a CRLF before and after.
                     Do
@@ -292,7 +292,7 @@ Partial Public Class MainMenu
                 Finally
                     objReader.Close()
                 End Try
-                Dim LstWrtTyp As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & StrDat & BkSlsh & LGFile)
+                Dim LstWrtTyp As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                 MessageBox.Show(LstWrtTyp, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 'view screen
                 ViewBox.Clear()
@@ -319,7 +319,7 @@ Partial Public Class MainMenu
                         Try
                             ' Template read from the shared folder; no last-update date is shown
                             ' on this path.
-                            objReader2 = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & LGFile)
+                            objReader2 = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGFile)
                             Do
                                 sLine2 = objReader2.ReadToEnd()
                                 SrM = SrM & vbCrLf & sLine2
@@ -390,7 +390,7 @@ Partial Public Class MainMenu
                 Dim objReader As System.IO.StreamReader
                 Dim sLine As String
                 Try
-                    objReader = New System.IO.StreamReader("C:\LLOrganizer\" & StrDat & BkSlsh & LGFile)
+                    objReader = New System.IO.StreamReader("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                     ' Two passes: the whole file, then an empty string that equals Nothing; the
                     ' text gains a CRLF before and after.
                     Do
@@ -400,7 +400,7 @@ Partial Public Class MainMenu
                 Finally
                     objReader.Close()
                 End Try
-                Dim LstWrtTyp As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & StrDat & BkSlsh & LGFile)
+                Dim LstWrtTyp As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                 MessageBox.Show(LstWrtTyp, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 'view screen
                 ViewBox.Clear()
@@ -427,7 +427,7 @@ Partial Public Class MainMenu
                         Try
                             ' Template read from the shared folder; no last-update date is shown
                             ' on this path.
-                            objReader2 = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & LGFile)
+                            objReader2 = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGFile)
                             Do
                                 sLine2 = objReader2.ReadToEnd()
                                 SrM = SrM & vbCrLf & sLine2
@@ -499,7 +499,7 @@ Partial Public Class MainMenu
                 Dim objReader As System.IO.StreamReader
                 Dim sLine As String
                 Try
-                    objReader = New System.IO.StreamReader("C:\LLOrganizer\" & StrDat & BkSlsh & LGFile)
+                    objReader = New System.IO.StreamReader("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                     ' Two passes: the whole file, then an empty string that equals Nothing; the
                     ' text gains a CRLF before and after.
                     Do
@@ -509,7 +509,7 @@ Partial Public Class MainMenu
                 Finally
                     objReader.Close()
                 End Try
-                Dim LstWrtTyp As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & StrDat & BkSlsh & LGFile)
+                Dim LstWrtTyp As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                 MessageBox.Show(LstWrtTyp, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 'view screen
                 ViewBox.Clear()
@@ -536,7 +536,7 @@ Partial Public Class MainMenu
                         Try
                             ' Template read from the shared folder; no last-update date is shown
                             ' on this path.
-                            objReader2 = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & LGFile)
+                            objReader2 = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGFile)
                             Do
                                 sLine2 = objReader2.ReadToEnd()
                                 SrM = SrM & vbCrLf & sLine2
@@ -606,7 +606,7 @@ Partial Public Class MainMenu
                 Dim objReader As System.IO.StreamReader
                 Dim sLine As String
                 Try
-                    objReader = New System.IO.StreamReader("C:\LLOrganizer\" & StrDat & BkSlsh & LGFile)
+                    objReader = New System.IO.StreamReader("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                     ' Two passes: the whole file, then an empty string that equals Nothing; the
                     ' text gains a CRLF before and after.
                     Do
@@ -616,7 +616,7 @@ Partial Public Class MainMenu
                 Finally
                     objReader.Close()
                 End Try
-                Dim LstWrtTyp As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & StrDat & BkSlsh & LGFile)
+                Dim LstWrtTyp As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                 MessageBox.Show(LstWrtTyp, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 'view screen
                 ViewBox.Clear()
@@ -643,7 +643,7 @@ Partial Public Class MainMenu
                         Try
                             ' Template read from the shared folder; no last-update date is shown
                             ' on this path.
-                            objReader2 = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & LGFile)
+                            objReader2 = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGFile)
                             Do
                                 sLine2 = objReader2.ReadToEnd()
                                 SrM = SrM & vbCrLf & sLine2

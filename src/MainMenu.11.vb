@@ -45,7 +45,7 @@ Partial Public Class MainMenu
                     ' The path is C:\LLOrganizer\, then ShareClass.SharedValue, then
                     ' ShareClass.BkSlsh, then the file name. The last-write lookup below must
                     ' build the identical string.
-                    strmReader = New StreamReader("C:\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
+                    strmReader = New StreamReader("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
                     Dim strLine As String
                     ' The first ReadToEnd returns the whole file and the second returns "". VB
                     ' treats "" = Nothing as True, so the loop runs exactly twice. A file holding
@@ -60,7 +60,7 @@ Partial Public Class MainMenu
                 Dim CrDt As DateTime
                 ' GetLastWriteTime gives local time. This is the date shown to the user as the
                 ' last update.
-                CrDt = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
+                CrDt = System.IO.File.GetLastWriteTime("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
                 ' CrDt becomes text through VB's implicit conversion. The box is modal, so the
                 ' editor is filled only after the user dismisses it.
                 MessageBox.Show(CrDt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -89,7 +89,7 @@ Partial Public Class MainMenu
                     Try
                         ' Templates come from a fixed folder shared by all profiles. No
                         ' last-update date is shown for a template.
-                        strmReader = New StreamReader("C:\Program Files\Common Files\LG Templates\" & SelectedForm)
+                        strmReader = New StreamReader("\Program Files\Common Files\LG Templates\" & SelectedForm)
                         Dim strLine As String
                         Do
                             strLine = strmReader.ReadToEnd
@@ -165,7 +165,7 @@ Partial Public Class MainMenu
                 Dim LLOrg As String = ShareClass.SharedValue
                 Dim strmReader As StreamReader
                 Try
-                    strmReader = New StreamReader("C:\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
+                    strmReader = New StreamReader("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
                     Dim strLine As String
                     ' This runs twice: once for the whole file, once for "", which VB compares
                     ' equal to Nothing. The text gains a leading and a trailing vbCrLf.
@@ -177,7 +177,7 @@ Partial Public Class MainMenu
                     strmReader.Close()
                 End Try
                 Dim CrDt As DateTime
-                CrDt = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
+                CrDt = System.IO.File.GetLastWriteTime("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
                 ' This is modal, so the editor is filled only after the date box is closed.
                 MessageBox.Show(CrDt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
@@ -201,7 +201,7 @@ Partial Public Class MainMenu
                     Dim strFileText As String = ""
                     Dim strmReader As StreamReader
                     Try
-                        strmReader = New StreamReader("C:\Program Files\Common Files\LG Templates\" & SelectedForm)
+                        strmReader = New StreamReader("\Program Files\Common Files\LG Templates\" & SelectedForm)
                         Dim strLine As String
                         Do
                             strLine = strmReader.ReadToEnd
@@ -271,7 +271,7 @@ Partial Public Class MainMenu
                 Dim LLOrg As String = ShareClass.SharedValue
                 Dim strmReader As StreamReader
                 Try
-                    strmReader = New StreamReader("C:\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
+                    strmReader = New StreamReader("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
                     Dim strLine As String
                     ' This runs twice, so the text gains a leading and a trailing vbCrLf.
                     Do
@@ -282,7 +282,7 @@ Partial Public Class MainMenu
                     strmReader.Close()
                 End Try
                 Dim CrDt As DateTime
-                CrDt = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
+                CrDt = System.IO.File.GetLastWriteTime("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
                 ' This is modal, so the editor is filled only after this box is closed.
                 MessageBox.Show(CrDt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
@@ -306,7 +306,7 @@ Partial Public Class MainMenu
                     Dim strFileText As String = ""
                     Dim strmReader As StreamReader
                     Try
-                        strmReader = New StreamReader("C:\Program Files\Common Files\LG Templates\" & SelectedForm)
+                        strmReader = New StreamReader("\Program Files\Common Files\LG Templates\" & SelectedForm)
                         Dim strLine As String
                         Do
                             strLine = strmReader.ReadToEnd
@@ -374,7 +374,7 @@ Partial Public Class MainMenu
                 Dim LLOrg As String = ShareClass.SharedValue
                 Dim strmReader As StreamReader
                 Try
-                    strmReader = New StreamReader("C:\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
+                    strmReader = New StreamReader("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
                     Dim strLine As String
                     ' This runs twice, so the text gains a leading and a trailing vbCrLf.
                     Do
@@ -385,7 +385,7 @@ Partial Public Class MainMenu
                     strmReader.Close()
                 End Try
                 Dim CrDt As DateTime
-                CrDt = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
+                CrDt = System.IO.File.GetLastWriteTime("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
                 ' This is modal, so the editor is filled only after this box is closed.
                 MessageBox.Show(CrDt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
@@ -409,7 +409,7 @@ Partial Public Class MainMenu
                     Dim strFileText As String = ""
                     Dim strmReader As StreamReader
                     Try
-                        strmReader = New StreamReader("C:\Program Files\Common Files\LG Templates\" & SelectedForm)
+                        strmReader = New StreamReader("\Program Files\Common Files\LG Templates\" & SelectedForm)
                         Dim strLine As String
                         Do
                             strLine = strmReader.ReadToEnd
@@ -478,7 +478,7 @@ Partial Public Class MainMenu
                 Dim LLOrg As String = ShareClass.SharedValue
                 Dim strmReader As StreamReader
                 Try
-                    strmReader = New StreamReader("C:\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
+                    strmReader = New StreamReader("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
                     Dim strLine As String
                     ' This runs twice, so the text gains a leading and a trailing vbCrLf.
                     Do
@@ -489,7 +489,7 @@ Partial Public Class MainMenu
                     strmReader.Close()
                 End Try
                 Dim CrDt As DateTime
-                CrDt = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
+                CrDt = System.IO.File.GetLastWriteTime("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
                 ' This is modal, so the editor is filled only after this box is closed.
                 MessageBox.Show(CrDt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
@@ -513,7 +513,7 @@ Partial Public Class MainMenu
                     Dim strFileText As String = ""
                     Dim strmReader As StreamReader
                     Try
-                        strmReader = New StreamReader("C:\Program Files\Common Files\LG Templates\" & SelectedForm)
+                        strmReader = New StreamReader("\Program Files\Common Files\LG Templates\" & SelectedForm)
                         Dim strLine As String
                         Do
                             strLine = strmReader.ReadToEnd
@@ -581,7 +581,7 @@ Partial Public Class MainMenu
                 Dim LLOrg As String = ShareClass.SharedValue
                 Dim strmReader As StreamReader
                 Try
-                    strmReader = New StreamReader("C:\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
+                    strmReader = New StreamReader("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
                     Dim strLine As String
                     ' This runs twice, so the text gains a leading and a trailing vbCrLf.
                     Do
@@ -592,7 +592,7 @@ Partial Public Class MainMenu
                     strmReader.Close()
                 End Try
                 Dim CrDt As DateTime
-                CrDt = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
+                CrDt = System.IO.File.GetLastWriteTime("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
                 ' This is modal, so the editor is filled only after this box is closed.
                 MessageBox.Show(CrDt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
@@ -616,7 +616,7 @@ Partial Public Class MainMenu
                     Dim strFileText As String = ""
                     Dim strmReader As StreamReader
                     Try
-                        strmReader = New StreamReader("C:\Program Files\Common Files\LG Templates\" & SelectedForm)
+                        strmReader = New StreamReader("\Program Files\Common Files\LG Templates\" & SelectedForm)
                         Dim strLine As String
                         Do
                             strLine = strmReader.ReadToEnd

@@ -55,7 +55,7 @@ Partial Public Class MainMenu
 					' The FormListBox entry chose this branch, not the disk. If the file is absent
 					' the constructor throws, the exception leaves the handler, and none of the
 					' command settings below are applied.
-					SR = New StreamReader("C:\LLOrganizer\" + LLName + BkSlsh + LgFile)
+					SR = New StreamReader("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 					Do
 						' ReadToEnd returns the whole file on the first pass and "" on the second.
 						' VB treats "" = Nothing as True, so the loop stops after two passes. A
@@ -70,7 +70,7 @@ Partial Public Class MainMenu
 
 				' This path is built from the same pieces as the read path above. If one changes,
 				' the other must change too, or the reported date belongs to a different file.
-				Dim LastUpd As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" + LLName + BkSlsh + LgFile)
+				Dim LastUpd As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 				' The Date is turned into text implicitly, in the current culture's format. The
 				' box is modal, so the record appears in ViewBox only after the user dismisses it.
 				MessageBox.Show(LastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -101,7 +101,7 @@ Partial Public Class MainMenu
 						' This is the template fallback, reading the file of the same name in the
 						' shared template folder. No Last Update message is shown for a template
 						' copy.
-						sr = New StreamReader("C:\Program Files\Common Files\LG Templates\" + LgFile)
+						sr = New StreamReader("\Program Files\Common Files\LG Templates\" + LgFile)
 						Do
 							sLine = sr.ReadToEnd()
 							FileContents = FileContents + ControlChars.CrLf + sLine
@@ -182,7 +182,7 @@ Partial Public Class MainMenu
 				Dim SR As StreamReader
 				Dim sLine As String
 				Try
-					SR = New StreamReader("C:\LLOrganizer\" + LLName + BkSlsh + LgFile)
+					SR = New StreamReader("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 					Do
 						sLine = SR.ReadToEnd()
 						FileContents = FileContents + ControlChars.CrLf + sLine
@@ -191,7 +191,7 @@ Partial Public Class MainMenu
 					SR.Close()
 				End Try
 
-				Dim LastUpd As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" + LLName + BkSlsh + LgFile)
+				Dim LastUpd As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 				MessageBox.Show(LastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 				ViewBox.Clear()
@@ -215,7 +215,7 @@ Partial Public Class MainMenu
 					Dim sr As StreamReader
 					Dim sLine As String
 					Try
-						sr = New StreamReader("C:\Program Files\Common Files\LG Templates\" + LgFile)
+						sr = New StreamReader("\Program Files\Common Files\LG Templates\" + LgFile)
 						Do
 							sLine = sr.ReadToEnd()
 							FileContents = FileContents + ControlChars.CrLf + sLine
@@ -288,7 +288,7 @@ Partial Public Class MainMenu
 				Dim SR As StreamReader
 				Dim sLine As String
 				Try
-					SR = New StreamReader("C:\LLOrganizer\" + LLName + BkSlsh + LgFile)
+					SR = New StreamReader("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 					Do
 						sLine = SR.ReadToEnd()
 						FileContents = FileContents + ControlChars.CrLf + sLine
@@ -297,7 +297,7 @@ Partial Public Class MainMenu
 					SR.Close()
 				End Try
 
-				Dim LastUpd As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" + LLName + BkSlsh + LgFile)
+				Dim LastUpd As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 				MessageBox.Show(LastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 				ViewBox.Clear()
@@ -321,7 +321,7 @@ Partial Public Class MainMenu
 					Dim sr As StreamReader
 					Dim sLine As String
 					Try
-						sr = New StreamReader("C:\Program Files\Common Files\LG Templates\" + LgFile)
+						sr = New StreamReader("\Program Files\Common Files\LG Templates\" + LgFile)
 						Do
 							sLine = sr.ReadToEnd()
 							FileContents = FileContents + ControlChars.CrLf + sLine
@@ -395,7 +395,7 @@ Partial Public Class MainMenu
 				Dim SR As StreamReader
 				Dim sLine As String
 				Try
-					SR = New StreamReader("C:\LLOrganizer\" + LLName + BkSlsh + LgFile)
+					SR = New StreamReader("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 					Do
 						sLine = SR.ReadToEnd()
 						FileContents = FileContents + ControlChars.CrLf + sLine
@@ -404,7 +404,7 @@ Partial Public Class MainMenu
 					SR.Close()
 				End Try
 
-				Dim LastUpd As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" + LLName + BkSlsh + LgFile)
+				Dim LastUpd As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 				MessageBox.Show(LastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 				ViewBox.Clear()
@@ -428,7 +428,7 @@ Partial Public Class MainMenu
 					Dim sr As StreamReader
 					Dim sLine As String
 					Try
-						sr = New StreamReader("C:\Program Files\Common Files\LG Templates\" + LgFile)
+						sr = New StreamReader("\Program Files\Common Files\LG Templates\" + LgFile)
 						Do
 							sLine = sr.ReadToEnd()
 							FileContents = FileContents + ControlChars.CrLf + sLine
@@ -501,7 +501,7 @@ Partial Public Class MainMenu
 				Dim SR As StreamReader
 				Dim sLine As String
 				Try
-					SR = New StreamReader("C:\LLOrganizer\" + LLName + BkSlsh + LgFile)
+					SR = New StreamReader("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 					Do
 						sLine = SR.ReadToEnd()
 						FileContents = FileContents + ControlChars.CrLf + sLine
@@ -510,7 +510,7 @@ Partial Public Class MainMenu
 					SR.Close()
 				End Try
 
-				Dim LastUpd As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" + LLName + BkSlsh + LgFile)
+				Dim LastUpd As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 				MessageBox.Show(LastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 				ViewBox.Clear()
@@ -534,7 +534,7 @@ Partial Public Class MainMenu
 					Dim sr As StreamReader
 					Dim sLine As String
 					Try
-						sr = New StreamReader("C:\Program Files\Common Files\LG Templates\" + LgFile)
+						sr = New StreamReader("\Program Files\Common Files\LG Templates\" + LgFile)
 						Do
 							sLine = sr.ReadToEnd()
 							FileContents = FileContents + ControlChars.CrLf + sLine
@@ -607,7 +607,7 @@ Partial Public Class MainMenu
 				Dim SR As StreamReader
 				Dim sLine As String
 				Try
-					SR = New StreamReader("C:\LLOrganizer\" + LLName + BkSlsh + LgFile)
+					SR = New StreamReader("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 					Do
 						sLine = SR.ReadToEnd()
 						FileContents = FileContents + ControlChars.CrLf + sLine
@@ -616,7 +616,7 @@ Partial Public Class MainMenu
 					SR.Close()
 				End Try
 
-				Dim LastUpd As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" + LLName + BkSlsh + LgFile)
+				Dim LastUpd As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 				MessageBox.Show(LastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 				ViewBox.Clear()
@@ -640,7 +640,7 @@ Partial Public Class MainMenu
 					Dim sr As StreamReader
 					Dim sLine As String
 					Try
-						sr = New StreamReader("C:\Program Files\Common Files\LG Templates\" + LgFile)
+						sr = New StreamReader("\Program Files\Common Files\LG Templates\" + LgFile)
 						Do
 							sLine = sr.ReadToEnd()
 							FileContents = FileContents + ControlChars.CrLf + sLine

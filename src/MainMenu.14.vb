@@ -57,7 +57,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					' The path is built as "C:\LLOrganizer\" & SharedValue & BkSlsh & file name.
 					' Nothing else separates the profile folder from the file name, so BkSlsh has
 					' to supply it.
-					tr = New System.IO.StreamReader("C:\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
 					' The first ReadToEnd returns the whole file and the second returns "", which
 					' compares equal to vbNullString and ends the loop. Each pass first adds a
 					' CrLf. A file holding "abc" ends up as CrLf & "abc" & CrLf, and an empty file
@@ -74,7 +74,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 
 				' The date is the file's last write time in local time, so it shows the last save,
 				' not the last viewing.
-				DateLastUpd = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
 				' The Date is turned into text with the current culture. The box is modal, so the
 				' record text appears only after it is dismissed.
 				MessageBox.Show(DateLastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -105,7 +105,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 						' Templates come from one fixed folder shared by all profiles and use the
 						' same file name as the profile copy. No last-update date is shown for a
 						' template.
-						tr = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & (DayLgForm))
+						tr = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & (DayLgForm))
 						Do
 							ThisText = tr.ReadToEnd
 							TextFld = TextFld + ControlChars.CrLf + ThisText
@@ -194,7 +194,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 				Dim ThisSSID As New ShareClass
 				Dim ThisBGSSID As String = ShareClass.SharedValue
 				Try
-					tr = New System.IO.StreamReader("C:\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
 					' The read adds a leading CrLf and, for a non-empty file, a trailing CrLf, as
 					' in the Homeowners Associations record.
 					Do
@@ -205,7 +205,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					tr.Close()
 				End Try
 
-				DateLastUpd = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
 				MessageBox.Show(DateLastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 				ViewBox.Clear()
@@ -229,7 +229,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					'open template file
 					Dim ThisText As String
 					Try
-						tr = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & (DayLgForm))
+						tr = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & (DayLgForm))
 						Do
 							ThisText = tr.ReadToEnd
 							TextFld = TextFld + ControlChars.CrLf + ThisText
@@ -310,7 +310,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 				Dim ThisSSID As New ShareClass
 				Dim ThisBGSSID As String = ShareClass.SharedValue
 				Try
-					tr = New System.IO.StreamReader("C:\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
 					Do
 						ThisText = tr.ReadToEnd
 						TextFld = TextFld + ControlChars.CrLf + ThisText
@@ -319,7 +319,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					tr.Close()
 				End Try
 
-				DateLastUpd = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
 				MessageBox.Show(DateLastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 				ViewBox.Clear()
@@ -343,7 +343,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					'open template file
 					Dim ThisText As String
 					Try
-						tr = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & (DayLgForm))
+						tr = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & (DayLgForm))
 						Do
 							ThisText = tr.ReadToEnd
 							TextFld = TextFld + ControlChars.CrLf + ThisText
@@ -424,7 +424,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 				Dim ThisSSID As New ShareClass
 				Dim ThisBGSSID As String = ShareClass.SharedValue
 				Try
-					tr = New System.IO.StreamReader("C:\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
 					Do
 						ThisText = tr.ReadToEnd
 						TextFld = TextFld + ControlChars.CrLf + ThisText
@@ -433,7 +433,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					tr.Close()
 				End Try
 
-				DateLastUpd = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
 				MessageBox.Show(DateLastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 				ViewBox.Clear()
@@ -457,7 +457,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					'open template file
 					Dim ThisText As String
 					Try
-						tr = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & (DayLgForm))
+						tr = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & (DayLgForm))
 						Do
 							ThisText = tr.ReadToEnd
 							TextFld = TextFld + ControlChars.CrLf + ThisText
@@ -538,7 +538,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 				Dim ThisSSID As New ShareClass
 				Dim ThisBGSSID As String = ShareClass.SharedValue
 				Try
-					tr = New System.IO.StreamReader("C:\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
 					Do
 						ThisText = tr.ReadToEnd
 						TextFld = TextFld + ControlChars.CrLf + ThisText
@@ -547,7 +547,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					tr.Close()
 				End Try
 
-				DateLastUpd = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
 				MessageBox.Show(DateLastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 				ViewBox.Clear()
@@ -571,7 +571,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					'open template file
 					Dim ThisText As String
 					Try
-						tr = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & (DayLgForm))
+						tr = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & (DayLgForm))
 						Do
 							ThisText = tr.ReadToEnd
 							TextFld = TextFld + ControlChars.CrLf + ThisText
@@ -652,7 +652,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 				Dim ThisSSID As New ShareClass
 				Dim ThisBGSSID As String = ShareClass.SharedValue
 				Try
-					tr = New System.IO.StreamReader("C:\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
 					Do
 						ThisText = tr.ReadToEnd
 						TextFld = TextFld + ControlChars.CrLf + ThisText
@@ -661,7 +661,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					tr.Close()
 				End Try
 
-				DateLastUpd = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
 				MessageBox.Show(DateLastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 				ViewBox.Clear()
@@ -685,7 +685,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					'open template file
 					Dim ThisText As String
 					Try
-						tr = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & (DayLgForm))
+						tr = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & (DayLgForm))
 						Do
 							ThisText = tr.ReadToEnd
 							TextFld = TextFld + ControlChars.CrLf + ThisText

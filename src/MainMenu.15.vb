@@ -64,7 +64,7 @@ Partial Public Class MainMenu
                     ' The path is the fixed root, then the profile folder name from
                     ' ShareClass.SharedValue, then the separator in ShareClass.BkSlsh, then the
                     ' sheet file name. Both shared values must already be set when this runs.
-                    textReader = New StreamReader("C:\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
+                    textReader = New StreamReader("\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
                     Dim ReadChunk As String
                     Do
 
@@ -83,7 +83,7 @@ Partial Public Class MainMenu
                 'The next section is used to display the LG form last access date/time
                 '----------------------------------------------------------------------------------------------
 
-                Dim FileDteTme As DateTime = IO.File.GetLastWriteTime("C:\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
+                Dim FileDteTme As DateTime = IO.File.GetLastWriteTime("\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
 
                 ' The date comes from the file just read and is shown in the current culture's
                 ' date and time format. The box is modal, so the sheet text reaches ViewBox only
@@ -127,7 +127,7 @@ Partial Public Class MainMenu
 
                         ' Templates come from one fixed folder shared by all profiles, not from
                         ' the profile folder. No last-update time is shown for them.
-                        LgRdrDr = New StreamReader("C:\Program Files\Common Files\LG Templates\" & LGfrmName)
+                        LgRdrDr = New StreamReader("\Program Files\Common Files\LG Templates\" & LGfrmName)
                         Dim LgChunk As String
                         Do
 
@@ -228,7 +228,7 @@ Partial Public Class MainMenu
 
                     ' The path is built from the shared profile name and separator, as in
                     ' muTaxReal_Click.
-                    textReader = New StreamReader("C:\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
+                    textReader = New StreamReader("\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
                     Dim ReadChunk As String
                     Do
 
@@ -243,7 +243,7 @@ Partial Public Class MainMenu
                 'The next section is used to display the LG form last access date/time
                 '----------------------------------------------------------------------------------------------
 
-                Dim FileDteTme As DateTime = IO.File.GetLastWriteTime("C:\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
+                Dim FileDteTme As DateTime = IO.File.GetLastWriteTime("\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
 
                 ' This modal box delays filling ViewBox until it is dismissed.
                 MessageBox.Show(FileDteTme, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -278,7 +278,7 @@ Partial Public Class MainMenu
 
                     Try
 
-                        LgRdrDr = New StreamReader("C:\Program Files\Common Files\LG Templates\" & LGfrmName)
+                        LgRdrDr = New StreamReader("\Program Files\Common Files\LG Templates\" & LGfrmName)
                         Dim LgChunk As String
                         Do
 
@@ -373,7 +373,7 @@ Partial Public Class MainMenu
 
                     ' The path is built from the shared profile name and separator, as in
                     ' muTaxReal_Click.
-                    textReader = New StreamReader("C:\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
+                    textReader = New StreamReader("\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
                     Dim ReadChunk As String
                     Do
 
@@ -388,7 +388,7 @@ Partial Public Class MainMenu
                 'The next section is used to display the LG form last access date/time
                 '----------------------------------------------------------------------------------------------
 
-                Dim FileDteTme As DateTime = IO.File.GetLastWriteTime("C:\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
+                Dim FileDteTme As DateTime = IO.File.GetLastWriteTime("\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
 
                 MessageBox.Show(FileDteTme, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -422,7 +422,7 @@ Partial Public Class MainMenu
 
                     Try
 
-                        LgRdrDr = New StreamReader("C:\Program Files\Common Files\LG Templates\" & LGfrmName)
+                        LgRdrDr = New StreamReader("\Program Files\Common Files\LG Templates\" & LGfrmName)
                         Dim LgChunk As String
                         Do
 
@@ -517,7 +517,7 @@ Partial Public Class MainMenu
 
                     ' The path is built from the shared profile name and separator, as in
                     ' muTaxReal_Click.
-                    textReader = New StreamReader("C:\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
+                    textReader = New StreamReader("\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
                     Dim ReadChunk As String
                     Do
 
@@ -532,7 +532,7 @@ Partial Public Class MainMenu
                 'The next section is used to display the LG form last access date/time
                 '----------------------------------------------------------------------------------------------
 
-                Dim FileDteTme As DateTime = IO.File.GetLastWriteTime("C:\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
+                Dim FileDteTme As DateTime = IO.File.GetLastWriteTime("\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
 
                 MessageBox.Show(FileDteTme, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -566,7 +566,7 @@ Partial Public Class MainMenu
 
                     Try
 
-                        LgRdrDr = New StreamReader("C:\Program Files\Common Files\LG Templates\" & LGfrmName)
+                        LgRdrDr = New StreamReader("\Program Files\Common Files\LG Templates\" & LGfrmName)
                         Dim LgChunk As String
                         Do
 
@@ -662,7 +662,7 @@ Partial Public Class MainMenu
 
                     ' The path is built from the shared profile name and separator, as in
                     ' muTaxReal_Click.
-                    textReader = New StreamReader("C:\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
+                    textReader = New StreamReader("\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
                     Dim ReadChunk As String
                     Do
 
@@ -678,7 +678,7 @@ Partial Public Class MainMenu
                 'The next section is used to display the LG form last access date/time
                 '----------------------------------------------------------------------------------------------
 
-                Dim FileDteTme As DateTime = IO.File.GetLastWriteTime("C:\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
+                Dim FileDteTme As DateTime = IO.File.GetLastWriteTime("\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
 
                 MessageBox.Show(FileDteTme, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -712,7 +712,7 @@ Partial Public Class MainMenu
 
                     Try
 
-                        LgRdrDr = New StreamReader("C:\Program Files\Common Files\LG Templates\" & LGfrmName)
+                        LgRdrDr = New StreamReader("\Program Files\Common Files\LG Templates\" & LGfrmName)
                         Dim LgChunk As String
                         Do
 
@@ -806,7 +806,7 @@ Partial Public Class MainMenu
 
                     ' The path is built from the shared profile name and separator, as in
                     ' muTaxReal_Click.
-                    textReader = New StreamReader("C:\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
+                    textReader = New StreamReader("\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
                     Dim ReadChunk As String
                     Do
 
@@ -824,7 +824,7 @@ Partial Public Class MainMenu
                 'The next section is used to display the LG form last access date/time
                 '----------------------------------------------------------------------------------------------
 
-                Dim FileDteTme As DateTime = IO.File.GetLastWriteTime("C:\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
+                Dim FileDteTme As DateTime = IO.File.GetLastWriteTime("\LLOrganizer\" & ClntNme & BkSlsh & LGfrmName)
 
                 MessageBox.Show(FileDteTme, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -858,7 +858,7 @@ Partial Public Class MainMenu
 
                     Try
 
-                        LgRdrDr = New StreamReader("C:\Program Files\Common Files\LG Templates\" & LGfrmName)
+                        LgRdrDr = New StreamReader("\Program Files\Common Files\LG Templates\" & LGfrmName)
 
                         Dim LgChunk As String
                         Do

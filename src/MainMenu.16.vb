@@ -52,7 +52,7 @@ Partial Public Class MainMenu
                     ' The record path is the fixed root, then ShareClass.SharedValue, then
                     ' ShareClass.BkSlsh, then the file name. BkSlsh must supply the separator
                     ' between the folder and the file.
-                    sr = New System.IO.StreamReader("C:\LLOrganizer\" & SharedVal & SharedBSl & LGFileName)
+                    sr = New System.IO.StreamReader("\LLOrganizer\" & SharedVal & SharedBSl & LGFileName)
 
                     ' The first ReadToEnd returns the whole file. The second returns an empty
                     ' string, which VB treats as equal to Nothing, so the loop ends. The result
@@ -70,7 +70,7 @@ Partial Public Class MainMenu
                 End Try
 
                 ' The date is read from the same path after the reader is closed.
-                Dim fileModifiedDate As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & SharedVal & SharedBSl & LGFileName)
+                Dim fileModifiedDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" & SharedVal & SharedBSl & LGFileName)
                 MessageBox.Show(fileModifiedDate, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 ViewBox.Clear()
@@ -103,7 +103,7 @@ Partial Public Class MainMenu
                         Dim LGline As String
 
                         Try
-                            srLG = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & LGFileName)
+                            srLG = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGFileName)
 
                             Do
                                 LGline = srLG.ReadToEnd()
@@ -186,7 +186,7 @@ Partial Public Class MainMenu
                 Try
                     ' Same path rule as the child-care record: root, SharedValue, BkSlsh, file
                     ' name.
-                    sr = New System.IO.StreamReader("C:\LLOrganizer\" & SharedVal & SharedBSl & LGFileName)
+                    sr = New System.IO.StreamReader("\LLOrganizer\" & SharedVal & SharedBSl & LGFileName)
 
                     Do
                         line = sr.ReadToEnd()
@@ -200,7 +200,7 @@ Partial Public Class MainMenu
 
                 End Try
 
-                Dim fileModifiedDate As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & SharedVal & SharedBSl & LGFileName)
+                Dim fileModifiedDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" & SharedVal & SharedBSl & LGFileName)
                 MessageBox.Show(fileModifiedDate, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 ViewBox.Clear()
@@ -230,7 +230,7 @@ Partial Public Class MainMenu
 
                         Try
                             ' Templates are read from the fixed shared templates folder.
-                            srLG = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & LGFileName)
+                            srLG = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGFileName)
 
                             Do
                                 LGline = srLG.ReadToEnd()

@@ -837,7 +837,7 @@ Partial Public Class MainMenu
         '
         'HelpProvider1
         '
-        Me.HelpProvider1.HelpNamespace = "C:\Program Files\Common Files\LLOHelp\LLOHelp.chm"
+        Me.HelpProvider1.HelpNamespace = "\Program Files\Common Files\LLOHelp\LLOHelp.chm"
         '
         'MainMenu
         '

@@ -54,12 +54,12 @@ Partial Public Class MainMenu
         EPS.ShowDialog()
     End Sub
 
-    Private Sub MainMenu_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub MainMenu_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.EnabledChanged
         Dim shr As New ShareClass
         Dim sharedvariable As String
         sharedvariable = ShareClass.SharedValue
         ' Activated fires each time this window regains focus, including when a dialog opened from
-        ' here closes. In VB a SharedValue of Nothing compares equal to "", so after the wizards
+        ' here closes. Mono raises no Activated then, but EnabledChanged as the dialog closes. In VB a SharedValue of Nothing compares equal to "", so after the wizards
         ' clear it, TextBox1 is left as it is.
         If sharedvariable <> "" Then
             TextBox1.Clear()
@@ -86,7 +86,7 @@ Partial Public Class MainMenu
         ' example, SharedValue "Smith" and LGForm "Banking-Checking.txt" give
         ' C:\LLOrganizer\Smith, then BkSlsh, then Banking-Checking.txt. A StreamWriter opened with
         ' only a path replaces any existing content.
-        SW = New StreamWriter("C:\LLOrganizer\" & shrbck & BSlsh & lgform)
+        SW = New StreamWriter("\LLOrganizer\" & shrbck & BSlsh & lgform)
         Try
             Dim writein As String
             writein = ViewBox.Text
@@ -120,7 +120,7 @@ Partial Public Class MainMenu
 
         ' Uses the same path as saving. Delete removes only this form file and leaves the profile
         ' folder and its other forms in place.
-        Dim delpath As String = ("C:\LLOrganizer\" & shrbck & BSlsh & lgform)
+        Dim delpath As String = ("\LLOrganizer\" & shrbck & BSlsh & lgform)
 
         Dim delfile As New FileInfo(delpath)
 
@@ -145,7 +145,7 @@ Partial Public Class MainMenu
         muSave.Enabled = False
 
 
-        Dim newpath As New DirectoryInfo("C:\LLOrganizer\")
+        Dim newpath As New DirectoryInfo("\LLOrganizer\")
         If Not newpath.Exists Then
             newpath.Create()
         End If
@@ -156,7 +156,7 @@ Partial Public Class MainMenu
         FormListBox.Items.Clear()
         NewFormBox.Items.Clear()
 
-        Dim fldpath As String = "C:\LLOrganizer\"
+        Dim fldpath As String = "\LLOrganizer\"
         TextBox2.Text = fldpath
         Dim rip As String = "Riptide"
         TextBox2.AppendText(rip)
@@ -210,7 +210,7 @@ Partial Public Class MainMenu
         Dim SW As StreamWriter
         ' Closing saves first, using the same path and overwrite as btnTbSv, and then resets the
         ' window to the no-form state.
-        SW = New StreamWriter("C:\LLOrganizer\" & shrbck & BSlsh & lgform)
+        SW = New StreamWriter("\LLOrganizer\" & shrbck & BSlsh & lgform)
         Try
             Dim writein As String
             writein = ViewBox.Text
@@ -236,7 +236,7 @@ Partial Public Class MainMenu
 
         muSave.Enabled = False
 
-        Dim newpath As New DirectoryInfo("C:\LLOrganizer\")
+        Dim newpath As New DirectoryInfo("\LLOrganizer\")
         If Not newpath.Exists Then
             newpath.Create()
         End If
@@ -245,7 +245,7 @@ Partial Public Class MainMenu
         FormListBox.Items.Clear()
         NewFormBox.Items.Clear()
 
-        Dim fldpath As String = "C:\LLOrganizer\"
+        Dim fldpath As String = "\LLOrganizer\"
         TextBox2.Text = fldpath
         Dim rip As String = "Riptide"
         TextBox2.AppendText(rip)
@@ -320,7 +320,7 @@ Partial Public Class MainMenu
                 Dim SR As StreamReader
                 Dim RdLn As String
                 Try
-                    SR = New StreamReader("C:\LLOrganizer\" & srhdwn & BSlsh & FIL)
+                    SR = New StreamReader("\LLOrganizer\" & srhdwn & BSlsh & FIL)
                     ' ReadToEnd returns the whole file on the first pass and an empty string on
                     ' the second. An empty string equals vbNullString in a VB comparison, so the
                     ' loop ends. A file holding "abc" therefore loads as vbCrLf & "abc" & vbCrLf,
@@ -335,7 +335,7 @@ Partial Public Class MainMenu
                 Dim flmdte As Date
                 ' The last write time is read after the reader is closed, and it is shown before
                 ' the form appears.
-                flmdte = System.IO.File.GetLastWriteTime("C:\LLOrganizer\" & srhdwn & BSlsh & FIL)
+                flmdte = System.IO.File.GetLastWriteTime("\LLOrganizer\" & srhdwn & BSlsh & FIL)
 
                 MessageBox.Show(flmdte, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -369,7 +369,7 @@ Partial Public Class MainMenu
                         Try
                             ' A form listed as missing opens from the shared template folder.
                             ' Nothing is written to the profile until the form is saved or closed.
-                            SR = New StreamReader("C:\Program Files\Common Files\LG Templates\" & FIL)
+                            SR = New StreamReader("\Program Files\Common Files\LG Templates\" & FIL)
                             ' Uses the same two-pass read as the profile branch, so template text
                             ' also gains a leading and a trailing line break.
                             Do
@@ -449,7 +449,7 @@ Partial Public Class MainMenu
 
 
 
-        Dim fldpath As String = "C:\LLOrganizer\"
+        Dim fldpath As String = "\LLOrganizer\"
         TextBox2.Text = fldpath
         Dim userentry As String = TextBox1.Text
         TextBox2.AppendText(userentry)

@@ -38,7 +38,7 @@ Partial Public Class MainMenu
         'Here we're running a check to see if the directory exists prior to deleting it. This we can do for now
         'because the user has already established that in looking at the new profile dialog window, that they wanted to overwrite
         'the Profile in question.
-        Dim sTarget1 As String = "C:\LgProfiles\"
+        Dim sTarget1 As String = "\LgProfiles\"
         Try
             If System.IO.Directory.Exists(sTarget1) Then
                 ' The recursive delete takes the whole C:\LgProfiles tree, which holds the folder
@@ -53,7 +53,7 @@ Partial Public Class MainMenu
             MessageBox.Show(ex.Message)
         End Try
         'Now we're going to check if the CProfiles folder exists before creating a subfolder under it that takes the name of Sharelltr
-        Dim di1 As New System.IO.DirectoryInfo("C:\LgProfiles\")
+        Dim di1 As New System.IO.DirectoryInfo("\LgProfiles\")
         ' After the delete above the folder is normally missing, so this Create is the usual path
         ' on every run.
         If di1.Exists = False Then
@@ -76,7 +76,7 @@ Partial Public Class MainMenu
         ' C:\LgProfiles never touch it. Only the delete at the end of this handler removes it.
         ' Lines left by an earlier run that stopped before that point are therefore included in
         ' this run's list of missing sections.
-        Dim scratchfilename As String = "C:\ScratchFile.txt"
+        Dim scratchfilename As String = "\ScratchFile.txt"
         fi9 = New System.IO.FileInfo(scratchfilename)
         'Perform the actual gathering of files and rendering below. The picture below to help explain
         'C:\LgProfiles\LgSamplePrf\LLHeader.txt READ-APPEND this, then attack the subsequent directories to review LgProfiles 
@@ -86,127 +86,127 @@ Partial Public Class MainMenu
         'The highest directory Is C:\LgProfiles\LgSampleProf\ to place the other files into. Take
         'the Shared Value (Sharelltr, the File Name Assignment) and use it to wrap the ProfileLetter to behind-the-scene directory
 
-        Dim LifeLineHeader As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Header.txt"
+        Dim LifeLineHeader As String = "\LLOrganizer\" + Sharelltr + BkSls + "Header.txt"
         ' Each path is the profile folder under C:\LLOrganizer, then BkSls, then a fixed file
         ' name. A FileInfo reads the disk only when Exists is first used in that section's If
         ' below, so each check sees the file as it is at that moment. The order of sections in the
         ' report comes from the order of the If blocks below, not from this list.
         Dim fi1 As New System.IO.FileInfo(LifeLineHeader)
-        Dim LifeLineCheckingBanking As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Banking-Checking.txt"
+        Dim LifeLineCheckingBanking As String = "\LLOrganizer\" + Sharelltr + BkSls + "Banking-Checking.txt"
         Dim fi2 As New System.IO.FileInfo(LifeLineCheckingBanking)
-        Dim LifeLineSafetyDepBox As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Banking-SafetyDepBox.txt"
+        Dim LifeLineSafetyDepBox As String = "\LLOrganizer\" + Sharelltr + BkSls + "Banking-SafetyDepBox.txt"
         Dim fi3 As New System.IO.FileInfo(LifeLineSafetyDepBox)
-        Dim LifeLineCreditCard As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Banking-CreditCard.txt"
+        Dim LifeLineCreditCard As String = "\LLOrganizer\" + Sharelltr + BkSls + "Banking-CreditCard.txt"
         Dim fi4 As New System.IO.FileInfo(LifeLineCreditCard)
-        Dim LifeLineSavings As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Banking-Savings.txt"
+        Dim LifeLineSavings As String = "\LLOrganizer\" + Sharelltr + BkSls + "Banking-Savings.txt"
         Dim fi5 As New System.IO.FileInfo(LifeLineSavings)
-        Dim LifeLineMiscBanking As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Banking-Misc.txt"
+        Dim LifeLineMiscBanking As String = "\LLOrganizer\" + Sharelltr + BkSls + "Banking-Misc.txt"
         Dim fi6 As New System.IO.FileInfo(LifeLineMiscBanking)
-        Dim LifeLineOwnerships As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Business-Ownerships.txt"
+        Dim LifeLineOwnerships As String = "\LLOrganizer\" + Sharelltr + BkSls + "Business-Ownerships.txt"
         Dim fi20 As New System.IO.FileInfo(LifeLineOwnerships)
-        Dim LifeLinePartnerships As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Business-Partnerships.txt"
+        Dim LifeLinePartnerships As String = "\LLOrganizer\" + Sharelltr + BkSls + "Business-Partnerships.txt"
         Dim fi21 As New System.IO.FileInfo(LifeLinePartnerships)
-        Dim LifeLineCellPhone As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Household-CellPhone.txt"
+        Dim LifeLineCellPhone As String = "\LLOrganizer\" + Sharelltr + BkSls + "Household-CellPhone.txt"
         Dim fi7 As New System.IO.FileInfo(LifeLineCellPhone)
-        Dim LifeLineFireSafe As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Household-FireSafe.txt"
+        Dim LifeLineFireSafe As String = "\LLOrganizer\" + Sharelltr + BkSls + "Household-FireSafe.txt"
         Dim fi8 As New System.IO.FileInfo(LifeLineFireSafe)
-        Dim LifeLineContracts As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Household-Contracts.txt"
+        Dim LifeLineContracts As String = "\LLOrganizer\" + Sharelltr + BkSls + "Household-Contracts.txt"
         Dim fi9a As New System.IO.FileInfo(LifeLineContracts)
-        Dim LifeLineHoaHouse As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Household-HomeownersAssns.txt"
+        Dim LifeLineHoaHouse As String = "\LLOrganizer\" + Sharelltr + BkSls + "Household-HomeownersAssns.txt"
         Dim fi9b As New System.IO.FileInfo(LifeLineHoaHouse)
-        Dim LifeLinePestControl As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Household-PestControl.txt"
+        Dim LifeLinePestControl As String = "\LLOrganizer\" + Sharelltr + BkSls + "Household-PestControl.txt"
         Dim fi9c As New System.IO.FileInfo(LifeLinePestControl)
-        Dim LifeLineUtilities As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Household-Utilities.txt"
+        Dim LifeLineUtilities As String = "\LLOrganizer\" + Sharelltr + BkSls + "Household-Utilities.txt"
         Dim fi9d As New System.IO.FileInfo(LifeLineUtilities)
-        Dim LifeLineSubscriptions As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Household-Subscriptions.txt"
+        Dim LifeLineSubscriptions As String = "\LLOrganizer\" + Sharelltr + BkSls + "Household-Subscriptions.txt"
         Dim fi9e As New System.IO.FileInfo(LifeLineSubscriptions)
-        Dim LifeLineMiscHouse As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Household-Misc.txt"
+        Dim LifeLineMiscHouse As String = "\LLOrganizer\" + Sharelltr + BkSls + "Household-Misc.txt"
         Dim fi9f As New System.IO.FileInfo(LifeLineMiscHouse)
-        Dim LifeLineRealEstateInv As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Investments-RealEstate.txt"
+        Dim LifeLineRealEstateInv As String = "\LLOrganizer\" + Sharelltr + BkSls + "Investments-RealEstate.txt"
         Dim fi9g As New System.IO.FileInfo(LifeLineRealEstateInv)
-        Dim LifeLineFinancialInv As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Investments-Financial.txt"
+        Dim LifeLineFinancialInv As String = "\LLOrganizer\" + Sharelltr + BkSls + "Investments-Financial.txt"
         Dim fi9h As New System.IO.FileInfo(LifeLineFinancialInv)
-        Dim LifeLineValuablesInv As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Investments-Valuables.txt"
+        Dim LifeLineValuablesInv As String = "\LLOrganizer\" + Sharelltr + BkSls + "Investments-Valuables.txt"
         Dim fi9i As New System.IO.FileInfo(LifeLineValuablesInv)
-        Dim LifeLineMiscInv As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Investments-Misc.txt"
+        Dim LifeLineMiscInv As String = "\LLOrganizer\" + Sharelltr + BkSls + "Investments-Misc.txt"
         Dim fi9j As New System.IO.FileInfo(LifeLineMiscInv)
-        Dim LifeLineTrustsInv As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Investments-Trusts.txt"
+        Dim LifeLineTrustsInv As String = "\LLOrganizer\" + Sharelltr + BkSls + "Investments-Trusts.txt"
         Dim fi9k As New System.IO.FileInfo(LifeLineTrustsInv)
-        Dim LifeLineAutoIns As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Insurance-Auto.txt"
+        Dim LifeLineAutoIns As String = "\LLOrganizer\" + Sharelltr + BkSls + "Insurance-Auto.txt"
         Dim fi9l As New System.IO.FileInfo(LifeLineAutoIns)
-        Dim LifeLineRecreationalIns As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Insurance-Recreational.txt"
+        Dim LifeLineRecreationalIns As String = "\LLOrganizer\" + Sharelltr + BkSls + "Insurance-Recreational.txt"
         Dim fi9m As New System.IO.FileInfo(LifeLineRecreationalIns)
-        Dim LifeLineLifeIns As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Insurance-Life.txt"
+        Dim LifeLineLifeIns As String = "\LLOrganizer\" + Sharelltr + BkSls + "Insurance-Life.txt"
         Dim fi9n As New System.IO.FileInfo(LifeLineLifeIns)
-        Dim LifeLineHomeownersIns As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Insurance-Homeowners.txt"
+        Dim LifeLineHomeownersIns As String = "\LLOrganizer\" + Sharelltr + BkSls + "Insurance-Homeowners.txt"
         Dim fi9o As New System.IO.FileInfo(LifeLineHomeownersIns)
-        Dim LifeLineMiscIns As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Insurance-Misc.txt"
+        Dim LifeLineMiscIns As String = "\LLOrganizer\" + Sharelltr + BkSls + "Insurance-Misc.txt"
         Dim fi9p As New System.IO.FileInfo(LifeLineMiscIns)
-        Dim LifeLineEmployerEmp As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Employment-Employer.txt"
+        Dim LifeLineEmployerEmp As String = "\LLOrganizer\" + Sharelltr + BkSls + "Employment-Employer.txt"
         Dim fi9q As New System.IO.FileInfo(LifeLineEmployerEmp)
-        Dim LifeLineBenefitsEmp As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Employment-Benefits.txt"
+        Dim LifeLineBenefitsEmp As String = "\LLOrganizer\" + Sharelltr + BkSls + "Employment-Benefits.txt"
         Dim fi9r As New System.IO.FileInfo(LifeLineBenefitsEmp)
-        Dim LifeLineContractEmp As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Employment-Contract.txt"
+        Dim LifeLineContractEmp As String = "\LLOrganizer\" + Sharelltr + BkSls + "Employment-Contract.txt"
         Dim fi9s As New System.IO.FileInfo(LifeLineContractEmp)
-        Dim LifeLineMiscEmp As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Employment-Misc.txt"
+        Dim LifeLineMiscEmp As String = "\LLOrganizer\" + Sharelltr + BkSls + "Employment-Misc.txt"
         Dim fi9t As New System.IO.FileInfo(LifeLineMiscEmp)
-        Dim LifeLineSundryInc As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Income-Sundry.txt"
+        Dim LifeLineSundryInc As String = "\LLOrganizer\" + Sharelltr + BkSls + "Income-Sundry.txt"
         Dim fi9u As New System.IO.FileInfo(LifeLineSundryInc)
-        Dim LifeLineSSInc As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Income-SocSec.txt"
+        Dim LifeLineSSInc As String = "\LLOrganizer\" + Sharelltr + BkSls + "Income-SocSec.txt"
         Dim fi9v As New System.IO.FileInfo(LifeLineSSInc)
-        Dim LifeLineLifeLineLegal As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Legal-LifeLine.txt"
+        Dim LifeLineLifeLineLegal As String = "\LLOrganizer\" + Sharelltr + BkSls + "Legal-LifeLine.txt"
         Dim fi9x As New System.IO.FileInfo(LifeLineLifeLineLegal)
-        Dim LifeLineDivorceLegal As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Legal-Divorce.txt"
+        Dim LifeLineDivorceLegal As String = "\LLOrganizer\" + Sharelltr + BkSls + "Legal-Divorce.txt"
         Dim fi9y As New System.IO.FileInfo(LifeLineDivorceLegal)
-        Dim LifeLineTitlesDeedsLegal As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Legal-TitlesDeeds.txt"
+        Dim LifeLineTitlesDeedsLegal As String = "\LLOrganizer\" + Sharelltr + BkSls + "Legal-TitlesDeeds.txt"
         Dim fi9z As New System.IO.FileInfo(LifeLineTitlesDeedsLegal)
-        Dim LifeLinePendingLegal As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Legal-Pending.txt"
+        Dim LifeLinePendingLegal As String = "\LLOrganizer\" + Sharelltr + BkSls + "Legal-Pending.txt"
         Dim fi9aa As New System.IO.FileInfo(LifeLinePendingLegal)
-        Dim LifeLineChildCareLegal As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Legal-ChildCare.txt"
+        Dim LifeLineChildCareLegal As String = "\LLOrganizer\" + Sharelltr + BkSls + "Legal-ChildCare.txt"
         Dim fi9ab As New System.IO.FileInfo(LifeLineChildCareLegal)
-        Dim LifeLineMortgageLia As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Liabilities-Mortgage.txt"
+        Dim LifeLineMortgageLia As String = "\LLOrganizer\" + Sharelltr + BkSls + "Liabilities-Mortgage.txt"
         Dim fi9ac As New System.IO.FileInfo(LifeLineMortgageLia)
-        Dim LifeLineLegalLia As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Liabilities-Legal.txt"
+        Dim LifeLineLegalLia As String = "\LLOrganizer\" + Sharelltr + BkSls + "Liabilities-Legal.txt"
         Dim fi9ad As New System.IO.FileInfo(LifeLineLegalLia)
-        Dim LifeLineLoansLia As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Liabilities-Loans.txt"
+        Dim LifeLineLoansLia As String = "\LLOrganizer\" + Sharelltr + BkSls + "Liabilities-Loans.txt"
         Dim fi9ae As New System.IO.FileInfo(LifeLineLoansLia)
-        Dim LifeLineMedicationMed As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Medical-Medication.txt"
+        Dim LifeLineMedicationMed As String = "\LLOrganizer\" + Sharelltr + BkSls + "Medical-Medication.txt"
         Dim fi9af As New System.IO.FileInfo(LifeLineMedicationMed)
-        Dim LifeLinePhysiciansMed As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Medical-Physicians.txt"
+        Dim LifeLinePhysiciansMed As String = "\LLOrganizer\" + Sharelltr + BkSls + "Medical-Physicians.txt"
         Dim fi9ag As New System.IO.FileInfo(LifeLinePhysiciansMed)
-        Dim LifeLineInsuranceMed As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Medical-Insurance.txt"
+        Dim LifeLineInsuranceMed As String = "\LLOrganizer\" + Sharelltr + BkSls + "Medical-Insurance.txt"
         Dim fi9ah As New System.IO.FileInfo(LifeLineInsuranceMed)
-        Dim LifeLineHospitalMed As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Medical-Hospital.txt"
+        Dim LifeLineHospitalMed As String = "\LLOrganizer\" + Sharelltr + BkSls + "Medical-Hospital.txt"
         Dim fi9ai As New System.IO.FileInfo(LifeLineHospitalMed)
-        Dim LifeLineObituaryPers As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Personal-Obit.txt"
+        Dim LifeLineObituaryPers As String = "\LLOrganizer\" + Sharelltr + BkSls + "Personal-Obit.txt"
         Dim fi9aj As New System.IO.FileInfo(LifeLineObituaryPers)
-        Dim LifeLineMiscPers As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Personal-Misc.txt"
+        Dim LifeLineMiscPers As String = "\LLOrganizer\" + Sharelltr + BkSls + "Personal-Misc.txt"
         Dim fi9ak As New System.IO.FileInfo(LifeLineMiscPers)
-        Dim LifeLineBurialPers As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Personal-Burial.txt"
+        Dim LifeLineBurialPers As String = "\LLOrganizer\" + Sharelltr + BkSls + "Personal-Burial.txt"
         Dim fi9al As New System.IO.FileInfo(LifeLineBurialPers)
-        Dim LifeLineChurchAff As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Affiliations-Church.txt"
+        Dim LifeLineChurchAff As String = "\LLOrganizer\" + Sharelltr + BkSls + "Affiliations-Church.txt"
         Dim fi9am As New System.IO.FileInfo(LifeLineChurchAff)
-        Dim LifeLineClubsAff As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Affiliations-Clubs.txt"
+        Dim LifeLineClubsAff As String = "\LLOrganizer\" + Sharelltr + BkSls + "Affiliations-Clubs.txt"
         Dim fi9an As New System.IO.FileInfo(LifeLineClubsAff)
-        Dim LifeLineAssocAff As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Affiliations-Assns.txt"
+        Dim LifeLineAssocAff As String = "\LLOrganizer\" + Sharelltr + BkSls + "Affiliations-Assns.txt"
         Dim fi9ao As New System.IO.FileInfo(LifeLineAssocAff)
-        Dim LifeLineGovTax As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Taxes-Gov.txt"
+        Dim LifeLineGovTax As String = "\LLOrganizer\" + Sharelltr + BkSls + "Taxes-Gov.txt"
         Dim fi9ap As New System.IO.FileInfo(LifeLineGovTax)
-        Dim LifeLineREstateTax As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Taxes-Real.txt"
+        Dim LifeLineREstateTax As String = "\LLOrganizer\" + Sharelltr + BkSls + "Taxes-Real.txt"
         Dim fi9aq As New System.IO.FileInfo(LifeLineREstateTax)
-        Dim LifeLineBasicCont As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Contact-List.txt"
+        Dim LifeLineBasicCont As String = "\LLOrganizer\" + Sharelltr + BkSls + "Contact-List.txt"
         Dim fi9ar As New System.IO.FileInfo(LifeLineBasicCont)
-        Dim LifeLineMiscA As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Other-MiscA.txt"
+        Dim LifeLineMiscA As String = "\LLOrganizer\" + Sharelltr + BkSls + "Other-MiscA.txt"
         Dim fi9as As New System.IO.FileInfo(LifeLineMiscA)
-        Dim LifeLineMiscB As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Other-MiscB.txt"
+        Dim LifeLineMiscB As String = "\LLOrganizer\" + Sharelltr + BkSls + "Other-MiscB.txt"
         Dim fi9at As New System.IO.FileInfo(LifeLineMiscB)
-        Dim LifeLineMiscC As String = "C:\LLOrganizer\" + Sharelltr + BkSls + "Other-MiscC.txt"
+        Dim LifeLineMiscC As String = "\LLOrganizer\" + Sharelltr + BkSls + "Other-MiscC.txt"
         Dim fi9au As New System.IO.FileInfo(LifeLineMiscC)
         'Now the user profile will be in state that they have created the Profile.
         Dim Assembler As System.IO.StreamWriter
         ' AppendText creates Assembler.txt when it is not there. The title and timestamp are
         ' written first, so they head the report.
-        Assembler = System.IO.File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+        Assembler = System.IO.File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
         Try
             Dim renderTitle As String
             Dim timeData As String
@@ -231,7 +231,7 @@ Partial Public Class MainMenu
         If fi1.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineHeaderTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             ' OpenText reads the section file as UTF-8 unless a byte order mark says otherwise,
             ' and AppendText writes the report as UTF-8. A section file saved in another encoding
             ' without a mark has its non-ASCII characters read wrongly.
@@ -251,7 +251,7 @@ Partial Public Class MainMenu
             Dim Fault As System.IO.StreamWriter
             ' The letter case of this path differs from the other scratch paths. Windows file
             ' names are not case sensitive, so it is the same file.
-            Fault = File.AppendText("C:\ScratchFile.Txt")
+            Fault = File.AppendText("\ScratchFile.Txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Header) is Unused"
@@ -263,7 +263,7 @@ Partial Public Class MainMenu
         If fi2.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineBankTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineBankTxtFile = System.IO.File.OpenText(LifeLineCheckingBanking)
             Dim lineBC As String
             lineBC = LifeLineBankTxtFile.ReadLine
@@ -275,7 +275,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Banking-Checking) is Unused"
@@ -288,7 +288,7 @@ Partial Public Class MainMenu
         If fi3.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineSafetyDepUnitTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineSafetyDepUnitTxtFile = System.IO.File.OpenText(LifeLineSafetyDepBox)
             Dim lineBS As String
             lineBS = LifeLineSafetyDepUnitTxtFile.ReadLine
@@ -300,7 +300,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Banking-SafetyDepBox) is Unused"
@@ -313,7 +313,7 @@ Partial Public Class MainMenu
         If fi4.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineBankCCardTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineBankCCardTxtFile = System.IO.File.OpenText(LifeLineCreditCard)
             Dim lineBCR As String
             lineBCR = LifeLineBankCCardTxtFile.ReadLine
@@ -325,7 +325,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Banking-CreditCard) is Unused"
@@ -339,7 +339,7 @@ Partial Public Class MainMenu
         If fi5.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineBankSavingsTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineBankSavingsTxtFile = System.IO.File.OpenText(LifeLineSavings)
             Dim lineS As String
             lineS = LifeLineBankSavingsTxtFile.ReadLine
@@ -351,7 +351,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Banking-Savings) is Unused"
@@ -364,7 +364,7 @@ Partial Public Class MainMenu
         If fi6.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineBankMiscTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineBankMiscTxtFile = System.IO.File.OpenText(LifeLineMiscBanking)
             Dim lineSMisc As String
             lineSMisc = LifeLineBankMiscTxtFile.ReadLine
@@ -376,7 +376,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 ' The label text here is not the file name Banking-Misc.txt. Only the label
@@ -392,7 +392,7 @@ Partial Public Class MainMenu
         If fi20.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineBusOwnTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineBusOwnTxtFile = System.IO.File.OpenText(LifeLineOwnerships)
             Dim lineBO As String
             lineBO = LifeLineBusOwnTxtFile.ReadLine
@@ -404,7 +404,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Business-Ownerships) is Unused"
@@ -417,7 +417,7 @@ Partial Public Class MainMenu
         If fi21.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineBPartTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineBPartTxtFile = System.IO.File.OpenText(LifeLinePartnerships)
             Dim lineBP As String
             lineBP = LifeLineBPartTxtFile.ReadLine
@@ -429,7 +429,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Business-Partnerships) is Unused"
@@ -442,7 +442,7 @@ Partial Public Class MainMenu
         If fi7.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineHouseCPhone As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineHouseCPhone = System.IO.File.OpenText(LifeLineCellPhone)
             ' lineSMisc also names the variable in the Banking-Misc block. Each one is declared
             ' inside its own If block, so the two do not clash.
@@ -456,7 +456,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Household-CellPhone) is Unused"
@@ -469,7 +469,7 @@ Partial Public Class MainMenu
         If fi8.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineFSafeTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineFSafeTxtFile = System.IO.File.OpenText(LifeLineFireSafe)
             Dim lineFS As String
             lineFS = LifeLineFSafeTxtFile.ReadLine
@@ -481,7 +481,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Household-FireSafe) is Unused"
@@ -494,7 +494,7 @@ Partial Public Class MainMenu
         If fi9a.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineHHContTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineHHContTxtFile = System.IO.File.OpenText(LifeLineContracts)
             Dim lineHHC As String
             lineHHC = LifeLineHHContTxtFile.ReadLine
@@ -506,7 +506,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Household-Contracts) is Unused"
@@ -519,7 +519,7 @@ Partial Public Class MainMenu
         If fi9b.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineHHHoaTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineHHHoaTxtFile = System.IO.File.OpenText(LifeLineHoaHouse)
             ' lineFS is also declared in the Household-FireSafe block. The block scope keeps the
             ' two apart.
@@ -533,7 +533,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 ' The label "Household-Homeowners Associations" is not the file name
@@ -548,7 +548,7 @@ Partial Public Class MainMenu
         If fi9c.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLinePestTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLinePestTxtFile = System.IO.File.OpenText(LifeLinePestControl)
             Dim linePest As String
             linePest = LifeLinePestTxtFile.ReadLine
@@ -560,7 +560,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Household-PestControl) is Unused"
@@ -573,7 +573,7 @@ Partial Public Class MainMenu
         If fi9d.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineUtiliTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineUtiliTxtFile = System.IO.File.OpenText(LifeLineUtilities)
             Dim lineUTIL As String
             lineUTIL = LifeLineUtiliTxtFile.ReadLine
@@ -585,7 +585,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Household-Utilities) is Unused"
@@ -598,7 +598,7 @@ Partial Public Class MainMenu
         If fi9e.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineSubsTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineSubsTxtFile = System.IO.File.OpenText(LifeLineSubscriptions)
             Dim lineSUB As String
             lineSUB = LifeLineSubsTxtFile.ReadLine
@@ -610,7 +610,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Household-Subscriptions) is Unused"
@@ -623,7 +623,7 @@ Partial Public Class MainMenu
         If fi9f.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineHomeMTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineHomeMTxtFile = System.IO.File.OpenText(LifeLineMiscHouse)
             Dim lineHM As String
             lineHM = LifeLineHomeMTxtFile.ReadLine
@@ -635,7 +635,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Household-Misc) is Unused"
@@ -648,7 +648,7 @@ Partial Public Class MainMenu
         If fi9g.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineReTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineReTxtFile = System.IO.File.OpenText(LifeLineRealEstateInv)
             Dim lineRE As String
             lineRE = LifeLineReTxtFile.ReadLine
@@ -660,7 +660,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Investments-RealEstate) is Unused"
@@ -673,7 +673,7 @@ Partial Public Class MainMenu
         If fi9h.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineFITxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineFITxtFile = System.IO.File.OpenText(LifeLineFinancialInv)
             Dim lineFI As String
             lineFI = LifeLineFITxtFile.ReadLine
@@ -685,7 +685,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Investments-Financial) is Unused"
@@ -698,7 +698,7 @@ Partial Public Class MainMenu
         If fi9i.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineValTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineValTxtFile = System.IO.File.OpenText(LifeLineValuablesInv)
             Dim lineVA As String
             lineVA = LifeLineValTxtFile.ReadLine
@@ -710,7 +710,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Investments-Valuables) is Unused"
@@ -723,7 +723,7 @@ Partial Public Class MainMenu
         If fi9j.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineMiscTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineMiscTxtFile = System.IO.File.OpenText(LifeLineMiscInv)
             Dim lineMI As String
             lineMI = LifeLineMiscTxtFile.ReadLine
@@ -735,7 +735,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Investments-Misc) is Unused"
@@ -749,7 +749,7 @@ Partial Public Class MainMenu
         If fi9k.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineTrustTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineTrustTxtFile = System.IO.File.OpenText(LifeLineTrustsInv)
             Dim lineTR As String
             lineTR = LifeLineTrustTxtFile.ReadLine
@@ -761,7 +761,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Investments-Trusts) is Unused"
@@ -774,7 +774,7 @@ Partial Public Class MainMenu
         If fi9l.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineAutoInsTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineAutoInsTxtFile = System.IO.File.OpenText(LifeLineAutoIns)
             Dim lineAU As String
             lineAU = LifeLineAutoInsTxtFile.ReadLine
@@ -786,7 +786,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Insurance-Auto) is Unused"
@@ -799,7 +799,7 @@ Partial Public Class MainMenu
         If fi9m.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineRecInsTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineRecInsTxtFile = System.IO.File.OpenText(LifeLineRecreationalIns)
             Dim lineRI As String
             lineRI = LifeLineRecInsTxtFile.ReadLine
@@ -811,7 +811,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Insurance-Recreational) is Unused"
@@ -824,7 +824,7 @@ Partial Public Class MainMenu
         If fi9n.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineLIInTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineLIInTxtFile = System.IO.File.OpenText(LifeLineLifeIns)
             Dim lineLII As String
             lineLII = LifeLineLIInTxtFile.ReadLine
@@ -836,7 +836,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Insurance-Life) is Unused"
@@ -849,7 +849,7 @@ Partial Public Class MainMenu
         If fi9o.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineHOInTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineHOInTxtFile = System.IO.File.OpenText(LifeLineHomeownersIns)
             Dim lineHI As String
             lineHI = LifeLineHOInTxtFile.ReadLine
@@ -861,7 +861,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Insurance-Homeowners) is Unused"
@@ -874,7 +874,7 @@ Partial Public Class MainMenu
         If fi9p.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineMiscInTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineMiscInTxtFile = System.IO.File.OpenText(LifeLineMiscIns)
             ' lineMI is also declared in the Investments-Misc block. The block scope keeps the two
             ' apart.
@@ -888,7 +888,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Insurance-Misc) is Unused"
@@ -901,7 +901,7 @@ Partial Public Class MainMenu
         If fi9q.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineEmployerTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineEmployerTxtFile = System.IO.File.OpenText(LifeLineEmployerEmp)
             Dim lineEmp As String
             lineEmp = LifeLineEmployerTxtFile.ReadLine
@@ -913,7 +913,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Employment-Employer) is Unused"
@@ -926,7 +926,7 @@ Partial Public Class MainMenu
         If fi9r.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineBenefitTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineBenefitTxtFile = System.IO.File.OpenText(LifeLineBenefitsEmp)
             Dim lineEB As String
             lineEB = LifeLineBenefitTxtFile.ReadLine
@@ -938,7 +938,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Employment-Benefits) is Unused"
@@ -951,7 +951,7 @@ Partial Public Class MainMenu
         If fi9s.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineContractsTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineContractsTxtFile = System.IO.File.OpenText(LifeLineContractEmp)
             Dim lineEC As String
             lineEC = LifeLineContractsTxtFile.ReadLine
@@ -963,7 +963,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Employment-Contract) is Unused"
@@ -976,7 +976,7 @@ Partial Public Class MainMenu
         If fi9t.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineEmpMiscTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineEmpMiscTxtFile = System.IO.File.OpenText(LifeLineMiscEmp)
             Dim lineEM As String
             lineEM = LifeLineEmpMiscTxtFile.ReadLine
@@ -988,7 +988,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Employment-Misc) is Unused"
@@ -1002,7 +1002,7 @@ Partial Public Class MainMenu
         If fi9u.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineIncSundTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineIncSundTxtFile = System.IO.File.OpenText(LifeLineSundryInc)
             Dim lineis As String
             lineis = LifeLineIncSundTxtFile.ReadLine
@@ -1014,7 +1014,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Income-Sundry) is Unused"
@@ -1027,7 +1027,7 @@ Partial Public Class MainMenu
         If fi9v.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineIncSocTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineIncSocTxtFile = System.IO.File.OpenText(LifeLineSSInc)
             Dim lineSS As String
             lineSS = LifeLineIncSocTxtFile.ReadLine
@@ -1039,7 +1039,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Income-Social Security) is Unused"
@@ -1054,7 +1054,7 @@ Partial Public Class MainMenu
         If fi9x.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LegalLifeLineTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LegalLifeLineTxtFile = System.IO.File.OpenText(LifeLineLifeLineLegal)
             Dim lineLL As String
             lineLL = LegalLifeLineTxtFile.ReadLine
@@ -1066,7 +1066,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Legal-LifeLine) is Unused"
@@ -1079,7 +1079,7 @@ Partial Public Class MainMenu
         If fi9y.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineDivorceTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineDivorceTxtFile = System.IO.File.OpenText(LifeLineDivorceLegal)
             Dim lineLD As String
             lineLD = LifeLineDivorceTxtFile.ReadLine
@@ -1091,7 +1091,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Legal-Divorce) is Unused"
@@ -1104,7 +1104,7 @@ Partial Public Class MainMenu
         If fi9z.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineTitlesTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineTitlesTxtFile = System.IO.File.OpenText(LifeLineTitlesDeedsLegal)
             Dim lineLTD As String
             lineLTD = LifeLineTitlesTxtFile.ReadLine
@@ -1116,7 +1116,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Legal-TitlesDeeds) is Unused"
@@ -1129,7 +1129,7 @@ Partial Public Class MainMenu
         If fi9aa.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLinePendingTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLinePendingTxtFile = System.IO.File.OpenText(LifeLinePendingLegal)
             Dim lineLP As String
             lineLP = LifeLinePendingTxtFile.ReadLine
@@ -1141,7 +1141,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Legal-Pending) is Unused"
@@ -1154,7 +1154,7 @@ Partial Public Class MainMenu
         If fi9ab.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineChildTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineChildTxtFile = System.IO.File.OpenText(LifeLineChildCareLegal)
             Dim lineLC As String
             lineLC = LifeLineChildTxtFile.ReadLine
@@ -1166,7 +1166,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Legal-ChildCare) is Unused"
@@ -1179,7 +1179,7 @@ Partial Public Class MainMenu
         If fi9ac.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineMortTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineMortTxtFile = System.IO.File.OpenText(LifeLineMortgageLia)
             Dim lineLM As String
             lineLM = LifeLineMortTxtFile.ReadLine
@@ -1191,7 +1191,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Liabilities-Mortgage) is Unused"
@@ -1204,7 +1204,7 @@ Partial Public Class MainMenu
         If fi9ad.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineLegalLiaTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineLegalLiaTxtFile = System.IO.File.OpenText(LifeLineLegalLia)
             ' lineLL is also declared in the Legal-LifeLine block. The block scope keeps the two
             ' apart.
@@ -1218,7 +1218,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Liabilities-Legal) is Unused"
@@ -1231,7 +1231,7 @@ Partial Public Class MainMenu
         If fi9ae.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineLoansTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineLoansTxtFile = System.IO.File.OpenText(LifeLineLoansLia)
             Dim lineLO As String
             lineLO = LifeLineLoansTxtFile.ReadLine
@@ -1243,7 +1243,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Liabilities-Loans) is Unused"
@@ -1256,7 +1256,7 @@ Partial Public Class MainMenu
         If fi9af.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineMediMedTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineMediMedTxtFile = System.IO.File.OpenText(LifeLineMedicationMed)
             Dim lineMM As String
             lineMM = LifeLineMediMedTxtFile.ReadLine
@@ -1268,7 +1268,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Medical-Medication) is Unused"
@@ -1281,7 +1281,7 @@ Partial Public Class MainMenu
         If fi9ag.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineMediPhysTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineMediPhysTxtFile = System.IO.File.OpenText(LifeLinePhysiciansMed)
             Dim linePhys As String
             linePhys = LifeLineMediPhysTxtFile.ReadLine
@@ -1293,7 +1293,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Medical-Physicians) is Unused"
@@ -1306,7 +1306,7 @@ Partial Public Class MainMenu
         If fi9ah.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineMedicalInsTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineMedicalInsTxtFile = System.IO.File.OpenText(LifeLineInsuranceMed)
             Dim lineIns As String
             lineIns = LifeLineMedicalInsTxtFile.ReadLine
@@ -1318,7 +1318,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Medical-Insurance) is Unused"
@@ -1331,7 +1331,7 @@ Partial Public Class MainMenu
         If fi9ai.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineMediHospTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineMediHospTxtFile = System.IO.File.OpenText(LifeLineHospitalMed)
             Dim lineHos As String
             lineHos = LifeLineMediHospTxtFile.ReadLine
@@ -1343,7 +1343,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Medical-Hospital) is Unused"
@@ -1356,7 +1356,7 @@ Partial Public Class MainMenu
         If fi9aj.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineObituaryPesTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineObituaryPesTxtFile = System.IO.File.OpenText(LifeLineObituaryPers)
             Dim lineObit As String
             lineObit = LifeLineObituaryPesTxtFile.ReadLine
@@ -1368,7 +1368,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 ' The label "Personal-Obituary" is not the file name Personal-Obit.txt, and only
@@ -1383,7 +1383,7 @@ Partial Public Class MainMenu
         If fi9ak.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineMiscPSTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineMiscPSTxtFile = System.IO.File.OpenText(LifeLineMiscPers)
             Dim lineMSC As String
             lineMSC = LifeLineMiscPSTxtFile.ReadLine
@@ -1395,7 +1395,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Personal-Misc) is Unused"
@@ -1408,7 +1408,7 @@ Partial Public Class MainMenu
         If fi9al.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineBurialTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineBurialTxtFile = System.IO.File.OpenText(LifeLineBurialPers)
             Dim lineBUR As String
             lineBUR = LifeLineBurialTxtFile.ReadLine
@@ -1420,7 +1420,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Personal-Burial) is Unused"
@@ -1433,7 +1433,7 @@ Partial Public Class MainMenu
         If fi9am.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineAffChurchTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineAffChurchTxtFile = System.IO.File.OpenText(LifeLineChurchAff)
             Dim lineCA As String
             lineCA = LifeLineAffChurchTxtFile.ReadLine
@@ -1445,7 +1445,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Affiliations-Church) is Unused"
@@ -1458,7 +1458,7 @@ Partial Public Class MainMenu
         If fi9an.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineClubTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineClubTxtFile = System.IO.File.OpenText(LifeLineClubsAff)
             Dim lineClub As String
             lineClub = LifeLineClubTxtFile.ReadLine
@@ -1470,7 +1470,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Affiliations-Clubs) is Unused"
@@ -1483,7 +1483,7 @@ Partial Public Class MainMenu
         If fi9ao.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineAffAssocTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineAffAssocTxtFile = System.IO.File.OpenText(LifeLineAssocAff)
             Dim lineAA As String
             lineAA = LifeLineAffAssocTxtFile.ReadLine
@@ -1495,7 +1495,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Affiliations-Assns) is Unused"
@@ -1508,7 +1508,7 @@ Partial Public Class MainMenu
         If fi9ap.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineGovTTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineGovTTxtFile = System.IO.File.OpenText(LifeLineGovTax)
             Dim lineGT As String
             lineGT = LifeLineGovTTxtFile.ReadLine
@@ -1520,7 +1520,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Taxes-Gov) is Unused"
@@ -1533,7 +1533,7 @@ Partial Public Class MainMenu
         If fi9aq.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineRETTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineRETTxtFile = System.IO.File.OpenText(LifeLineREstateTax)
             Dim lineRT As String
             lineRT = LifeLineRETTxtFile.ReadLine
@@ -1545,7 +1545,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Taxes-Real Estate) is Unused"
@@ -1560,7 +1560,7 @@ Partial Public Class MainMenu
         If fi9ar.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineContTxtFile As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineContTxtFile = System.IO.File.OpenText(LifeLineBasicCont)
             Dim lineCont As String
             lineCont = LifeLineContTxtFile.ReadLine
@@ -1572,7 +1572,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Contact-List) is Unused"
@@ -1585,7 +1585,7 @@ Partial Public Class MainMenu
         If fi9as.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineMAReader As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineMAReader = System.IO.File.OpenText(LifeLineMiscA)
             Dim lineMA As String
             lineMA = LifeLineMAReader.ReadLine
@@ -1597,7 +1597,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Other-MiscA) is Unused"
@@ -1610,7 +1610,7 @@ Partial Public Class MainMenu
         If fi9at.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineMBReader As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineMBReader = System.IO.File.OpenText(LifeLineMiscB)
             Dim lineMB As String
             lineMB = LifeLineMBReader.ReadLine
@@ -1622,7 +1622,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Other-MiscB) is Unused"
@@ -1635,7 +1635,7 @@ Partial Public Class MainMenu
         If fi9au.Exists Then
             Dim AssemblerProfile As System.IO.StreamWriter
             Dim LifeLineMCReader As System.IO.StreamReader
-            AssemblerProfile = File.AppendText("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             LifeLineMCReader = System.IO.File.OpenText(LifeLineMiscC)
             Dim lineMC As String
             lineMC = LifeLineMCReader.ReadLine
@@ -1647,7 +1647,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            Fault = File.AppendText("C:\ScratchFile.txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Other-MiscC) is Unused"
@@ -1666,8 +1666,8 @@ Partial Public Class MainMenu
             Dim ScratchReader As System.IO.StreamReader
             ' The lower-case drive letter still names the same C:\LgProfiles folder the sections
             ' were appended to.
-            AssemblerProfile = File.AppendText("c:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
-            ScratchReader = System.IO.File.OpenText("C:\ScratchFile.txt")
+            AssemblerProfile = File.AppendText("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            ScratchReader = System.IO.File.OpenText("\ScratchFile.txt")
             Dim S As String
             ' ReadToEnd keeps the scratch file's own line breaks, so each missing section stays on
             ' its own line in the report.
@@ -1693,7 +1693,7 @@ Partial Public Class MainMenu
         Try
             ' This reads the same path the sections were appended to. Every writer above has been
             ' closed by this point, so opening it for reading does not conflict.
-            re = New System.IO.StreamReader("C:\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
+            re = New System.IO.StreamReader("\LgProfiles\" + Sharelltr + BkSls + "Assembler.txt")
             ' The loop runs twice for a report that has text. On the first pass ReadToEnd returns
             ' the whole file, which is not equal to Nothing. On the second pass ReadToEnd returns
             ' an empty string. In Visual Basic an empty string compares equal to Nothing under
@@ -1728,7 +1728,7 @@ Partial Public Class MainMenu
         muPrint.Enabled = True
         'Delete the scratchheader file here
         Dim fi48 As System.IO.FileInfo = Nothing
-        Dim RootFileName As String = "C:\ScratchFile.txt"
+        Dim RootFileName As String = "\ScratchFile.txt"
         fi48 = New System.IO.FileInfo(RootFileName)
         ' Deleting the scratch file lets the next run's list of missing sections start empty. If
         ' it stayed, its lines would be appended again along with the new ones. FileInfo.Delete

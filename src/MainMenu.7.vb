@@ -30,7 +30,7 @@ Partial Public Class MainMenu
         Dim sdir As String
         Dim shareobject4 As New ShareClass
         sdir = ShareClass.SharedValue
-        vpath = "C:\LgProfiles\"
+        vpath = "\LgProfiles\"
 
         btnTbRend.Enabled = True
         btnRenClose.Visible = False
@@ -41,7 +41,7 @@ Partial Public Class MainMenu
         btnTbExst.Enabled = True
 
         Dim organizerDir As DirectoryInfo
-        organizerDir = New DirectoryInfo("C:\LLOrganizer\")
+        organizerDir = New DirectoryInfo("\LLOrganizer\")
         'Does the dir exist?
         If organizerDir.Exists = False Then
             'No -- Create
@@ -64,7 +64,7 @@ Partial Public Class MainMenu
 
         'Set the path equal to the directory
         Dim pathname As String
-        pathname = "C:\LLOrganizer\"
+        pathname = "\LLOrganizer\"
 
         'Return the text values of textbox2 and assign to a variable
         TextBox2.Text = pathname
@@ -199,7 +199,7 @@ Partial Public Class MainMenu
                 Try
                     ' The stored record path is C:\LLOrganizer\ followed by SharedValue, BkSlsh
                     ' and the file name.
-                    sr1 = New StreamReader("C:\LLOrganizer\" & sd1 & backslash & LLHead)
+                    sr1 = New StreamReader("\LLOrganizer\" & sd1 & backslash & LLHead)
                     Do
                         ' The first ReadToEnd returns the whole file and the second returns "",
                         ' which VB treats as equal to Nothing, so the loop runs twice. A file
@@ -217,7 +217,7 @@ Partial Public Class MainMenu
                 Dim MyDate As Date
                 ' The last write time is shown in local time and turned into text with the current
                 ' culture.
-                MyDate = File.GetLastWriteTime("C:\LLOrganizer\" & sd1 & backslash & LLHead)
+                MyDate = File.GetLastWriteTime("\LLOrganizer\" & sd1 & backslash & LLHead)
                 MessageBox.Show(MyDate, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 ViewBox.Clear()
@@ -248,7 +248,7 @@ Partial Public Class MainMenu
                     Try
                         ' Only names listed in NewFormBox open from the shared template folder. No
                         ' last-update date is shown for a template.
-                        sr2 = New StreamReader("C:\Program Files\Common Files\LG Templates\" & LLHead)
+                        sr2 = New StreamReader("\Program Files\Common Files\LG Templates\" & LLHead)
                         Do
                             ' Template text is read with the same two passes, so it also gets a
                             ' leading and trailing CRLF.
@@ -350,7 +350,7 @@ Partial Public Class MainMenu
                 Dim sd1 As String = ShareClass.SharedValue
                 Dim sr1 As StreamReader
                 Try
-                    sr1 = New StreamReader("C:\LLOrganizer\" & sd1 & backslash & Medication)
+                    sr1 = New StreamReader("\LLOrganizer\" & sd1 & backslash & Medication)
                     Do
                         ' This is the same two-pass read as the header, so the viewed text gains a
                         ' leading and a trailing CRLF around the file contents.
@@ -366,7 +366,7 @@ Partial Public Class MainMenu
                 Dim MyDate As Date
                 ' The date is read from the same path that was just opened, so it matches the text
                 ' shown.
-                MyDate = File.GetLastWriteTime("C:\LLOrganizer\" & sd1 & backslash & Medication)
+                MyDate = File.GetLastWriteTime("\LLOrganizer\" & sd1 & backslash & Medication)
                 MessageBox.Show(MyDate, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 ViewBox.Clear()
@@ -393,7 +393,7 @@ Partial Public Class MainMenu
                     Try
                         ' The template is read from the shared Common Files folder rather than the
                         ' user's record folder.
-                        sr2 = New StreamReader("C:\Program Files\Common Files\LG Templates\" & Medication)
+                        sr2 = New StreamReader("\Program Files\Common Files\LG Templates\" & Medication)
                         Do
                             str = sr2.ReadToEnd()
                             'Add text to the line box
@@ -470,7 +470,7 @@ Partial Public Class MainMenu
                 Dim sd1 As String = ShareClass.SharedValue
                 Dim sr1 As StreamReader
                 Try
-                    sr1 = New StreamReader("C:\LLOrganizer\" & sd1 & backslash & Physicians)
+                    sr1 = New StreamReader("\LLOrganizer\" & sd1 & backslash & Physicians)
                     Do
                         ' This is the same two-pass read, so the text gets a CRLF before and after
                         ' the file contents.
@@ -484,7 +484,7 @@ Partial Public Class MainMenu
 
                 'Grab the file and display dates
                 Dim MyDate As Date
-                MyDate = File.GetLastWriteTime("C:\LLOrganizer\" & sd1 & backslash & Physicians)
+                MyDate = File.GetLastWriteTime("\LLOrganizer\" & sd1 & backslash & Physicians)
                 MessageBox.Show(MyDate, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 ViewBox.Clear()
@@ -511,7 +511,7 @@ Partial Public Class MainMenu
                     Try
                         ' The template is read from the shared Common Files folder rather than the
                         ' user's record folder.
-                        sr2 = New StreamReader("C:\Program Files\Common Files\LG Templates\" & Physicians)
+                        sr2 = New StreamReader("\Program Files\Common Files\LG Templates\" & Physicians)
                         Do
                             str = sr2.ReadToEnd()
                             'Add text to the line box
@@ -590,7 +590,7 @@ Partial Public Class MainMenu
                 Dim sd1 As String = ShareClass.SharedValue
                 Dim sr1 As StreamReader
                 Try
-                    sr1 = New StreamReader("C:\LLOrganizer\" & sd1 & backslash & MedInsurance)
+                    sr1 = New StreamReader("\LLOrganizer\" & sd1 & backslash & MedInsurance)
                     Do
                         ' This is the same two-pass read, so the text gets a CRLF before and after
                         ' the file contents.
@@ -604,7 +604,7 @@ Partial Public Class MainMenu
 
                 'Grab the file and display dates
                 Dim MyDate As Date
-                MyDate = File.GetLastWriteTime("C:\LLOrganizer\" & sd1 & backslash & MedInsurance)
+                MyDate = File.GetLastWriteTime("\LLOrganizer\" & sd1 & backslash & MedInsurance)
                 MessageBox.Show(MyDate, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 ViewBox.Clear()
@@ -632,7 +632,7 @@ Partial Public Class MainMenu
                     Try
                         ' The template is read from the shared Common Files folder rather than the
                         ' user's record folder.
-                        sr2 = New StreamReader("C:\Program Files\Common Files\LG Templates\" & MedInsurance)
+                        sr2 = New StreamReader("\Program Files\Common Files\LG Templates\" & MedInsurance)
                         Do
                             str = sr2.ReadToEnd()
                             'Add text to the line box
@@ -708,7 +708,7 @@ Partial Public Class MainMenu
                 Dim sd1 As String = ShareClass.SharedValue
                 Dim sr1 As StreamReader
                 Try
-                    sr1 = New StreamReader("C:\LLOrganizer\" & sd1 & backslash & CellPhone)
+                    sr1 = New StreamReader("\LLOrganizer\" & sd1 & backslash & CellPhone)
                     Do
                         ' This is the same two-pass read, so the text gets a CRLF before and after
                         ' the file contents.
@@ -722,7 +722,7 @@ Partial Public Class MainMenu
 
                 'Grab the file and display dates
                 Dim MyDate As Date
-                MyDate = File.GetLastWriteTime("C:\LLOrganizer\" & sd1 & backslash & CellPhone)
+                MyDate = File.GetLastWriteTime("\LLOrganizer\" & sd1 & backslash & CellPhone)
                 MessageBox.Show(MyDate, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 ViewBox.Clear()
@@ -749,7 +749,7 @@ Partial Public Class MainMenu
                     Try
                         ' The template is read from the shared Common Files folder rather than the
                         ' user's record folder.
-                        sr2 = New StreamReader("C:\Program Files\Common Files\LG Templates\" & CellPhone)
+                        sr2 = New StreamReader("\Program Files\Common Files\LG Templates\" & CellPhone)
                         Do
                             str = sr2.ReadToEnd()
                             'Add text to the line box

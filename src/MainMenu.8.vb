@@ -65,7 +65,7 @@ Partial Public Class MainMenu
                 ' Declared outside the Try so the Finally block can reach it.
                 Dim File As System.IO.StreamReader
                 Try
-                    File = New System.IO.StreamReader("C:\LLOrganizer\" & rPrimary & rBackSlash & LGString)
+                    File = New System.IO.StreamReader("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                     ' ReadToEnd returns the whole remaining file, so the first pass takes
                     ' everything. The second pass gets "", which equals Nothing for a VB string
                     ' and ends the loop. A file holding "abc" yields vbCrLf & "abc" & vbCrLf, and
@@ -82,7 +82,7 @@ Partial Public Class MainMenu
                 End Try
                 ' Read after the reader is closed, from the same path. GetLastWriteTime reports
                 ' local time.
-                Dim dTime As Date = IO.File.GetLastWriteTime("C:\LLOrganizer\" & rPrimary & rBackSlash & LGString)
+                Dim dTime As Date = IO.File.GetLastWriteTime("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                 ' With Option Strict Off the Date is turned into text in the current culture's
                 ' format. The box is modal, so ViewBox is filled only after the user dismisses it.
                 MessageBox.Show(dTime, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -119,7 +119,7 @@ Partial Public Class MainMenu
 
                         ' Templates come from a fixed shared folder, not the profile folder.
                         ' rPrimary is not used, and no last-update date is shown for a template.
-                        File = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & LGString)
+                        File = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGString)
                         Do
                             LG = File.ReadToEnd
                             LineString = LineString & vbCrLf & LG
@@ -210,7 +210,7 @@ Partial Public Class MainMenu
         ' This StreamWriter constructor replaces any existing file. The writer is created outside
         ' the Try, so an error opening the path leaves this handler without passing through the
         ' Catch below.
-        Dim File As New System.IO.StreamWriter("C:\LLOrganizer\" & NevSharedValue & BackSlash & LGString)
+        Dim File As New System.IO.StreamWriter("\LLOrganizer\" & NevSharedValue & BackSlash & LGString)
         Try
 
             ' The text is written exactly as it appears, including the line breaks the open
@@ -274,7 +274,7 @@ Partial Public Class MainMenu
                 Dim File As System.IO.StreamReader
                 Try
                     ' Must match the path built in muSave_Click.
-                    File = New System.IO.StreamReader("C:\LLOrganizer\" & rPrimary & rBackSlash & LGString)
+                    File = New System.IO.StreamReader("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                     Do
                         'Reads each line of the file until the end of the file.
                         rLG = File.ReadToEnd
@@ -285,7 +285,7 @@ Partial Public Class MainMenu
                     'The form  is closed at this point
                     File.Close()
                 End Try
-                Dim dTime As Date = IO.File.GetLastWriteTime("C:\LLOrganizer\" & rPrimary & rBackSlash & LGString)
+                Dim dTime As Date = IO.File.GetLastWriteTime("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                 MessageBox.Show(dTime, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -312,7 +312,7 @@ Partial Public Class MainMenu
                     Dim File As System.IO.StreamReader
                     Try
 
-                        File = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & LGString)
+                        File = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGString)
                         Do
                             LG = File.ReadToEnd
                             LineString = LineString & vbCrLf & LG
@@ -387,7 +387,7 @@ Partial Public Class MainMenu
                 Dim File As System.IO.StreamReader
                 Try
                     ' Must match the path built in muSave_Click.
-                    File = New System.IO.StreamReader("C:\LLOrganizer\" & rPrimary & rBackSlash & LGString)
+                    File = New System.IO.StreamReader("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                     Do
                         'Reads each line of the file until the end of the file.
                         rLG = File.ReadToEnd
@@ -398,7 +398,7 @@ Partial Public Class MainMenu
                     'The form  is closed at this point
                     File.Close()
                 End Try
-                Dim dTime As Date = IO.File.GetLastWriteTime("C:\LLOrganizer\" & rPrimary & rBackSlash & LGString)
+                Dim dTime As Date = IO.File.GetLastWriteTime("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                 MessageBox.Show(dTime, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -425,7 +425,7 @@ Partial Public Class MainMenu
                     Dim File As System.IO.StreamReader
                     Try
 
-                        File = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & LGString)
+                        File = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGString)
                         Do
                             LG = File.ReadToEnd
                             LineString = LineString & vbCrLf & LG
@@ -500,7 +500,7 @@ Partial Public Class MainMenu
                 Dim File As System.IO.StreamReader
                 Try
                     ' Must match the path built in muSave_Click.
-                    File = New System.IO.StreamReader("C:\LLOrganizer\" & rPrimary & rBackSlash & LGString)
+                    File = New System.IO.StreamReader("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                     Do
                         'Reads each line of the file until the end of the file.
                         rLG = File.ReadToEnd
@@ -511,7 +511,7 @@ Partial Public Class MainMenu
                     'The form  is closed at this point
                     File.Close()
                 End Try
-                Dim dTime As Date = IO.File.GetLastWriteTime("C:\LLOrganizer\" & rPrimary & rBackSlash & LGString)
+                Dim dTime As Date = IO.File.GetLastWriteTime("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                 MessageBox.Show(dTime, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -538,7 +538,7 @@ Partial Public Class MainMenu
                     Dim File As System.IO.StreamReader
                     Try
 
-                        File = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & LGString)
+                        File = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGString)
                         Do
                             LG = File.ReadToEnd
                             LineString = LineString & vbCrLf & LG
@@ -613,7 +613,7 @@ Partial Public Class MainMenu
                 Dim File As System.IO.StreamReader
                 Try
                     ' Must match the path built in muSave_Click.
-                    File = New System.IO.StreamReader("C:\LLOrganizer\" & rPrimary & rBackSlash & LGString)
+                    File = New System.IO.StreamReader("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                     Do
                         'Reads each line of the file until the end of the file.
                         rLG = File.ReadToEnd
@@ -624,7 +624,7 @@ Partial Public Class MainMenu
                     'The form  is closed at this point
                     File.Close()
                 End Try
-                Dim dTime As Date = IO.File.GetLastWriteTime("C:\LLOrganizer\" & rPrimary & rBackSlash & LGString)
+                Dim dTime As Date = IO.File.GetLastWriteTime("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                 MessageBox.Show(dTime, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -651,7 +651,7 @@ Partial Public Class MainMenu
                     Dim File As System.IO.StreamReader
                     Try
 
-                        File = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & LGString)
+                        File = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGString)
                         Do
                             LG = File.ReadToEnd
                             LineString = LineString & vbCrLf & LG
@@ -725,7 +725,7 @@ Partial Public Class MainMenu
                 Dim File As System.IO.StreamReader
                 Try
                     ' Must match the path built in muSave_Click.
-                    File = New System.IO.StreamReader("C:\LLOrganizer\" & rPrimary & rBackSlash & LGString)
+                    File = New System.IO.StreamReader("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                     Do
                         'Reads each line of the file until the end of the file.
                         rLG = File.ReadToEnd
@@ -736,7 +736,7 @@ Partial Public Class MainMenu
                     'The form  is closed at this point
                     File.Close()
                 End Try
-                Dim dTime As Date = IO.File.GetLastWriteTime("C:\LLOrganizer\" & rPrimary & rBackSlash & LGString)
+                Dim dTime As Date = IO.File.GetLastWriteTime("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                 MessageBox.Show(dTime, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -763,7 +763,7 @@ Partial Public Class MainMenu
                     Dim File As System.IO.StreamReader
                     Try
 
-                        File = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\" & LGString)
+                        File = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGString)
                         Do
                             LG = File.ReadToEnd
                             LineString = LineString & vbCrLf & LG

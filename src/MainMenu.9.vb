@@ -42,7 +42,7 @@ Partial Public Class MainMenu
                     ' ShareClass.BkSlsh and the file name, so any separator between them must come
                     ' from those shared values. The same string is repeated for GetLastWriteTime
                     ' below and has to stay identical.
-                    sReader = New System.IO.StreamReader("C:\LLOrganizer" & "\" & Categ & Path & SvsFm)
+                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & SvsFm)
                     ' The first ReadToEnd returns the whole file and the second returns an empty
                     ' string, which VB treats as equal to Nothing, so the loop runs twice. A file
                     ' holding "Acct 12" becomes CrLf & "Acct 12" & CrLf, and an empty file becomes
@@ -57,7 +57,7 @@ Partial Public Class MainMenu
                     sReader.Close()
                 End Try
                 ' GetLastWriteTime gives the last write in local time.
-                Dim Dt As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer" & "\" & Categ & Path & SvsFm)
+                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & SvsFm)
                 ' The message box is modal, so the date is shown and dismissed before the sheet
                 ' text appears. Dt becomes text by implicit conversion in the current culture's
                 ' format.
@@ -87,7 +87,7 @@ Partial Public Class MainMenu
                     Try
                         ' Templates come from one fixed folder with no category part, unlike saved
                         ' copies.
-                        sReader = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates" & "\" & SvsFm)
+                        sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & SvsFm)
                         Do
                             sRwTxt = sReader.ReadToEnd
                             strmFile2 &= vbCrLf & sRwTxt
@@ -157,7 +157,7 @@ Partial Public Class MainMenu
                 Try
                     ' Saved copy path, built the same way as for the savings sheet and repeated
                     ' for the timestamp below.
-                    sReader = New System.IO.StreamReader("C:\LLOrganizer" & "\" & Categ & Path & BkMscFm)
+                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & BkMscFm)
                     Do
                         sRwTxt = sReader.ReadToEnd
                         strmFile &= vbCrLf & sRwTxt
@@ -165,7 +165,7 @@ Partial Public Class MainMenu
                 Finally
                     sReader.Close()
                 End Try
-                Dim Dt As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer" & "\" & Categ & Path & BkMscFm)
+                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & BkMscFm)
                 MessageBox.Show(Dt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -188,7 +188,7 @@ Partial Public Class MainMenu
                     Dim sRwTxt As String
                     Try
                         ' Template path from the fixed folder, without a category part.
-                        sReader = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates" & "\" & BkMscFm)
+                        sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & BkMscFm)
                         Do
                             sRwTxt = sReader.ReadToEnd
                             strmFile2 &= vbCrLf & sRwTxt
@@ -248,7 +248,7 @@ Partial Public Class MainMenu
                 Dim Categ As String = ShareClass.SharedValue
                 Try
                     ' Saved copy path, which must match the GetLastWriteTime path below.
-                    sReader = New System.IO.StreamReader("C:\LLOrganizer" & "\" & Categ & Path & EmpCntrct)
+                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & EmpCntrct)
                     Do
                         sRwTxt = sReader.ReadToEnd
                         strmFile &= vbCrLf & sRwTxt
@@ -256,7 +256,7 @@ Partial Public Class MainMenu
                 Finally
                     sReader.Close()
                 End Try
-                Dim Dt As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer" & "\" & Categ & Path & EmpCntrct)
+                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & EmpCntrct)
                 MessageBox.Show(Dt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -279,7 +279,7 @@ Partial Public Class MainMenu
                     Dim sRwTxt As String
                     Try
                         ' Template path from the fixed folder, without a category part.
-                        sReader = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates" & "\" & EmpCntrct)
+                        sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & EmpCntrct)
                         Do
                             sRwTxt = sReader.ReadToEnd
                             strmFile2 &= vbCrLf & sRwTxt
@@ -339,7 +339,7 @@ Partial Public Class MainMenu
                 Dim Categ As String = ShareClass.SharedValue
                 Try
                     ' Saved copy path, which must match the GetLastWriteTime path below.
-                    sReader = New System.IO.StreamReader("C:\LLOrganizer" & "\" & Categ & Path & EmpMisc)
+                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & EmpMisc)
                     Do
                         sRwTxt = sReader.ReadToEnd
                         strmFile &= vbCrLf & sRwTxt
@@ -347,7 +347,7 @@ Partial Public Class MainMenu
                 Finally
                     sReader.Close()
                 End Try
-                Dim Dt As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer" & "\" & Categ & Path & EmpMisc)
+                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & EmpMisc)
                 MessageBox.Show(Dt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -370,7 +370,7 @@ Partial Public Class MainMenu
                     Dim sRwTxt As String
                     Try
                         ' Template path from the fixed folder, without a category part.
-                        sReader = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates" & "\" & EmpMisc)
+                        sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & EmpMisc)
                         Do
                             sRwTxt = sReader.ReadToEnd
                             strmFile2 &= vbCrLf & sRwTxt
@@ -430,7 +430,7 @@ Partial Public Class MainMenu
                 Dim Categ As String = ShareClass.SharedValue
                 Try
                     ' Saved copy path, which must match the GetLastWriteTime path below.
-                    sReader = New System.IO.StreamReader("C:\LLOrganizer" & "\" & Categ & Path & ContactL)
+                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & ContactL)
                     Do
                         sRwTxt = sReader.ReadToEnd
                         strmFile &= vbCrLf & sRwTxt
@@ -438,7 +438,7 @@ Partial Public Class MainMenu
                 Finally
                     sReader.Close()
                 End Try
-                Dim Dt As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer" & "\" & Categ & Path & ContactL)
+                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & ContactL)
                 MessageBox.Show(Dt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -461,7 +461,7 @@ Partial Public Class MainMenu
                     Dim sRwTxt As String
                     Try
                         ' Template path from the fixed folder, without a category part.
-                        sReader = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates" & "\" & ContactL)
+                        sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & ContactL)
                         Do
                             sRwTxt = sReader.ReadToEnd
                             strmFile2 &= vbCrLf & sRwTxt
@@ -521,7 +521,7 @@ Partial Public Class MainMenu
                 Dim Categ As String = ShareClass.SharedValue
                 Try
                     ' Saved copy path, which must match the GetLastWriteTime path below.
-                    sReader = New System.IO.StreamReader("C:\LLOrganizer" & "\" & Categ & Path & RlEstteF)
+                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & RlEstteF)
                     Do
                         sRwTxt = sReader.ReadToEnd
                         strmFile &= vbCrLf & sRwTxt
@@ -529,7 +529,7 @@ Partial Public Class MainMenu
                 Finally
                     sReader.Close()
                 End Try
-                Dim Dt As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer" & "\" & Categ & Path & RlEstteF)
+                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & RlEstteF)
                 MessageBox.Show(Dt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -552,7 +552,7 @@ Partial Public Class MainMenu
                     Dim sRwTxt As String
                     Try
                         ' Template path from the fixed folder, without a category part.
-                        sReader = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates" & "\" & RlEstteF)
+                        sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & RlEstteF)
                         Do
                             sRwTxt = sReader.ReadToEnd
                             strmFile2 &= vbCrLf & sRwTxt

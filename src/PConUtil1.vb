@@ -16,7 +16,7 @@ Public Class PConUtil1
     Private Sub PConUtil1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         proIDBoxRTF.Clear()
         ' ** Loads Text in the Profile ID Box of the PConUtil Dialog* *
-        proIDBoxRTF.LoadFile("C:\Program Files\Common Files\Wiz Templates\ProfileInfo.txt", RichTextBoxStreamType.PlainText)
+        proIDBoxRTF.LoadFile("\Program Files\Common Files\Wiz Templates\ProfileInfo.txt", RichTextBoxStreamType.PlainText)
         UnPiBox.Clear()
         UnPiBox.AppendText("Enter Identifier")
     End Sub
@@ -40,7 +40,7 @@ Public Class PConUtil1
             lgChk.ShowDialog()
         End If
         '** Retrieves UnPI Info from User Input Box on the PConUtil1 Dialog* *
-        Dim llOrg As New DirectoryInfo("C:\LLOrganizer\")
+        Dim llOrg As New DirectoryInfo("\LLOrganizer\")
         If llOrg.Exists = False Then
             llOrg.Create()
         End If

@@ -1,5 +1,3 @@
-Imports Interop.Scriptlet
-Imports Interop.Scripting
 Imports System
 Imports System.IO
 Imports System.Security
@@ -48,7 +46,7 @@ Partial Public Class MainMenu
                     ' "Profile1" and BkSlsh "\", this reads
                     ' C:\LLOrganizer\Profile1\Affiliations-Church.txt. The date lookup below must
                     ' build the same string.
-                    sreader = New System.IO.StreamReader("C:\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Church.txt")
+                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Church.txt")
                     Dim exportCode As String
                     ' The first pass reads the whole file. The second pass gets an empty string,
                     ' which VB treats as equal to Nothing, so the loop stops. Each pass adds a
@@ -67,7 +65,7 @@ Partial Public Class MainMenu
                 End Try
                 ' Runs only after a successful read, so the file exists and the time is its real
                 ' last write, in local time.
-                Dim FileDate As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Church.txt")
+                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Church.txt")
                 ' CStr formats the date with the current culture. The box is modal, so the pane
                 ' below is filled only after the user dismisses it.
                 MessageBox.Show(CStr(FileDate), "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -96,7 +94,7 @@ Partial Public Class MainMenu
                     Try
                         ' Templates come from one fixed shared folder, not from the profile
                         ' folder. Edits saved later do not change this file.
-                        sreader = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\Affiliations-Church.txt")
+                        sreader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\Affiliations-Church.txt")
                         Dim exportCode As String
                         Do
                             exportCode = sreader.ReadToEnd()
@@ -159,7 +157,7 @@ Partial Public Class MainMenu
                 Try
                     ' Must stay identical to the path passed to GetLastWriteTime below, or the
                     ' date shown belongs to a different file.
-                    sreader = New System.IO.StreamReader("C:\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Clubs.txt")
+                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Clubs.txt")
                     Dim exportCode As String
                     ' Ends on the second pass, when ReadToEnd returns an empty string. The text
                     ' gains a CR+LF before the content and another after it.
@@ -171,7 +169,7 @@ Partial Public Class MainMenu
                 Finally
                     sreader.Close()
                 End Try
-                Dim FileDate As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Clubs.txt")
+                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Clubs.txt")
                 MessageBox.Show(CStr(FileDate), "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -192,7 +190,7 @@ Partial Public Class MainMenu
                     Dim SaveInfo As String = ""
                     Dim sreader As StreamReader = Nothing
                     Try
-                        sreader = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\Affiliations-Clubs.txt")
+                        sreader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\Affiliations-Clubs.txt")
                         Dim exportCode As String
                         Do
                             exportCode = sreader.ReadToEnd()
@@ -250,7 +248,7 @@ Partial Public Class MainMenu
                 Try
                     ' Profile path with SharedValue and BkSlsh. It must match the GetLastWriteTime
                     ' path below.
-                    sreader = New System.IO.StreamReader("C:\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Assns.txt")
+                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Assns.txt")
                     Dim exportCode As String
                     Do
                         exportCode = sreader.ReadToEnd()
@@ -260,7 +258,7 @@ Partial Public Class MainMenu
                 Finally
                     sreader.Close()
                 End Try
-                Dim FileDate As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Assns.txt")
+                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Assns.txt")
                 MessageBox.Show(CStr(FileDate), "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -281,7 +279,7 @@ Partial Public Class MainMenu
                     Dim SaveInfo As String = ""
                     Dim sreader As StreamReader = Nothing
                     Try
-                        sreader = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\Affiliations-Assns.txt")
+                        sreader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\Affiliations-Assns.txt")
                         Dim exportCode As String
                         Do
                             exportCode = sreader.ReadToEnd()
@@ -342,7 +340,7 @@ Partial Public Class MainMenu
                 Try
                     ' Reads the copy under the profile folder. The template branch below reads
                     ' from the shared template folder instead.
-                    sreader = New System.IO.StreamReader("C:\LLOrganizer" + "\" + VPNlookup + dbs + "Personal-Burial.txt")
+                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + VPNlookup + dbs + "Personal-Burial.txt")
                     Dim exportCode As String
                     Do
                         exportCode = sreader.ReadToEnd()
@@ -354,7 +352,7 @@ Partial Public Class MainMenu
                 End Try
                 ' Only reached after the read succeeded, so the date is the real last write of
                 ' this file.
-                Dim FileDate As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer" + "\" + VPNlookup + dbs + "Personal-Burial.txt")
+                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + VPNlookup + dbs + "Personal-Burial.txt")
                 MessageBox.Show(CStr(FileDate), "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -375,7 +373,7 @@ Partial Public Class MainMenu
                     Dim SaveInfo As String = ""
                     Dim sreader As StreamReader = Nothing
                     Try
-                        sreader = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\Personal-Burial.txt")
+                        sreader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\Personal-Burial.txt")
                         Dim exportCode As String
                         Do
                             exportCode = sreader.ReadToEnd()
@@ -436,7 +434,7 @@ Partial Public Class MainMenu
                 Try
                     ' The same path is rebuilt for the date lookup below, and both must change
                     ' together.
-                    sreader = New System.IO.StreamReader("C:\LLOrganizer" + "\" + VPNlookup + dbs + "Insurance-Misc.txt")
+                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + VPNlookup + dbs + "Insurance-Misc.txt")
                     Dim exportCode As String
                     Do
                         exportCode = sreader.ReadToEnd()
@@ -446,7 +444,7 @@ Partial Public Class MainMenu
                 Finally
                     sreader.Close()
                 End Try
-                Dim FileDate As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer" + "\" + VPNlookup + dbs + "Insurance-Misc.txt")
+                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + VPNlookup + dbs + "Insurance-Misc.txt")
                 MessageBox.Show(CStr(FileDate), "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -469,7 +467,7 @@ Partial Public Class MainMenu
                     Dim SaveInfo As String = ""
                     Dim sreader As StreamReader = Nothing
                     Try
-                        sreader = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\Insurance-Misc.txt")
+                        sreader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\Insurance-Misc.txt")
                         Dim exportCode As String
                         Do
                             exportCode = sreader.ReadToEnd()
@@ -528,7 +526,7 @@ Partial Public Class MainMenu
                     ' The path combines the fixed root, SharedValue, BkSlsh and the file name.
                     ' With SharedValue "Profile1" and BkSlsh "\", this reads
                     ' C:\LLOrganizer\Profile1\Insurance-Homeowners.txt.
-                    sreader = New System.IO.StreamReader("C:\LLOrganizer" + "\" + VPNlookup + dbs + "Insurance-Homeowners.txt")
+                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + VPNlookup + dbs + "Insurance-Homeowners.txt")
                     Dim exportCode As String
                     Do
                         exportCode = sreader.ReadToEnd()
@@ -538,7 +536,7 @@ Partial Public Class MainMenu
                 Finally
                     sreader.Close()
                 End Try
-                Dim FileDate As Date = System.IO.File.GetLastWriteTime("C:\LLOrganizer" + "\" + VPNlookup + dbs + "Insurance-Homeowners.txt")
+                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + VPNlookup + dbs + "Insurance-Homeowners.txt")
                 MessageBox.Show(CStr(FileDate), "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -559,7 +557,7 @@ Partial Public Class MainMenu
                     Dim SaveInfo As String = ""
                     Dim sreader As StreamReader = Nothing
                     Try
-                        sreader = New System.IO.StreamReader("C:\Program Files\Common Files\LG Templates\Insurance-Homeowners.txt")
+                        sreader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\Insurance-Homeowners.txt")
                         Dim exportCode As String
                         Do
                             exportCode = sreader.ReadToEnd()

@@ -1,0 +1,14 @@
+#!/usr/bin/env bash
+# Installs the Debian packages that build, test and run LLOPro under Mono, and puts the
+# program's data files where it reads them (\Program Files\Common Files on Windows).
+set -euo pipefail
+cd "$(dirname "$0")"
+sudo=""
+[ "$(id -u)" = 0 ] || sudo=sudo
+pkgs="mono-devel libmono-system-windows-forms4.0-cil libgdiplus xvfb xauth"
+if ! dpkg -s $pkgs > /dev/null 2>&1; then
+  $sudo apt-get update
+  DEBIAN_FRONTEND=noninteractive $sudo apt-get install -y $pkgs
+fi
+$sudo mkdir -p "/Program Files/Common Files"
+$sudo cp -r "data/Common Files/." "/Program Files/Common Files/"
