@@ -49,7 +49,7 @@ Public Class ExportWiZ
 
             ' The export step builds its paths from the item's text as a bare folder name
             ' under the root, so whatever is added here must display only that name.
-            ListBox1.Items.Add(dirPop)
+            ListBox1.Items.Add(dirPop.Name)
 
         Next
 
@@ -155,6 +155,9 @@ Public Class ExportWiZ
 
         ' TextBox3 is hidden in the designer and only holds the chosen drive.
         TextBox3.Text = MyDrvCol
+        ' The root folder "/" already ends in the separator that bs adds, and "//" would start a
+        ' network path, so the targets are built without it. TextBox3 keeps the drive as chosen.
+        MyDrvCol = MyDrvCol.TrimEnd("/"c)
 
         ' Source folder for the selected profile. It must match the name listed in step one.
         Dim strFolder As String = "\LLOrganizer\" & MyProfCol & bs
@@ -458,7 +461,7 @@ Public Class ExportWiZ
         Dim OthrCTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjOthrC
 
         ' Used only to probe whether the chosen drive can be read.
-        Dim dirPrnt As New IO.DirectoryInfo(MyDrvCol)
+        Dim dirPrnt As New IO.DirectoryInfo(TextBox3.Text)
 
         Try
             ' Listing the drive root throws when the drive has no media or is not ready.

@@ -64,19 +64,9 @@ Public Class ImportWiz
         Dim LLOStub As String = ShareClass.BkSlsh
         'get path to the profile folder
         Dim Path2 As String = Me.TextBox1.Text
-        ' The first three characters are taken to be a drive letter, a colon and a backslash.
-        ' Example: "E:\Smith" leaves "Smith". A path shorter than three characters, such as the
-        ' empty one from a first cancelled dialog, gives "".
-        If Path2.Length >= 3 Then
-            ' Only a folder directly below a drive root yields a plain name. "E:\Records\Smith"
-            ' leaves "Records\Smith", and its backslash then fails the letter check. A bare drive
-            ' root "E:\" leaves "".
-            Me.TextBox2.Text = Path2.Remove(0, 3)
-        Else
-            ' Guards Remove, which throws when asked to remove more characters than the string
-            ' holds.
-            Me.TextBox2.Text = ""
-        End If
+        ' The profile name is the chosen folder's own name: "E:\Smith" and "/media/usb/Smith" both
+        ' give "Smith". A drive root, or the empty path from a first cancelled dialog, gives "".
+        Me.TextBox2.Text = System.IO.Path.GetFileName(Path2)
         ' TextBox2 is hidden and carries the profile name from here to ImportFile. An empty value
         ' means no usable folder was picked.
         If Me.TextBox2.Text = "" Then
@@ -880,18 +870,14 @@ Public Class ImportWiz
                 'passes Folder Selection to Input
                 ShareClass.ImportValue = ImportFile
 
-                ' Only the "X" is replaced, keeping the colon. Example: Path2 "E:\Smith" gives
-                ' DriveChar 'E' and Drive "E:".
-                Dim SourceDisk As String = "X:"
                 ' TempFolder is deleted with everything in it at the start of each import, after a
                 ' count mismatch and after a successful import. Nothing other than these temp
                 ' copies should be kept under it.
                 Dim TempFolder As String = "\LLOTemp"
-                ' Path2 has at least three characters here, because a shorter path was turned into
-                ' an empty name above. Chars(0) therefore exists.
-                Dim DriveChar As Char = Path2.Chars(0)
-
-                Dim Drive As String = SourceDisk.Replace("X", DriveChar)
+                ' The folder that holds the chosen one, without a trailing separator, since LLOStub
+                ' follows it: "E:\Smith" gives "E:", "/media/usb/Smith" gives "/media/usb" and
+                ' "/Smith" gives "", so that the source is "\Smith\" and not "//Smith/".
+                Dim Drive As String = System.IO.Path.GetDirectoryName(Path2).TrimEnd("\"c, "/"c)
 
                 ' TextBox3 is hidden and holds the drive string, for example "E:".
                 Me.TextBox3.Text = Drive

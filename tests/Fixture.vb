@@ -7,7 +7,7 @@ Friend Module Fixture
 
     Friend Function Open() As MainMenu
         Directory.SetCurrentDirectory(Home)
-        For Each folder In {"/LLOrganizer", "/LgProfiles", "/LLOTemp", "/Smith", "/Jones"}
+        For Each folder In {"/LLOrganizer", "/LgProfiles", "/LLOTemp", "/Smith", "/Jones", "/Smith2", "/Abcdefghijklmnopqrstu"}
             If Directory.Exists(folder) Then Directory.Delete(folder, True)
         Next
         File.Delete("/ScratchFile.txt")
