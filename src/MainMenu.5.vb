@@ -913,15 +913,20 @@ Partial Public Class MainMenu
         Dim charsFitted As Integer
         Dim linesFilled As Integer
 
+        ' Mono's printer Graphics takes each unit for a point, whatever its PageUnit, while the
+        ' margins come in hundredths of an inch. Measuring and drawing in points, with the margins
+        ' turned into points, keeps the text inside the margins there and on Windows alike.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim toPoints As Single = 0.72F
         Dim layoutRectangle As New RectangleF( _
-                e.MarginBounds.Left, e.MarginBounds.Top, _
-                e.MarginBounds.Width, e.MarginBounds.Height)
+                e.MarginBounds.Left * toPoints, e.MarginBounds.Top * toPoints, _
+                e.MarginBounds.Width * toPoints, e.MarginBounds.Height * toPoints)
 
         ' The height is one font line short of the margin box so MeasureString never counts a last
         ' line that would only be partly drawn.
         Dim layoutSize As New SizeF( _
-            e.MarginBounds.Width, _
-            e.MarginBounds.Height - PrintFont.GetHeight(e.Graphics))
+            e.MarginBounds.Width * toPoints, _
+            e.MarginBounds.Height * toPoints - PrintFont.GetHeight(e.Graphics))
         Dim format As New StringFormat
         format.Trimming = StringTrimming.Word
         Dim StringForPage As String

@@ -249,9 +249,7 @@ Partial Public Class MainMenu
             AssemblerProfile.Close()
         Else
             Dim Fault As System.IO.StreamWriter
-            ' The letter case of this path differs from the other scratch paths. Windows file
-            ' names are not case sensitive, so it is the same file.
-            Fault = File.AppendText("\ScratchFile.Txt")
+            Fault = File.AppendText("\ScratchFile.txt")
             Try
                 Dim errors As String
                 errors = "LifeGuard Profile (Header) is Unused"
