@@ -1,10 +1,11 @@
 #!/usr/bin/env bash
 # Builds LLOPro and starts it under Mono: on this display, or under Xvfb where there is none.
+# Help opens in xchm, and the LLO Web Site item goes to the browser through xdg-open.
 set -euo pipefail
 cd "$(dirname "$0")"
-bash setup.sh
-dotnet build src -c Release -o build
-export MONO_IOMAP=all
+bash setup.sh xchm xdg-utils
+dotnet build src -c Release -o build --disable-build-servers
+export MONO_IOMAP=all MONO_HELP_VIEWER=xchm
 if [ -n "${DISPLAY:-}" ]; then
   exec mono build/LLOPro.exe
 fi

@@ -311,6 +311,19 @@ Partial Public Class MainMenu
     End Sub
 
     ''' <summary>
+    ''' Opens the web site of the program's maker, Elnolix Com, in the user's browser.
+    ''' </summary>
+    Private Sub muLLOWeb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles muLLOWeb.Click
+        Dim site As String = "http://www.elnolix.com"
+        Try
+            Process.Start(site)
+        Catch ex As System.ComponentModel.Win32Exception
+            ' Mono hands no web address on to a browser; xdg-open does, where the system has one.
+            Process.Start("xdg-open", site)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Opens Medical-Medication.txt the same way as the header: stored record first, template
     ''' second, otherwise a not-found message.
     ''' </summary>
