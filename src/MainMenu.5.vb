@@ -59,7 +59,8 @@ Partial Public Class MainMenu
         Dim sharedvariable As String
         sharedvariable = ShareClass.SharedValue
         ' Activated fires each time this window regains focus, including when a dialog opened from
-        ' here closes. Mono raises no Activated then, but EnabledChanged as the dialog closes. In VB a SharedValue of Nothing compares equal to "", so after the wizards
+        ' here closes; Mono raises no Activated then, but EnabledChanged as the dialog closes.
+        ' In VB a SharedValue of Nothing compares equal to "", so after the wizards
         ' clear it, TextBox1 is left as it is.
         If sharedvariable <> "" Then
             TextBox1.Clear()

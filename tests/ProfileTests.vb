@@ -9,6 +9,21 @@ Public Class ProfileTests
     End Sub
 
     <Fact>
+    Public Sub MainShowsTheMainWindow()
+        Dim shown As String = Nothing
+        Dim timer As New Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub()
+                                   timer.Stop()
+                                   Dim window = Application.OpenForms.OfType(Of MainMenu)().Last()
+                                   shown = window.Text & " " & window.Visible
+                                   window.Close()
+                               End Sub
+        timer.Start()
+        MainMenu.Main()
+        Assert.Equal("Life Line Organizer True", shown)
+    End Sub
+
+    <Fact>
     Public Sub NewProfileAsksAgainForAnEmptyNameThenCreatesItsFolderAndShowsIt()
         Dim asked As String = Nothing
         Dim d As New Dialogs()
