@@ -7,25 +7,29 @@ Imports System.IO
 Public Class ExistingPS
 
     ''' <summary>
-    ''' Fills a list with the name of each folder under the organizer root, as ExportWiZ_Load does.
+    ''' Fills the list with the name of each folder under the organizer root, as ExportWiZ_Load
+    ''' does.
     ''' </summary>
-    Friend Shared Sub ListProfiles(ByVal profiles As ListBox)
-        Dim dirCreate As DirectoryInfo = Directory.CreateDirectory("\LLOrganizer")
-        profiles.Items.Clear()
-        For Each dirPop As DirectoryInfo In dirCreate.GetDirectories()
-            profiles.Items.Add(dirPop.Name)
-        Next
-    End Sub
-
     Private Sub ExistingPS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ListProfiles(ListBox1)
+        Dim dirCreate As DirectoryInfo = Directory.CreateDirectory("\LLOrganizer")
+        ListBox1.Items.Clear()
+        For Each dirPop As DirectoryInfo In dirCreate.GetDirectories()
+            ListBox1.Items.Add(dirPop.Name)
+        Next
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         If ListBox1.SelectedItem Is Nothing Then
             Exit Sub
         End If
-        ShareClass.SharedValue = ListBox1.SelectedItem.ToString
+        Pick(ListBox1.SelectedItem.ToString)
+    End Sub
+
+    ''' <summary>
+    ''' The profile picked becomes the active profile, and the dialog closes.
+    ''' </summary>
+    Protected Overridable Sub Pick(ByVal profile As String)
+        ShareClass.SharedValue = profile
         Me.Close()
     End Sub
 

@@ -105,7 +105,7 @@ Public Class ProfileTests
         Dim pick = Sub(f As Form)
                        Dim wizard = DirectCast(f, DelProWiz)
                        wizard.ListBox1.SelectedItem = "Jones"
-                       wizard.btnDelete.PerformClick()
+                       wizard.btnOk.PerformClick()
                    End Sub
         Dim d As New Dialogs()
         d.Answer("DelProWiz", pick).Click("LLO Advisor", "Cancel") _
