@@ -35,12 +35,13 @@ Friend Class Dialogs
             timer.Dispose()
         End Try
         Assert.True(Steps.Count = 0, "Never shown: " & String.Join(", ", Steps.Select(Function(s) s.Key)) & " after " & String.Join(" | ", Seen))
+        Assert.DoesNotContain(Seen, Function(s) s.StartsWith("Unexpected "))
     End Sub
 
     Private Sub Tick(ByVal before As HashSet(Of Form), ByVal started As Date)
         Dim top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible AndAlso Not before.Contains(f) AndAlso Not Closed.Contains(f))
         If top Is Nothing OrElse Busy.Contains(top) Then Return
-        If Steps.Count = 0 OrElse (Steps.Peek().Key <> top.Text AndAlso Steps.Peek().Key <> top.GetType().Name AndAlso Steps.Peek().Key <> "") Then
+        If Steps.Count = 0 OrElse (Steps.Peek().Key <> top.Text AndAlso Steps.Peek().Key <> top.GetType().Name) Then
             If Date.Now - started > TimeSpan.FromSeconds(20) Then
                 Seen.Add("Unexpected " & Describe(top))
                 Closed.Add(top)
