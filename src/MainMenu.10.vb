@@ -61,10 +61,13 @@ Partial Public Class MainMenu
                         sLine = objReader.ReadToEnd()
                         SrM = SrM & vbCrLf & sLine
                     Loop Until sLine = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
                     ' Once the reader is open, Finally closes it even if a read throws, so the
                     ' file is not left locked.
-                    objReader.Close()
+                    If Not objReader Is Nothing Then objReader.Close()
                 End Try
                 ' Read after the reader is closed. Because Option Strict is Off, the Date is
                 ' turned into text for the message in the current culture's format.
@@ -106,8 +109,11 @@ Partial Public Class MainMenu
                                 ' a leading and trailing CRLF.
                                 SrM = SrM & vbCrLf & sLine2
                             Loop Until sLine2 = Nothing
+                        Catch ex As Exception
+                            MessageBox.Show(ex.Message)
+                            Exit Sub
                         Finally
-                            objReader2.Close()
+                            If Not objReader2 Is Nothing Then objReader2.Close()
                         End Try
                         'view screen
                         ViewBox.Clear()
@@ -182,8 +188,11 @@ Partial Public Class MainMenu
                         sLine = objReader.ReadToEnd()
                         SrM = SrM & vbCrLf & sLine
                     Loop Until sLine = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    objReader.Close()
+                    If Not objReader Is Nothing Then objReader.Close()
                 End Try
                 Dim LstWrtTyp As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                 MessageBox.Show(LstWrtTyp, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -217,8 +226,11 @@ Partial Public Class MainMenu
                                 sLine2 = objReader2.ReadToEnd()
                                 SrM = SrM & vbCrLf & sLine2
                             Loop Until sLine2 = Nothing
+                        Catch ex As Exception
+                            MessageBox.Show(ex.Message)
+                            Exit Sub
                         Finally
-                            objReader2.Close()
+                            If Not objReader2 Is Nothing Then objReader2.Close()
                         End Try
                         'view screen
                         ViewBox.Clear()
@@ -289,8 +301,11 @@ Partial Public Class MainMenu
                         sLine = objReader.ReadToEnd()
                         SrM = SrM & vbCrLf & sLine
                     Loop Until sLine = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    objReader.Close()
+                    If Not objReader Is Nothing Then objReader.Close()
                 End Try
                 Dim LstWrtTyp As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                 MessageBox.Show(LstWrtTyp, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -324,8 +339,11 @@ Partial Public Class MainMenu
                                 sLine2 = objReader2.ReadToEnd()
                                 SrM = SrM & vbCrLf & sLine2
                             Loop Until sLine2 = Nothing
+                        Catch ex As Exception
+                            MessageBox.Show(ex.Message)
+                            Exit Sub
                         Finally
-                            objReader2.Close()
+                            If Not objReader2 Is Nothing Then objReader2.Close()
                         End Try
                         'view screen
                         ViewBox.Clear()
@@ -397,8 +415,11 @@ Partial Public Class MainMenu
                         sLine = objReader.ReadToEnd()
                         SrM = SrM & vbCrLf & sLine
                     Loop Until sLine = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    objReader.Close()
+                    If Not objReader Is Nothing Then objReader.Close()
                 End Try
                 Dim LstWrtTyp As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                 MessageBox.Show(LstWrtTyp, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -432,8 +453,11 @@ Partial Public Class MainMenu
                                 sLine2 = objReader2.ReadToEnd()
                                 SrM = SrM & vbCrLf & sLine2
                             Loop Until sLine2 = Nothing
+                        Catch ex As Exception
+                            MessageBox.Show(ex.Message)
+                            Exit Sub
                         Finally
-                            objReader2.Close()
+                            If Not objReader2 Is Nothing Then objReader2.Close()
                         End Try
                         'view screen
                         ViewBox.Clear()
@@ -506,8 +530,11 @@ Partial Public Class MainMenu
                         sLine = objReader.ReadToEnd()
                         SrM = SrM & vbCrLf & sLine
                     Loop Until sLine = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    objReader.Close()
+                    If Not objReader Is Nothing Then objReader.Close()
                 End Try
                 Dim LstWrtTyp As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                 MessageBox.Show(LstWrtTyp, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -541,8 +568,11 @@ Partial Public Class MainMenu
                                 sLine2 = objReader2.ReadToEnd()
                                 SrM = SrM & vbCrLf & sLine2
                             Loop Until sLine2 = Nothing
+                        Catch ex As Exception
+                            MessageBox.Show(ex.Message)
+                            Exit Sub
                         Finally
-                            objReader2.Close()
+                            If Not objReader2 Is Nothing Then objReader2.Close()
                         End Try
                         'view screen
                         ViewBox.Clear()
@@ -613,8 +643,11 @@ Partial Public Class MainMenu
                         sLine = objReader.ReadToEnd()
                         SrM = SrM & vbCrLf & sLine
                     Loop Until sLine = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    objReader.Close()
+                    If Not objReader Is Nothing Then objReader.Close()
                 End Try
                 Dim LstWrtTyp As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                 MessageBox.Show(LstWrtTyp, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -648,8 +681,11 @@ Partial Public Class MainMenu
                                 sLine2 = objReader2.ReadToEnd()
                                 SrM = SrM & vbCrLf & sLine2
                             Loop Until sLine2 = Nothing
+                        Catch ex As Exception
+                            MessageBox.Show(ex.Message)
+                            Exit Sub
                         Finally
-                            objReader2.Close()
+                            If Not objReader2 Is Nothing Then objReader2.Close()
                         End Try
                         'view screen
                         ViewBox.Clear()

@@ -54,8 +54,11 @@ Partial Public Class MainMenu
                         strLine = strmReader.ReadToEnd
                         strFileText = strFileText & vbCrLf & strLine
                     Loop Until strLine = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    strmReader.Close()
+                    If Not strmReader Is Nothing Then strmReader.Close()
                 End Try
                 Dim CrDt As DateTime
                 ' GetLastWriteTime gives local time. This is the date shown to the user as the
@@ -95,8 +98,11 @@ Partial Public Class MainMenu
                             strLine = strmReader.ReadToEnd
                             strFileText = strFileText & vbCrLf & strLine
                         Loop Until strLine = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        strmReader.Close()
+                        If Not strmReader Is Nothing Then strmReader.Close()
                     End Try
 
                     ViewBox.Clear()
@@ -173,8 +179,11 @@ Partial Public Class MainMenu
                         strLine = strmReader.ReadToEnd
                         strFileText = strFileText & vbCrLf & strLine
                     Loop Until strLine = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    strmReader.Close()
+                    If Not strmReader Is Nothing Then strmReader.Close()
                 End Try
                 Dim CrDt As DateTime
                 CrDt = System.IO.File.GetLastWriteTime("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
@@ -207,8 +216,11 @@ Partial Public Class MainMenu
                             strLine = strmReader.ReadToEnd
                             strFileText = strFileText & vbCrLf & strLine
                         Loop Until strLine = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        strmReader.Close()
+                        If Not strmReader Is Nothing Then strmReader.Close()
                     End Try
 
                     ViewBox.Clear()
@@ -278,8 +290,11 @@ Partial Public Class MainMenu
                         strLine = strmReader.ReadToEnd
                         strFileText = strFileText & vbCrLf & strLine
                     Loop Until strLine = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    strmReader.Close()
+                    If Not strmReader Is Nothing Then strmReader.Close()
                 End Try
                 Dim CrDt As DateTime
                 CrDt = System.IO.File.GetLastWriteTime("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
@@ -312,8 +327,11 @@ Partial Public Class MainMenu
                             strLine = strmReader.ReadToEnd
                             strFileText = strFileText & vbCrLf & strLine
                         Loop Until strLine = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        strmReader.Close()
+                        If Not strmReader Is Nothing Then strmReader.Close()
                     End Try
 
                     ViewBox.Clear()
@@ -381,8 +399,11 @@ Partial Public Class MainMenu
                         strLine = strmReader.ReadToEnd
                         strFileText = strFileText & vbCrLf & strLine
                     Loop Until strLine = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    strmReader.Close()
+                    If Not strmReader Is Nothing Then strmReader.Close()
                 End Try
                 Dim CrDt As DateTime
                 CrDt = System.IO.File.GetLastWriteTime("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
@@ -415,8 +436,11 @@ Partial Public Class MainMenu
                             strLine = strmReader.ReadToEnd
                             strFileText = strFileText & vbCrLf & strLine
                         Loop Until strLine = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        strmReader.Close()
+                        If Not strmReader Is Nothing Then strmReader.Close()
                     End Try
 
                     ViewBox.Clear()
@@ -485,8 +509,11 @@ Partial Public Class MainMenu
                         strLine = strmReader.ReadToEnd
                         strFileText = strFileText & vbCrLf & strLine
                     Loop Until strLine = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    strmReader.Close()
+                    If Not strmReader Is Nothing Then strmReader.Close()
                 End Try
                 Dim CrDt As DateTime
                 CrDt = System.IO.File.GetLastWriteTime("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
@@ -519,8 +546,11 @@ Partial Public Class MainMenu
                             strLine = strmReader.ReadToEnd
                             strFileText = strFileText & vbCrLf & strLine
                         Loop Until strLine = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        strmReader.Close()
+                        If Not strmReader Is Nothing Then strmReader.Close()
                     End Try
 
                     ViewBox.Clear()
@@ -588,8 +618,11 @@ Partial Public Class MainMenu
                         strLine = strmReader.ReadToEnd
                         strFileText = strFileText & vbCrLf & strLine
                     Loop Until strLine = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    strmReader.Close()
+                    If Not strmReader Is Nothing Then strmReader.Close()
                 End Try
                 Dim CrDt As DateTime
                 CrDt = System.IO.File.GetLastWriteTime("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
@@ -622,8 +655,11 @@ Partial Public Class MainMenu
                             strLine = strmReader.ReadToEnd
                             strFileText = strFileText & vbCrLf & strLine
                         Loop Until strLine = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        strmReader.Close()
+                        If Not strmReader Is Nothing Then strmReader.Close()
                     End Try
 
                     ViewBox.Clear()

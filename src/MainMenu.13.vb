@@ -53,7 +53,7 @@ Partial Public Class MainMenu
 				Dim sLine As String
 				Try
 					' The FormListBox entry chose this branch, not the disk. If the file is absent
-					' the constructor throws, the exception leaves the handler, and none of the
+					' the constructor throws, its message is shown, and none of the
 					' command settings below are applied.
 					SR = New StreamReader("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 					Do
@@ -64,8 +64,11 @@ Partial Public Class MainMenu
 						sLine = SR.ReadToEnd()
 						FileContents = FileContents + ControlChars.CrLf + sLine
 					Loop Until sLine = Nothing
+				Catch ex As Exception
+					MessageBox.Show(ex.Message)
+					Exit Sub
 				Finally
-					SR.Close()
+					If Not SR Is Nothing Then SR.Close()
 				End Try
 
 				' This path is built from the same pieces as the read path above. If one changes,
@@ -106,8 +109,11 @@ Partial Public Class MainMenu
 							sLine = sr.ReadToEnd()
 							FileContents = FileContents + ControlChars.CrLf + sLine
 						Loop Until sLine = Nothing
+					Catch ex As Exception
+						MessageBox.Show(ex.Message)
+						Exit Sub
 					Finally
-						sr.Close()
+						If Not sr Is Nothing Then sr.Close()
 					End Try
 
 					ViewBox.Clear()
@@ -187,8 +193,11 @@ Partial Public Class MainMenu
 						sLine = SR.ReadToEnd()
 						FileContents = FileContents + ControlChars.CrLf + sLine
 					Loop Until sLine = Nothing
+				Catch ex As Exception
+					MessageBox.Show(ex.Message)
+					Exit Sub
 				Finally
-					SR.Close()
+					If Not SR Is Nothing Then SR.Close()
 				End Try
 
 				Dim LastUpd As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" + LLName + BkSlsh + LgFile)
@@ -220,8 +229,11 @@ Partial Public Class MainMenu
 							sLine = sr.ReadToEnd()
 							FileContents = FileContents + ControlChars.CrLf + sLine
 						Loop Until sLine = Nothing
+					Catch ex As Exception
+						MessageBox.Show(ex.Message)
+						Exit Sub
 					Finally
-						sr.Close()
+						If Not sr Is Nothing Then sr.Close()
 					End Try
 
 					ViewBox.Clear()
@@ -293,8 +305,11 @@ Partial Public Class MainMenu
 						sLine = SR.ReadToEnd()
 						FileContents = FileContents + ControlChars.CrLf + sLine
 					Loop Until sLine = Nothing
+				Catch ex As Exception
+					MessageBox.Show(ex.Message)
+					Exit Sub
 				Finally
-					SR.Close()
+					If Not SR Is Nothing Then SR.Close()
 				End Try
 
 				Dim LastUpd As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" + LLName + BkSlsh + LgFile)
@@ -326,8 +341,11 @@ Partial Public Class MainMenu
 							sLine = sr.ReadToEnd()
 							FileContents = FileContents + ControlChars.CrLf + sLine
 						Loop Until sLine = Nothing
+					Catch ex As Exception
+						MessageBox.Show(ex.Message)
+						Exit Sub
 					Finally
-						sr.Close()
+						If Not sr Is Nothing Then sr.Close()
 					End Try
 
 					ViewBox.Clear()
@@ -400,8 +418,11 @@ Partial Public Class MainMenu
 						sLine = SR.ReadToEnd()
 						FileContents = FileContents + ControlChars.CrLf + sLine
 					Loop Until sLine = Nothing
+				Catch ex As Exception
+					MessageBox.Show(ex.Message)
+					Exit Sub
 				Finally
-					SR.Close()
+					If Not SR Is Nothing Then SR.Close()
 				End Try
 
 				Dim LastUpd As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" + LLName + BkSlsh + LgFile)
@@ -433,8 +454,11 @@ Partial Public Class MainMenu
 							sLine = sr.ReadToEnd()
 							FileContents = FileContents + ControlChars.CrLf + sLine
 						Loop Until sLine = Nothing
+					Catch ex As Exception
+						MessageBox.Show(ex.Message)
+						Exit Sub
 					Finally
-						sr.Close()
+						If Not sr Is Nothing Then sr.Close()
 					End Try
 
 					ViewBox.Clear()
@@ -466,7 +490,7 @@ Partial Public Class MainMenu
 
 	''' <summary>
 	''' Same steps as muLglDiv_Click, for Business-Ownerships.txt. A name in FormListBox whose file
-	''' is missing throws from the reader instead of falling back to the template.
+	''' is missing shows the reader's error instead of falling back to the template.
 	''' </summary>
 	Private Sub muBusOwn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles muBusOwn.Click
 		''-open file to see if exists in app
@@ -506,8 +530,11 @@ Partial Public Class MainMenu
 						sLine = SR.ReadToEnd()
 						FileContents = FileContents + ControlChars.CrLf + sLine
 					Loop Until sLine = Nothing
+				Catch ex As Exception
+					MessageBox.Show(ex.Message)
+					Exit Sub
 				Finally
-					SR.Close()
+					If Not SR Is Nothing Then SR.Close()
 				End Try
 
 				Dim LastUpd As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" + LLName + BkSlsh + LgFile)
@@ -539,8 +566,11 @@ Partial Public Class MainMenu
 							sLine = sr.ReadToEnd()
 							FileContents = FileContents + ControlChars.CrLf + sLine
 						Loop Until sLine = Nothing
+					Catch ex As Exception
+						MessageBox.Show(ex.Message)
+						Exit Sub
 					Finally
-						sr.Close()
+						If Not sr Is Nothing Then sr.Close()
 					End Try
 
 					ViewBox.Clear()
@@ -612,8 +642,11 @@ Partial Public Class MainMenu
 						sLine = SR.ReadToEnd()
 						FileContents = FileContents + ControlChars.CrLf + sLine
 					Loop Until sLine = Nothing
+				Catch ex As Exception
+					MessageBox.Show(ex.Message)
+					Exit Sub
 				Finally
-					SR.Close()
+					If Not SR Is Nothing Then SR.Close()
 				End Try
 
 				Dim LastUpd As Date = System.IO.File.GetLastWriteTime("\LLOrganizer\" + LLName + BkSlsh + LgFile)
@@ -645,8 +678,11 @@ Partial Public Class MainMenu
 							sLine = sr.ReadToEnd()
 							FileContents = FileContents + ControlChars.CrLf + sLine
 						Loop Until sLine = Nothing
+					Catch ex As Exception
+						MessageBox.Show(ex.Message)
+						Exit Sub
 					Finally
-						sr.Close()
+						If Not sr Is Nothing Then sr.Close()
 					End Try
 
 					ViewBox.Clear()

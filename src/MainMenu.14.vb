@@ -66,10 +66,13 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 						ThisText = tr.ReadToEnd
 						TextFld = TextFld + ControlChars.CrLf + ThisText
 					Loop Until ThisText = vbNullString
+				Catch ex As Exception
+					MessageBox.Show(ex.Message)
+					Exit Sub
 				Finally
 					' Closing in Finally releases the file even when reading throws, before the
 					' same path is opened again for its date.
-					tr.Close()
+					If Not tr Is Nothing Then tr.Close()
 				End Try
 
 				' The date is the file's last write time in local time, so it shows the last save,
@@ -110,8 +113,11 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 							ThisText = tr.ReadToEnd
 							TextFld = TextFld + ControlChars.CrLf + ThisText
 						Loop Until ThisText = vbNullString
+					Catch ex As Exception
+						MessageBox.Show(ex.Message)
+						Exit Sub
 					Finally
-						tr.Close()
+						If Not tr Is Nothing Then tr.Close()
 					End Try
 					ViewBox.Clear()
 					ViewBox.Visible = True
@@ -201,8 +207,11 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 						ThisText = tr.ReadToEnd
 						TextFld = TextFld + ControlChars.CrLf + ThisText
 					Loop Until ThisText = vbNullString
+				Catch ex As Exception
+					MessageBox.Show(ex.Message)
+					Exit Sub
 				Finally
-					tr.Close()
+					If Not tr Is Nothing Then tr.Close()
 				End Try
 
 				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
@@ -234,8 +243,11 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 							ThisText = tr.ReadToEnd
 							TextFld = TextFld + ControlChars.CrLf + ThisText
 						Loop Until ThisText = vbNullString
+					Catch ex As Exception
+						MessageBox.Show(ex.Message)
+						Exit Sub
 					Finally
-						tr.Close()
+						If Not tr Is Nothing Then tr.Close()
 					End Try
 					ViewBox.Clear()
 					ViewBox.Visible = True
@@ -315,8 +327,11 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 						ThisText = tr.ReadToEnd
 						TextFld = TextFld + ControlChars.CrLf + ThisText
 					Loop Until ThisText = vbNullString
+				Catch ex As Exception
+					MessageBox.Show(ex.Message)
+					Exit Sub
 				Finally
-					tr.Close()
+					If Not tr Is Nothing Then tr.Close()
 				End Try
 
 				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
@@ -348,8 +363,11 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 							ThisText = tr.ReadToEnd
 							TextFld = TextFld + ControlChars.CrLf + ThisText
 						Loop Until ThisText = vbNullString
+					Catch ex As Exception
+						MessageBox.Show(ex.Message)
+						Exit Sub
 					Finally
-						tr.Close()
+						If Not tr Is Nothing Then tr.Close()
 					End Try
 					ViewBox.Clear()
 					ViewBox.Visible = True
@@ -429,8 +447,11 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 						ThisText = tr.ReadToEnd
 						TextFld = TextFld + ControlChars.CrLf + ThisText
 					Loop Until ThisText = vbNullString
+				Catch ex As Exception
+					MessageBox.Show(ex.Message)
+					Exit Sub
 				Finally
-					tr.Close()
+					If Not tr Is Nothing Then tr.Close()
 				End Try
 
 				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
@@ -462,8 +483,11 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 							ThisText = tr.ReadToEnd
 							TextFld = TextFld + ControlChars.CrLf + ThisText
 						Loop Until ThisText = vbNullString
+					Catch ex As Exception
+						MessageBox.Show(ex.Message)
+						Exit Sub
 					Finally
-						tr.Close()
+						If Not tr Is Nothing Then tr.Close()
 					End Try
 					ViewBox.Clear()
 					ViewBox.Visible = True
@@ -543,8 +567,11 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 						ThisText = tr.ReadToEnd
 						TextFld = TextFld + ControlChars.CrLf + ThisText
 					Loop Until ThisText = vbNullString
+				Catch ex As Exception
+					MessageBox.Show(ex.Message)
+					Exit Sub
 				Finally
-					tr.Close()
+					If Not tr Is Nothing Then tr.Close()
 				End Try
 
 				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
@@ -576,8 +603,11 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 							ThisText = tr.ReadToEnd
 							TextFld = TextFld + ControlChars.CrLf + ThisText
 						Loop Until ThisText = vbNullString
+					Catch ex As Exception
+						MessageBox.Show(ex.Message)
+						Exit Sub
 					Finally
-						tr.Close()
+						If Not tr Is Nothing Then tr.Close()
 					End Try
 					ViewBox.Clear()
 					ViewBox.Visible = True
@@ -657,8 +687,11 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 						ThisText = tr.ReadToEnd
 						TextFld = TextFld + ControlChars.CrLf + ThisText
 					Loop Until ThisText = vbNullString
+				Catch ex As Exception
+					MessageBox.Show(ex.Message)
+					Exit Sub
 				Finally
-					tr.Close()
+					If Not tr Is Nothing Then tr.Close()
 				End Try
 
 				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
@@ -690,8 +723,11 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 							ThisText = tr.ReadToEnd
 							TextFld = TextFld + ControlChars.CrLf + ThisText
 						Loop Until ThisText = vbNullString
+					Catch ex As Exception
+						MessageBox.Show(ex.Message)
+						Exit Sub
 					Finally
-						tr.Close()
+						If Not tr Is Nothing Then tr.Close()
 					End Try
 					ViewBox.Clear()
 					ViewBox.Visible = True

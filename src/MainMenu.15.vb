@@ -76,9 +76,12 @@ Partial Public Class MainMenu
                         Readresult = Readresult & vbNewLine & ReadChunk
                     Loop Until ReadChunk = Nothing
 
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
 
-                    textReader.Close()
+                    If Not textReader Is Nothing Then textReader.Close()
                 End Try
                 'The next section is used to display the LG form last access date/time
                 '----------------------------------------------------------------------------------------------
@@ -136,9 +139,12 @@ Partial Public Class MainMenu
                             LgChunk = LgRdrDr.ReadToEnd
                             LgRdRslt = LgRdRslt & vbNewLine & LgChunk
                         Loop Until LgChunk = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
 
-                        LgRdrDr.Close()
+                        If Not LgRdrDr Is Nothing Then LgRdrDr.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -236,9 +242,12 @@ Partial Public Class MainMenu
                         Readresult = Readresult & vbNewLine & ReadChunk
                     Loop Until ReadChunk = Nothing
 
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
 
-                    textReader.Close()
+                    If Not textReader Is Nothing Then textReader.Close()
                 End Try
                 'The next section is used to display the LG form last access date/time
                 '----------------------------------------------------------------------------------------------
@@ -285,9 +294,12 @@ Partial Public Class MainMenu
                             LgChunk = LgRdrDr.ReadToEnd
                             LgRdRslt = LgRdRslt & vbNewLine & LgChunk
                         Loop Until LgChunk = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
 
-                        LgRdrDr.Close()
+                        If Not LgRdrDr Is Nothing Then LgRdrDr.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -381,9 +393,12 @@ Partial Public Class MainMenu
                         Readresult = Readresult & vbNewLine & ReadChunk
                     Loop Until ReadChunk = Nothing
 
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
 
-                    textReader.Close()
+                    If Not textReader Is Nothing Then textReader.Close()
                 End Try
                 'The next section is used to display the LG form last access date/time
                 '----------------------------------------------------------------------------------------------
@@ -429,9 +444,12 @@ Partial Public Class MainMenu
                             LgChunk = LgRdrDr.ReadToEnd
                             LgRdRslt = LgRdRslt & vbNewLine & LgChunk
                         Loop Until LgChunk = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
 
-                        LgRdrDr.Close()
+                        If Not LgRdrDr Is Nothing Then LgRdrDr.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -525,9 +543,12 @@ Partial Public Class MainMenu
                         Readresult = Readresult & vbNewLine & ReadChunk
                     Loop Until ReadChunk = Nothing
 
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
 
-                    textReader.Close()
+                    If Not textReader Is Nothing Then textReader.Close()
                 End Try
                 'The next section is used to display the LG form last access date/time
                 '----------------------------------------------------------------------------------------------
@@ -573,9 +594,12 @@ Partial Public Class MainMenu
                             LgChunk = LgRdrDr.ReadToEnd
                             LgRdRslt = LgRdRslt & vbNewLine & LgChunk
                         Loop Until LgChunk = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
 
-                        LgRdrDr.Close()
+                        If Not LgRdrDr Is Nothing Then LgRdrDr.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -671,9 +695,12 @@ Partial Public Class MainMenu
 
                     Loop Until ReadChunk = Nothing
 
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
 
-                    textReader.Close()
+                    If Not textReader Is Nothing Then textReader.Close()
                 End Try
                 'The next section is used to display the LG form last access date/time
                 '----------------------------------------------------------------------------------------------
@@ -719,9 +746,12 @@ Partial Public Class MainMenu
                             LgChunk = LgRdrDr.ReadToEnd
                             LgRdRslt = LgRdRslt & vbNewLine & LgChunk
                         Loop Until LgChunk = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
 
-                        LgRdrDr.Close()
+                        If Not LgRdrDr Is Nothing Then LgRdrDr.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -816,9 +846,12 @@ Partial Public Class MainMenu
                     Loop Until ReadChunk = Nothing
 
 
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
 
-                    textReader.Close()
+                    If Not textReader Is Nothing Then textReader.Close()
 
                 End Try
                 'The next section is used to display the LG form last access date/time
@@ -867,9 +900,12 @@ Partial Public Class MainMenu
                             LgRdRslt = LgRdRslt & vbNewLine & LgChunk
                         Loop Until LgChunk = Nothing
 
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
 
-                        LgRdrDr.Close()
+                        If Not LgRdrDr Is Nothing Then LgRdrDr.Close()
 
                     End Try
 

@@ -62,9 +62,12 @@ Partial Public Class MainMenu
                         ReadFormText = ReadFormText & vbNewLine & line
                     Loop Until line = Nothing
 
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
 
-                    sr.Close()
+                    If Not sr Is Nothing Then sr.Close()
 
 
                 End Try
@@ -110,9 +113,12 @@ Partial Public Class MainMenu
                                 LGReadFormText = LGReadFormText & vbNewLine & LGline
                             Loop Until LGline = Nothing
 
+                        Catch ex As Exception
+                            MessageBox.Show(ex.Message)
+                            Exit Sub
                         Finally
 
-                            srLG.Close()
+                            If Not srLG Is Nothing Then srLG.Close()
 
 
                         End Try
@@ -193,9 +199,12 @@ Partial Public Class MainMenu
                         ReadFormText = ReadFormText & vbNewLine & line
                     Loop Until line = Nothing
 
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
 
-                    sr.Close()
+                    If Not sr Is Nothing Then sr.Close()
 
 
                 End Try
@@ -237,9 +246,12 @@ Partial Public Class MainMenu
                                 LGReadFormText = LGReadFormText & vbNewLine & LGline
                             Loop Until LGline = Nothing
 
+                        Catch ex As Exception
+                            MessageBox.Show(ex.Message)
+                            Exit Sub
                         Finally
 
-                            srLG.Close()
+                            If Not srLG Is Nothing Then srLG.Close()
 
 
                         End Try

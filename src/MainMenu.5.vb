@@ -330,8 +330,11 @@ Partial Public Class MainMenu
                         RdLn = SR.ReadToEnd
                         SbLns = SbLns & vbCrLf & RdLn
                     Loop Until RdLn = vbNullString
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    SR.Close()
+                    If Not SR Is Nothing Then SR.Close()
                 End Try
                 Dim flmdte As Date
                 ' The last write time is read after the reader is closed, and it is shown before
@@ -377,8 +380,11 @@ Partial Public Class MainMenu
                                 RdLn = SR.ReadToEnd
                                 SbLns = SbLns & vbCrLf & RdLn
                             Loop Until RdLn = vbNullString
+                        Catch ex As Exception
+                            MessageBox.Show(ex.Message)
+                            Exit Sub
                         Finally
-                            SR.Close()
+                            If Not SR Is Nothing Then SR.Close()
                         End Try
                         ViewBox.Clear()
                         ViewBox.Visible = True

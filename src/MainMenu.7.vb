@@ -209,8 +209,11 @@ Partial Public Class MainMenu
                         'Add text to the line box
                         strLine &= VbCrLf & str
                     Loop Until str = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    sr1.Close()
+                    If Not sr1 Is Nothing Then sr1.Close()
                 End Try
 
                 'Grab the file and display dates
@@ -256,8 +259,11 @@ Partial Public Class MainMenu
                             'Add text to the list box
                             strLine = strLine & VbCrLf & str
                         Loop Until str = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        sr2.Close()
+                        If Not sr2 Is Nothing Then sr2.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -371,8 +377,11 @@ Partial Public Class MainMenu
                         'Add text to the line box
                         strLine &= VbCrLf & str
                     Loop Until str = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    sr1.Close()
+                    If Not sr1 Is Nothing Then sr1.Close()
                 End Try
 
                 'Grab the file and display dates
@@ -412,8 +421,11 @@ Partial Public Class MainMenu
                             'Add text to the line box
                             strLine = strLine & VbCrLf & str
                         Loop Until str = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        sr2.Close()
+                        If Not sr2 Is Nothing Then sr2.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -491,8 +503,11 @@ Partial Public Class MainMenu
                         'Add text to the line box
                         strLine &= VbCrLf & str
                     Loop Until str = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    sr1.Close()
+                    If Not sr1 Is Nothing Then sr1.Close()
                 End Try
 
                 'Grab the file and display dates
@@ -530,8 +545,11 @@ Partial Public Class MainMenu
                             'Add text to the line box
                             strLine = strLine & VbCrLf & str
                         Loop Until str = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        sr2.Close()
+                        If Not sr2 Is Nothing Then sr2.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -611,8 +629,11 @@ Partial Public Class MainMenu
                         'Add text to the line box
                         strLine &= VbCrLf & str
                     Loop Until str = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    sr1.Close()
+                    If Not sr1 Is Nothing Then sr1.Close()
                 End Try
 
                 'Grab the file and display dates
@@ -651,8 +672,11 @@ Partial Public Class MainMenu
                             'Add text to the line box
                             strLine = strLine & VbCrLf & str
                         Loop Until str = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        sr2.Close()
+                        If Not sr2 Is Nothing Then sr2.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -729,8 +753,11 @@ Partial Public Class MainMenu
                         'Add text to the list box
                         strLine &= VbCrLf & str
                     Loop Until str = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    sr1.Close()
+                    If Not sr1 Is Nothing Then sr1.Close()
                 End Try
 
                 'Grab the file and display dates
@@ -768,8 +795,11 @@ Partial Public Class MainMenu
                             'Add text to the line box
                             strLine = strLine & VbCrLf & str
                         Loop Until str = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        sr2.Close()
+                        If Not sr2 Is Nothing Then sr2.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True

@@ -76,9 +76,12 @@ Partial Public Class MainMenu
                         'Writes the text to the Form
                         LineString = LineString & vbCrLf & rLG
                     Loop Until rLG = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
                     'The form  is closed at this point
-                    File.Close()
+                    If Not File Is Nothing Then File.Close()
                 End Try
                 ' Read after the reader is closed, from the same path. GetLastWriteTime reports
                 ' local time.
@@ -124,8 +127,11 @@ Partial Public Class MainMenu
                             LG = File.ReadToEnd
                             LineString = LineString & vbCrLf & LG
                         Loop Until LG = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        File.Close()
+                        If Not File Is Nothing Then File.Close()
                     End Try
                     ' Same view and menu state as an opened saved copy, so Save writes the
                     ' filled-in template into the profile folder under LGForm.
@@ -281,9 +287,12 @@ Partial Public Class MainMenu
                         'Writes the text to the Form
                         LineString = LineString & vbCrLf & rLG
                     Loop Until rLG = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
                     'The form  is closed at this point
-                    File.Close()
+                    If Not File Is Nothing Then File.Close()
                 End Try
                 Dim dTime As Date = IO.File.GetLastWriteTime("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                 MessageBox.Show(dTime, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -317,8 +326,11 @@ Partial Public Class MainMenu
                             LG = File.ReadToEnd
                             LineString = LineString & vbCrLf & LG
                         Loop Until LG = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        File.Close()
+                        If Not File Is Nothing Then File.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -394,9 +406,12 @@ Partial Public Class MainMenu
                         'Writes the text to the Form
                         LineString = LineString & vbCrLf & rLG
                     Loop Until rLG = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
                     'The form  is closed at this point
-                    File.Close()
+                    If Not File Is Nothing Then File.Close()
                 End Try
                 Dim dTime As Date = IO.File.GetLastWriteTime("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                 MessageBox.Show(dTime, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -430,8 +445,11 @@ Partial Public Class MainMenu
                             LG = File.ReadToEnd
                             LineString = LineString & vbCrLf & LG
                         Loop Until LG = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        File.Close()
+                        If Not File Is Nothing Then File.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -507,9 +525,12 @@ Partial Public Class MainMenu
                         'Writes the text to the Form
                         LineString = LineString & vbCrLf & rLG
                     Loop Until rLG = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
                     'The form  is closed at this point
-                    File.Close()
+                    If Not File Is Nothing Then File.Close()
                 End Try
                 Dim dTime As Date = IO.File.GetLastWriteTime("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                 MessageBox.Show(dTime, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -543,8 +564,11 @@ Partial Public Class MainMenu
                             LG = File.ReadToEnd
                             LineString = LineString & vbCrLf & LG
                         Loop Until LG = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        File.Close()
+                        If Not File Is Nothing Then File.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -620,9 +644,12 @@ Partial Public Class MainMenu
                         'Writes the text to the Form
                         LineString = LineString & vbCrLf & rLG
                     Loop Until rLG = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
                     'The form  is closed at this point
-                    File.Close()
+                    If Not File Is Nothing Then File.Close()
                 End Try
                 Dim dTime As Date = IO.File.GetLastWriteTime("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                 MessageBox.Show(dTime, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -656,8 +683,11 @@ Partial Public Class MainMenu
                             LG = File.ReadToEnd
                             LineString = LineString & vbCrLf & LG
                         Loop Until LG = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        File.Close()
+                        If Not File Is Nothing Then File.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -732,9 +762,12 @@ Partial Public Class MainMenu
                         'Writes the text to the Form
                         LineString = LineString & vbCrLf & rLG
                     Loop Until rLG = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
                     'The form  is closed at this point
-                    File.Close()
+                    If Not File Is Nothing Then File.Close()
                 End Try
                 Dim dTime As Date = IO.File.GetLastWriteTime("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                 MessageBox.Show(dTime, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -768,8 +801,11 @@ Partial Public Class MainMenu
                             LG = File.ReadToEnd
                             LineString = LineString & vbCrLf & LG
                         Loop Until LG = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        File.Close()
+                        If Not File Is Nothing Then File.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True

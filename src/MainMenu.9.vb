@@ -51,10 +51,13 @@ Partial Public Class MainMenu
                         sRwTxt = sReader.ReadToEnd
                         strmFile &= vbCrLf & sRwTxt
                     Loop While sRwTxt <> Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
                     ' Close releases the file before its timestamp is read and before the user
                     ' starts editing it.
-                    sReader.Close()
+                    If Not sReader Is Nothing Then sReader.Close()
                 End Try
                 ' GetLastWriteTime gives the last write in local time.
                 Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & SvsFm)
@@ -92,8 +95,11 @@ Partial Public Class MainMenu
                             sRwTxt = sReader.ReadToEnd
                             strmFile2 &= vbCrLf & sRwTxt
                         Loop While sRwTxt <> Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        sReader.Close()
+                        If Not sReader Is Nothing Then sReader.Close()
                     End Try
                     ' No last-update date is shown here, since the template is not the user's
                     ' copy.
@@ -162,8 +168,11 @@ Partial Public Class MainMenu
                         sRwTxt = sReader.ReadToEnd
                         strmFile &= vbCrLf & sRwTxt
                     Loop While sRwTxt <> Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    sReader.Close()
+                    If Not sReader Is Nothing Then sReader.Close()
                 End Try
                 Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & BkMscFm)
                 MessageBox.Show(Dt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -193,8 +202,11 @@ Partial Public Class MainMenu
                             sRwTxt = sReader.ReadToEnd
                             strmFile2 &= vbCrLf & sRwTxt
                         Loop While sRwTxt <> Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        sReader.Close()
+                        If Not sReader Is Nothing Then sReader.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -253,8 +265,11 @@ Partial Public Class MainMenu
                         sRwTxt = sReader.ReadToEnd
                         strmFile &= vbCrLf & sRwTxt
                     Loop While sRwTxt <> Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    sReader.Close()
+                    If Not sReader Is Nothing Then sReader.Close()
                 End Try
                 Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & EmpCntrct)
                 MessageBox.Show(Dt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -284,8 +299,11 @@ Partial Public Class MainMenu
                             sRwTxt = sReader.ReadToEnd
                             strmFile2 &= vbCrLf & sRwTxt
                         Loop While sRwTxt <> Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        sReader.Close()
+                        If Not sReader Is Nothing Then sReader.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -344,8 +362,11 @@ Partial Public Class MainMenu
                         sRwTxt = sReader.ReadToEnd
                         strmFile &= vbCrLf & sRwTxt
                     Loop While sRwTxt <> Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    sReader.Close()
+                    If Not sReader Is Nothing Then sReader.Close()
                 End Try
                 Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & EmpMisc)
                 MessageBox.Show(Dt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -375,8 +396,11 @@ Partial Public Class MainMenu
                             sRwTxt = sReader.ReadToEnd
                             strmFile2 &= vbCrLf & sRwTxt
                         Loop While sRwTxt <> Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        sReader.Close()
+                        If Not sReader Is Nothing Then sReader.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -435,8 +459,11 @@ Partial Public Class MainMenu
                         sRwTxt = sReader.ReadToEnd
                         strmFile &= vbCrLf & sRwTxt
                     Loop While sRwTxt <> Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    sReader.Close()
+                    If Not sReader Is Nothing Then sReader.Close()
                 End Try
                 Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & ContactL)
                 MessageBox.Show(Dt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -466,8 +493,11 @@ Partial Public Class MainMenu
                             sRwTxt = sReader.ReadToEnd
                             strmFile2 &= vbCrLf & sRwTxt
                         Loop While sRwTxt <> Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        sReader.Close()
+                        If Not sReader Is Nothing Then sReader.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -526,8 +556,11 @@ Partial Public Class MainMenu
                         sRwTxt = sReader.ReadToEnd
                         strmFile &= vbCrLf & sRwTxt
                     Loop While sRwTxt <> Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    sReader.Close()
+                    If Not sReader Is Nothing Then sReader.Close()
                 End Try
                 Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & RlEstteF)
                 MessageBox.Show(Dt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -557,8 +590,11 @@ Partial Public Class MainMenu
                             sRwTxt = sReader.ReadToEnd
                             strmFile2 &= vbCrLf & sRwTxt
                         Loop While sRwTxt <> Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        sReader.Close()
+                        If Not sReader Is Nothing Then sReader.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True

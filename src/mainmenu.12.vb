@@ -58,10 +58,13 @@ Partial Public Class MainMenu
                         SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
 
                     Loop Until exportCode = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
                     ' Closing in Finally releases the file handle even when ReadToEnd throws, so a
                     ' later save to the same path is not blocked by this reader.
-                    sreader.Close()
+                    If Not sreader Is Nothing Then sreader.Close()
                 End Try
                 ' Runs only after a successful read, so the file exists and the time is its real
                 ' last write, in local time.
@@ -100,8 +103,11 @@ Partial Public Class MainMenu
                             exportCode = sreader.ReadToEnd()
                             SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
                         Loop Until exportCode = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        sreader.Close()
+                        If Not sreader Is Nothing Then sreader.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -166,8 +172,11 @@ Partial Public Class MainMenu
                         SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
 
                     Loop Until exportCode = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    sreader.Close()
+                    If Not sreader Is Nothing Then sreader.Close()
                 End Try
                 Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Clubs.txt")
                 MessageBox.Show(CStr(FileDate), "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -196,8 +205,11 @@ Partial Public Class MainMenu
                             exportCode = sreader.ReadToEnd()
                             SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
                         Loop Until exportCode = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        sreader.Close()
+                        If Not sreader Is Nothing Then sreader.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -255,8 +267,11 @@ Partial Public Class MainMenu
                         SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
 
                     Loop Until exportCode = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    sreader.Close()
+                    If Not sreader Is Nothing Then sreader.Close()
                 End Try
                 Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Assns.txt")
                 MessageBox.Show(CStr(FileDate), "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -285,8 +300,11 @@ Partial Public Class MainMenu
                             exportCode = sreader.ReadToEnd()
                             SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
                         Loop Until exportCode = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        sreader.Close()
+                        If Not sreader Is Nothing Then sreader.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -347,8 +365,11 @@ Partial Public Class MainMenu
                         SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
 
                     Loop Until exportCode = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    sreader.Close()
+                    If Not sreader Is Nothing Then sreader.Close()
                 End Try
                 ' Only reached after the read succeeded, so the date is the real last write of
                 ' this file.
@@ -379,8 +400,11 @@ Partial Public Class MainMenu
                             exportCode = sreader.ReadToEnd()
                             SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
                         Loop Until exportCode = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        sreader.Close()
+                        If Not sreader Is Nothing Then sreader.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -441,8 +465,11 @@ Partial Public Class MainMenu
                         SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
 
                     Loop Until exportCode = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    sreader.Close()
+                    If Not sreader Is Nothing Then sreader.Close()
                 End Try
                 Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + VPNlookup + dbs + "Insurance-Misc.txt")
                 MessageBox.Show(CStr(FileDate), "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -473,8 +500,11 @@ Partial Public Class MainMenu
                             exportCode = sreader.ReadToEnd()
                             SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
                         Loop Until exportCode = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        sreader.Close()
+                        If Not sreader Is Nothing Then sreader.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True
@@ -533,8 +563,11 @@ Partial Public Class MainMenu
                         SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
 
                     Loop Until exportCode = Nothing
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 Finally
-                    sreader.Close()
+                    If Not sreader Is Nothing Then sreader.Close()
                 End Try
                 Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + VPNlookup + dbs + "Insurance-Homeowners.txt")
                 MessageBox.Show(CStr(FileDate), "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -563,8 +596,11 @@ Partial Public Class MainMenu
                             exportCode = sreader.ReadToEnd()
                             SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
                         Loop Until exportCode = Nothing
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Exit Sub
                     Finally
-                        sreader.Close()
+                        If Not sreader Is Nothing Then sreader.Close()
                     End Try
                     ViewBox.Clear()
                     ViewBox.Visible = True

@@ -67,6 +67,19 @@ Public Class ProfileTests
     End Sub
 
     <Fact>
+    Public Sub AListedFormWhoseFileIsGoneShowsTheFileErrorAndOpensNothing()
+        Fixture.Profile("Smith", "Banking-Checking")
+        Fixture.Activate(Main, "Smith")
+        File.Delete("/LLOrganizer/Smith/Banking-Checking.txt")
+        Dim d As New Dialogs()
+        d.Click("").Run(AddressOf Main.muBnkChck.PerformClick)
+
+        Assert.Contains("Banking-Checking.txt", d.Seen(0))
+        Assert.False(Main.ViewBox.Visible)
+        Assert.True(Main.muTools.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub DeleteRemovesTheSavedFormAndClosesIt()
         Fixture.Profile("Smith", "Banking-Checking")
         Fixture.Activate(Main, "Smith")
