@@ -54,12 +54,11 @@ Partial Public Class MainMenu
                     objReader = New System.IO.StreamReader("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                     ' ReadToEnd returns the whole file on the first pass and an empty string on
                     ' the next. In Visual Basic an empty string equals Nothing, so the loop stops
-                    ' after the second pass. A 40-character file thus yields CRLF, the 40
-                    ' characters, then CRLF again, 44 characters in all; an empty file yields a
-                    ' single CRLF.
+                    ' after the second pass. A 40-character file thus yields the same 40
+                    ' characters.
                     Do
                         sLine = objReader.ReadToEnd()
-                        SrM = SrM & vbCrLf & sLine
+                        SrM = SrM & sLine
                     Loop Until sLine = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -105,9 +104,8 @@ Partial Public Class MainMenu
                             objReader2 = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGFile)
                             Do
                                 sLine2 = objReader2.ReadToEnd()
-                                ' Same two-pass read as above, so the template text is wrapped in
-                                ' a leading and trailing CRLF.
-                                SrM = SrM & vbCrLf & sLine2
+                                ' Same two-pass read as above.
+                                SrM = SrM & sLine2
                             Loop Until sLine2 = Nothing
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)
@@ -183,10 +181,10 @@ Partial Public Class MainMenu
                 Try
                     objReader = New System.IO.StreamReader("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                     ' Two passes: the whole file, then an empty string that equals Nothing; the
-                    ' text gains a CRLF before and after.
+                    ' text is the file as saved.
                     Do
                         sLine = objReader.ReadToEnd()
-                        SrM = SrM & vbCrLf & sLine
+                        SrM = SrM & sLine
                     Loop Until sLine = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -224,7 +222,7 @@ Partial Public Class MainMenu
                             objReader2 = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGFile)
                             Do
                                 sLine2 = objReader2.ReadToEnd()
-                                SrM = SrM & vbCrLf & sLine2
+                                SrM = SrM & sLine2
                             Loop Until sLine2 = Nothing
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)
@@ -296,10 +294,10 @@ Partial Public Class MainMenu
                 Try
                     objReader = New System.IO.StreamReader("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                     ' Two passes: the whole file, then an empty string that equals Nothing; the
-                    ' text gains a CRLF before and after.
+                    ' text is the file as saved.
                     Do
                         sLine = objReader.ReadToEnd()
-                        SrM = SrM & vbCrLf & sLine
+                        SrM = SrM & sLine
                     Loop Until sLine = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -337,7 +335,7 @@ Partial Public Class MainMenu
                             objReader2 = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGFile)
                             Do
                                 sLine2 = objReader2.ReadToEnd()
-                                SrM = SrM & vbCrLf & sLine2
+                                SrM = SrM & sLine2
                             Loop Until sLine2 = Nothing
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)
@@ -410,10 +408,10 @@ Partial Public Class MainMenu
                 Try
                     objReader = New System.IO.StreamReader("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                     ' Two passes: the whole file, then an empty string that equals Nothing; the
-                    ' text gains a CRLF before and after.
+                    ' text is the file as saved.
                     Do
                         sLine = objReader.ReadToEnd()
-                        SrM = SrM & vbCrLf & sLine
+                        SrM = SrM & sLine
                     Loop Until sLine = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -451,7 +449,7 @@ Partial Public Class MainMenu
                             objReader2 = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGFile)
                             Do
                                 sLine2 = objReader2.ReadToEnd()
-                                SrM = SrM & vbCrLf & sLine2
+                                SrM = SrM & sLine2
                             Loop Until sLine2 = Nothing
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)
@@ -525,10 +523,10 @@ Partial Public Class MainMenu
                 Try
                     objReader = New System.IO.StreamReader("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                     ' Two passes: the whole file, then an empty string that equals Nothing; the
-                    ' text gains a CRLF before and after.
+                    ' text is the file as saved.
                     Do
                         sLine = objReader.ReadToEnd()
-                        SrM = SrM & vbCrLf & sLine
+                        SrM = SrM & sLine
                     Loop Until sLine = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -566,7 +564,7 @@ Partial Public Class MainMenu
                             objReader2 = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGFile)
                             Do
                                 sLine2 = objReader2.ReadToEnd()
-                                SrM = SrM & vbCrLf & sLine2
+                                SrM = SrM & sLine2
                             Loop Until sLine2 = Nothing
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)
@@ -638,10 +636,10 @@ Partial Public Class MainMenu
                 Try
                     objReader = New System.IO.StreamReader("\LLOrganizer\" & StrDat & BkSlsh & LGFile)
                     ' Two passes: the whole file, then an empty string that equals Nothing; the
-                    ' text gains a CRLF before and after.
+                    ' text is the file as saved.
                     Do
                         sLine = objReader.ReadToEnd()
-                        SrM = SrM & vbCrLf & sLine
+                        SrM = SrM & sLine
                     Loop Until sLine = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -679,7 +677,7 @@ Partial Public Class MainMenu
                             objReader2 = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGFile)
                             Do
                                 sLine2 = objReader2.ReadToEnd()
-                                SrM = SrM & vbCrLf & sLine2
+                                SrM = SrM & sLine2
                             Loop Until sLine2 = Nothing
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)

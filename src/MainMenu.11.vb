@@ -49,10 +49,10 @@ Partial Public Class MainMenu
                     Dim strLine As String
                     ' The first ReadToEnd returns the whole file and the second returns "". VB
                     ' treats "" = Nothing as True, so the loop runs exactly twice. A file holding
-                    ' "Policy" reaches the editor as vbCrLf & "Policy" & vbCrLf.
+                    ' "Policy" reaches the editor as "Policy".
                     Do
                         strLine = strmReader.ReadToEnd
-                        strFileText = strFileText & vbCrLf & strLine
+                        strFileText = strFileText & strLine
                     Loop Until strLine = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -96,7 +96,7 @@ Partial Public Class MainMenu
                         Dim strLine As String
                         Do
                             strLine = strmReader.ReadToEnd
-                            strFileText = strFileText & vbCrLf & strLine
+                            strFileText = strFileText & strLine
                         Loop Until strLine = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -174,10 +174,10 @@ Partial Public Class MainMenu
                     strmReader = New StreamReader("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
                     Dim strLine As String
                     ' This runs twice: once for the whole file, once for "", which VB compares
-                    ' equal to Nothing. The text gains a leading and a trailing vbCrLf.
+                    ' equal to Nothing. The text is the file as saved.
                     Do
                         strLine = strmReader.ReadToEnd
-                        strFileText = strFileText & vbCrLf & strLine
+                        strFileText = strFileText & strLine
                     Loop Until strLine = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -214,7 +214,7 @@ Partial Public Class MainMenu
                         Dim strLine As String
                         Do
                             strLine = strmReader.ReadToEnd
-                            strFileText = strFileText & vbCrLf & strLine
+                            strFileText = strFileText & strLine
                         Loop Until strLine = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -285,10 +285,10 @@ Partial Public Class MainMenu
                 Try
                     strmReader = New StreamReader("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
                     Dim strLine As String
-                    ' This runs twice, so the text gains a leading and a trailing vbCrLf.
+                    ' This runs twice; the text is the file as saved.
                     Do
                         strLine = strmReader.ReadToEnd
-                        strFileText = strFileText & vbCrLf & strLine
+                        strFileText = strFileText & strLine
                     Loop Until strLine = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -325,7 +325,7 @@ Partial Public Class MainMenu
                         Dim strLine As String
                         Do
                             strLine = strmReader.ReadToEnd
-                            strFileText = strFileText & vbCrLf & strLine
+                            strFileText = strFileText & strLine
                         Loop Until strLine = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -394,10 +394,10 @@ Partial Public Class MainMenu
                 Try
                     strmReader = New StreamReader("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
                     Dim strLine As String
-                    ' This runs twice, so the text gains a leading and a trailing vbCrLf.
+                    ' This runs twice; the text is the file as saved.
                     Do
                         strLine = strmReader.ReadToEnd
-                        strFileText = strFileText & vbCrLf & strLine
+                        strFileText = strFileText & strLine
                     Loop Until strLine = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -434,7 +434,7 @@ Partial Public Class MainMenu
                         Dim strLine As String
                         Do
                             strLine = strmReader.ReadToEnd
-                            strFileText = strFileText & vbCrLf & strLine
+                            strFileText = strFileText & strLine
                         Loop Until strLine = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -504,10 +504,10 @@ Partial Public Class MainMenu
                 Try
                     strmReader = New StreamReader("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
                     Dim strLine As String
-                    ' This runs twice, so the text gains a leading and a trailing vbCrLf.
+                    ' This runs twice; the text is the file as saved.
                     Do
                         strLine = strmReader.ReadToEnd
-                        strFileText = strFileText & vbCrLf & strLine
+                        strFileText = strFileText & strLine
                     Loop Until strLine = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -544,7 +544,7 @@ Partial Public Class MainMenu
                         Dim strLine As String
                         Do
                             strLine = strmReader.ReadToEnd
-                            strFileText = strFileText & vbCrLf & strLine
+                            strFileText = strFileText & strLine
                         Loop Until strLine = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -613,10 +613,10 @@ Partial Public Class MainMenu
                 Try
                     strmReader = New StreamReader("\LLOrganizer\" & LLOrg & BkSlsh & SelectedForm)
                     Dim strLine As String
-                    ' This runs twice, so the text gains a leading and a trailing vbCrLf.
+                    ' This runs twice; the text is the file as saved.
                     Do
                         strLine = strmReader.ReadToEnd
-                        strFileText = strFileText & vbCrLf & strLine
+                        strFileText = strFileText & strLine
                     Loop Until strLine = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -653,7 +653,7 @@ Partial Public Class MainMenu
                         Dim strLine As String
                         Do
                             strLine = strmReader.ReadToEnd
-                            strFileText = strFileText & vbCrLf & strLine
+                            strFileText = strFileText & strLine
                         Loop Until strLine = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)

@@ -59,10 +59,9 @@ Partial Public Class MainMenu
 					Do
 						' ReadToEnd returns the whole file on the first pass and "" on the second.
 						' VB treats "" = Nothing as True, so the loop stops after two passes. A
-						' file holding "abc" becomes CrLf & "abc" & CrLf, and an empty file
-						' becomes a lone CrLf.
+						' file holding "abc" becomes "abc".
 						sLine = SR.ReadToEnd()
-						FileContents = FileContents + ControlChars.CrLf + sLine
+						FileContents = FileContents + sLine
 					Loop Until sLine = Nothing
 				Catch ex As Exception
 					MessageBox.Show(ex.Message)
@@ -107,7 +106,7 @@ Partial Public Class MainMenu
 						sr = New StreamReader("\Program Files\Common Files\LG Templates\" + LgFile)
 						Do
 							sLine = sr.ReadToEnd()
-							FileContents = FileContents + ControlChars.CrLf + sLine
+							FileContents = FileContents + sLine
 						Loop Until sLine = Nothing
 					Catch ex As Exception
 						MessageBox.Show(ex.Message)
@@ -191,7 +190,7 @@ Partial Public Class MainMenu
 					SR = New StreamReader("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 					Do
 						sLine = SR.ReadToEnd()
-						FileContents = FileContents + ControlChars.CrLf + sLine
+						FileContents = FileContents + sLine
 					Loop Until sLine = Nothing
 				Catch ex As Exception
 					MessageBox.Show(ex.Message)
@@ -227,7 +226,7 @@ Partial Public Class MainMenu
 						sr = New StreamReader("\Program Files\Common Files\LG Templates\" + LgFile)
 						Do
 							sLine = sr.ReadToEnd()
-							FileContents = FileContents + ControlChars.CrLf + sLine
+							FileContents = FileContents + sLine
 						Loop Until sLine = Nothing
 					Catch ex As Exception
 						MessageBox.Show(ex.Message)
@@ -303,7 +302,7 @@ Partial Public Class MainMenu
 					SR = New StreamReader("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 					Do
 						sLine = SR.ReadToEnd()
-						FileContents = FileContents + ControlChars.CrLf + sLine
+						FileContents = FileContents + sLine
 					Loop Until sLine = Nothing
 				Catch ex As Exception
 					MessageBox.Show(ex.Message)
@@ -339,7 +338,7 @@ Partial Public Class MainMenu
 						sr = New StreamReader("\Program Files\Common Files\LG Templates\" + LgFile)
 						Do
 							sLine = sr.ReadToEnd()
-							FileContents = FileContents + ControlChars.CrLf + sLine
+							FileContents = FileContents + sLine
 						Loop Until sLine = Nothing
 					Catch ex As Exception
 						MessageBox.Show(ex.Message)
@@ -416,7 +415,7 @@ Partial Public Class MainMenu
 					SR = New StreamReader("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 					Do
 						sLine = SR.ReadToEnd()
-						FileContents = FileContents + ControlChars.CrLf + sLine
+						FileContents = FileContents + sLine
 					Loop Until sLine = Nothing
 				Catch ex As Exception
 					MessageBox.Show(ex.Message)
@@ -452,7 +451,7 @@ Partial Public Class MainMenu
 						sr = New StreamReader("\Program Files\Common Files\LG Templates\" + LgFile)
 						Do
 							sLine = sr.ReadToEnd()
-							FileContents = FileContents + ControlChars.CrLf + sLine
+							FileContents = FileContents + sLine
 						Loop Until sLine = Nothing
 					Catch ex As Exception
 						MessageBox.Show(ex.Message)
@@ -528,7 +527,7 @@ Partial Public Class MainMenu
 					SR = New StreamReader("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 					Do
 						sLine = SR.ReadToEnd()
-						FileContents = FileContents + ControlChars.CrLf + sLine
+						FileContents = FileContents + sLine
 					Loop Until sLine = Nothing
 				Catch ex As Exception
 					MessageBox.Show(ex.Message)
@@ -564,7 +563,7 @@ Partial Public Class MainMenu
 						sr = New StreamReader("\Program Files\Common Files\LG Templates\" + LgFile)
 						Do
 							sLine = sr.ReadToEnd()
-							FileContents = FileContents + ControlChars.CrLf + sLine
+							FileContents = FileContents + sLine
 						Loop Until sLine = Nothing
 					Catch ex As Exception
 						MessageBox.Show(ex.Message)
@@ -640,7 +639,7 @@ Partial Public Class MainMenu
 					SR = New StreamReader("\LLOrganizer\" + LLName + BkSlsh + LgFile)
 					Do
 						sLine = SR.ReadToEnd()
-						FileContents = FileContents + ControlChars.CrLf + sLine
+						FileContents = FileContents + sLine
 					Loop Until sLine = Nothing
 				Catch ex As Exception
 					MessageBox.Show(ex.Message)
@@ -676,7 +675,7 @@ Partial Public Class MainMenu
 						sr = New StreamReader("\Program Files\Common Files\LG Templates\" + LgFile)
 						Do
 							sLine = sr.ReadToEnd()
-							FileContents = FileContents + ControlChars.CrLf + sLine
+							FileContents = FileContents + sLine
 						Loop Until sLine = Nothing
 					Catch ex As Exception
 						MessageBox.Show(ex.Message)

@@ -59,12 +59,11 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					' to supply it.
 					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
 					' The first ReadToEnd returns the whole file and the second returns "", which
-					' compares equal to vbNullString and ends the loop. Each pass first adds a
-					' CrLf. A file holding "abc" ends up as CrLf & "abc" & CrLf, and an empty file
-					' gives a single CrLf.
+					' compares equal to vbNullString and ends the loop. A file holding "abc" ends
+					' up as "abc".
 					Do
 						ThisText = tr.ReadToEnd
-						TextFld = TextFld + ControlChars.CrLf + ThisText
+						TextFld = TextFld + ThisText
 					Loop Until ThisText = vbNullString
 				Catch ex As Exception
 					MessageBox.Show(ex.Message)
@@ -111,7 +110,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 						tr = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & (DayLgForm))
 						Do
 							ThisText = tr.ReadToEnd
-							TextFld = TextFld + ControlChars.CrLf + ThisText
+							TextFld = TextFld + ThisText
 						Loop Until ThisText = vbNullString
 					Catch ex As Exception
 						MessageBox.Show(ex.Message)
@@ -201,11 +200,10 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 				Dim ThisBGSSID As String = ShareClass.SharedValue
 				Try
 					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
-					' The read adds a leading CrLf and, for a non-empty file, a trailing CrLf, as
-					' in the Homeowners Associations record.
+					' The read gives the file as saved, as in the Homeowners Associations record.
 					Do
 						ThisText = tr.ReadToEnd
-						TextFld = TextFld + ControlChars.CrLf + ThisText
+						TextFld = TextFld + ThisText
 					Loop Until ThisText = vbNullString
 				Catch ex As Exception
 					MessageBox.Show(ex.Message)
@@ -241,7 +239,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 						tr = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & (DayLgForm))
 						Do
 							ThisText = tr.ReadToEnd
-							TextFld = TextFld + ControlChars.CrLf + ThisText
+							TextFld = TextFld + ThisText
 						Loop Until ThisText = vbNullString
 					Catch ex As Exception
 						MessageBox.Show(ex.Message)
@@ -325,7 +323,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
 					Do
 						ThisText = tr.ReadToEnd
-						TextFld = TextFld + ControlChars.CrLf + ThisText
+						TextFld = TextFld + ThisText
 					Loop Until ThisText = vbNullString
 				Catch ex As Exception
 					MessageBox.Show(ex.Message)
@@ -361,7 +359,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 						tr = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & (DayLgForm))
 						Do
 							ThisText = tr.ReadToEnd
-							TextFld = TextFld + ControlChars.CrLf + ThisText
+							TextFld = TextFld + ThisText
 						Loop Until ThisText = vbNullString
 					Catch ex As Exception
 						MessageBox.Show(ex.Message)
@@ -445,7 +443,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
 					Do
 						ThisText = tr.ReadToEnd
-						TextFld = TextFld + ControlChars.CrLf + ThisText
+						TextFld = TextFld + ThisText
 					Loop Until ThisText = vbNullString
 				Catch ex As Exception
 					MessageBox.Show(ex.Message)
@@ -481,7 +479,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 						tr = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & (DayLgForm))
 						Do
 							ThisText = tr.ReadToEnd
-							TextFld = TextFld + ControlChars.CrLf + ThisText
+							TextFld = TextFld + ThisText
 						Loop Until ThisText = vbNullString
 					Catch ex As Exception
 						MessageBox.Show(ex.Message)
@@ -565,7 +563,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
 					Do
 						ThisText = tr.ReadToEnd
-						TextFld = TextFld + ControlChars.CrLf + ThisText
+						TextFld = TextFld + ThisText
 					Loop Until ThisText = vbNullString
 				Catch ex As Exception
 					MessageBox.Show(ex.Message)
@@ -601,7 +599,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 						tr = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & (DayLgForm))
 						Do
 							ThisText = tr.ReadToEnd
-							TextFld = TextFld + ControlChars.CrLf + ThisText
+							TextFld = TextFld + ThisText
 						Loop Until ThisText = vbNullString
 					Catch ex As Exception
 						MessageBox.Show(ex.Message)
@@ -685,7 +683,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
 					Do
 						ThisText = tr.ReadToEnd
-						TextFld = TextFld + ControlChars.CrLf + ThisText
+						TextFld = TextFld + ThisText
 					Loop Until ThisText = vbNullString
 				Catch ex As Exception
 					MessageBox.Show(ex.Message)
@@ -721,7 +719,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 						tr = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & (DayLgForm))
 						Do
 							ThisText = tr.ReadToEnd
-							TextFld = TextFld + ControlChars.CrLf + ThisText
+							TextFld = TextFld + ThisText
 						Loop Until ThisText = vbNullString
 					Catch ex As Exception
 						MessageBox.Show(ex.Message)

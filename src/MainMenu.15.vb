@@ -70,10 +70,9 @@ Partial Public Class MainMenu
 
                         ' The first pass returns the whole file. A Visual Basic string compared
                         ' with = Nothing counts as equal when it is empty, so the second pass gets
-                        ' "" and ends the loop. A file holding "A" gives vbNewLine & "A" &
-                        ' vbNewLine, and an empty file gives vbNewLine alone.
+                        ' "" and ends the loop. A file holding "A" gives "A".
                         ReadChunk = textReader.ReadToEnd
-                        Readresult = Readresult & vbNewLine & ReadChunk
+                        Readresult = Readresult & ReadChunk
                     Loop Until ReadChunk = Nothing
 
                 Catch ex As Exception
@@ -134,10 +133,9 @@ Partial Public Class MainMenu
                         Dim LgChunk As String
                         Do
 
-                            ' This is the same two-pass read as the profile branch, so the
-                            ' template text also gets a leading and a trailing vbNewLine.
+                            ' This is the same two-pass read as the profile branch.
                             LgChunk = LgRdrDr.ReadToEnd
-                            LgRdRslt = LgRdRslt & vbNewLine & LgChunk
+                            LgRdRslt = LgRdRslt & LgChunk
                         Loop Until LgChunk = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -239,7 +237,7 @@ Partial Public Class MainMenu
                     Do
 
                         ReadChunk = textReader.ReadToEnd
-                        Readresult = Readresult & vbNewLine & ReadChunk
+                        Readresult = Readresult & ReadChunk
                     Loop Until ReadChunk = Nothing
 
                 Catch ex As Exception
@@ -292,7 +290,7 @@ Partial Public Class MainMenu
                         Do
 
                             LgChunk = LgRdrDr.ReadToEnd
-                            LgRdRslt = LgRdRslt & vbNewLine & LgChunk
+                            LgRdRslt = LgRdRslt & LgChunk
                         Loop Until LgChunk = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -390,7 +388,7 @@ Partial Public Class MainMenu
                     Do
 
                         ReadChunk = textReader.ReadToEnd
-                        Readresult = Readresult & vbNewLine & ReadChunk
+                        Readresult = Readresult & ReadChunk
                     Loop Until ReadChunk = Nothing
 
                 Catch ex As Exception
@@ -442,7 +440,7 @@ Partial Public Class MainMenu
                         Do
 
                             LgChunk = LgRdrDr.ReadToEnd
-                            LgRdRslt = LgRdRslt & vbNewLine & LgChunk
+                            LgRdRslt = LgRdRslt & LgChunk
                         Loop Until LgChunk = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -540,7 +538,7 @@ Partial Public Class MainMenu
                     Do
 
                         ReadChunk = textReader.ReadToEnd
-                        Readresult = Readresult & vbNewLine & ReadChunk
+                        Readresult = Readresult & ReadChunk
                     Loop Until ReadChunk = Nothing
 
                 Catch ex As Exception
@@ -592,7 +590,7 @@ Partial Public Class MainMenu
                         Do
 
                             LgChunk = LgRdrDr.ReadToEnd
-                            LgRdRslt = LgRdRslt & vbNewLine & LgChunk
+                            LgRdRslt = LgRdRslt & LgChunk
                         Loop Until LgChunk = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -691,7 +689,7 @@ Partial Public Class MainMenu
                     Do
 
                         ReadChunk = textReader.ReadToEnd
-                        Readresult = Readresult & vbNewLine & ReadChunk
+                        Readresult = Readresult & ReadChunk
 
                     Loop Until ReadChunk = Nothing
 
@@ -744,7 +742,7 @@ Partial Public Class MainMenu
                         Do
 
                             LgChunk = LgRdrDr.ReadToEnd
-                            LgRdRslt = LgRdRslt & vbNewLine & LgChunk
+                            LgRdRslt = LgRdRslt & LgChunk
                         Loop Until LgChunk = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -841,7 +839,7 @@ Partial Public Class MainMenu
                     Do
 
                         ReadChunk = textReader.ReadToEnd
-                        Readresult = Readresult & vbNewLine & ReadChunk
+                        Readresult = Readresult & ReadChunk
 
                     Loop Until ReadChunk = Nothing
 
@@ -897,7 +895,7 @@ Partial Public Class MainMenu
                         Do
 
                             LgChunk = LgRdrDr.ReadToEnd
-                            LgRdRslt = LgRdRslt & vbNewLine & LgChunk
+                            LgRdRslt = LgRdRslt & LgChunk
                         Loop Until LgChunk = Nothing
 
                     Catch ex As Exception

@@ -56,10 +56,10 @@ Partial Public Class MainMenu
 
                     ' The first ReadToEnd returns the whole file. The second returns an empty
                     ' string, which VB treats as equal to Nothing, so the loop ends. The result
-                    ' always starts with one added newline, even for an empty file.
+                    ' is the file as saved.
                     Do
                         line = sr.ReadToEnd()
-                        ReadFormText = ReadFormText & vbNewLine & line
+                        ReadFormText = ReadFormText & line
                     Loop Until line = Nothing
 
                 Catch ex As Exception
@@ -110,7 +110,7 @@ Partial Public Class MainMenu
 
                             Do
                                 LGline = srLG.ReadToEnd()
-                                LGReadFormText = LGReadFormText & vbNewLine & LGline
+                                LGReadFormText = LGReadFormText & LGline
                             Loop Until LGline = Nothing
 
                         Catch ex As Exception
@@ -196,7 +196,7 @@ Partial Public Class MainMenu
 
                     Do
                         line = sr.ReadToEnd()
-                        ReadFormText = ReadFormText & vbNewLine & line
+                        ReadFormText = ReadFormText & line
                     Loop Until line = Nothing
 
                 Catch ex As Exception
@@ -243,7 +243,7 @@ Partial Public Class MainMenu
 
                             Do
                                 LGline = srLG.ReadToEnd()
-                                LGReadFormText = LGReadFormText & vbNewLine & LGline
+                                LGReadFormText = LGReadFormText & LGline
                             Loop Until LGline = Nothing
 
                         Catch ex As Exception

@@ -324,11 +324,10 @@ Partial Public Class MainMenu
                     SR = New StreamReader("\LLOrganizer\" & srhdwn & BSlsh & FIL)
                     ' ReadToEnd returns the whole file on the first pass and an empty string on
                     ' the second. An empty string equals vbNullString in a VB comparison, so the
-                    ' loop ends. A file holding "abc" therefore loads as vbCrLf & "abc" & vbCrLf,
-                    ' and an empty file loads as a single vbCrLf.
+                    ' loop ends. A file holding "abc" therefore loads as "abc", exactly as saved.
                     Do
                         RdLn = SR.ReadToEnd
-                        SbLns = SbLns & vbCrLf & RdLn
+                        SbLns = SbLns & RdLn
                     Loop Until RdLn = vbNullString
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -374,11 +373,10 @@ Partial Public Class MainMenu
                             ' A form listed as missing opens from the shared template folder.
                             ' Nothing is written to the profile until the form is saved or closed.
                             SR = New StreamReader("\Program Files\Common Files\LG Templates\" & FIL)
-                            ' Uses the same two-pass read as the profile branch, so template text
-                            ' also gains a leading and a trailing line break.
+                            ' Uses the same two-pass read as the profile branch.
                             Do
                                 RdLn = SR.ReadToEnd
-                                SbLns = SbLns & vbCrLf & RdLn
+                                SbLns = SbLns & RdLn
                             Loop Until RdLn = vbNullString
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)

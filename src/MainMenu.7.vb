@@ -203,11 +203,10 @@ Partial Public Class MainMenu
                     Do
                         ' The first ReadToEnd returns the whole file and the second returns "",
                         ' which VB treats as equal to Nothing, so the loop runs twice. A file
-                        ' holding "abc" shows as CRLF & "abc" & CRLF. An empty file shows as a
-                        ' single CRLF.
+                        ' holding "abc" shows as "abc".
                         str = sr1.ReadToEnd()
                         'Add text to the line box
-                        strLine &= VbCrLf & str
+                        strLine &= str
                     Loop Until str = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -253,11 +252,10 @@ Partial Public Class MainMenu
                         ' last-update date is shown for a template.
                         sr2 = New StreamReader("\Program Files\Common Files\LG Templates\" & LLHead)
                         Do
-                            ' Template text is read with the same two passes, so it also gets a
-                            ' leading and trailing CRLF.
+                            ' Template text is read with the same two passes.
                             str = sr2.ReadToEnd()
                             'Add text to the list box
-                            strLine = strLine & VbCrLf & str
+                            strLine = strLine & str
                         Loop Until str = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -371,11 +369,11 @@ Partial Public Class MainMenu
                 Try
                     sr1 = New StreamReader("\LLOrganizer\" & sd1 & backslash & Medication)
                     Do
-                        ' This is the same two-pass read as the header, so the viewed text gains a
-                        ' leading and a trailing CRLF around the file contents.
+                        ' This is the same two-pass read as the header, so the viewed text is the
+                        ' file contents.
                         str = sr1.ReadToEnd()
                         'Add text to the line box
-                        strLine &= VbCrLf & str
+                        strLine &= str
                     Loop Until str = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -419,7 +417,7 @@ Partial Public Class MainMenu
                         Do
                             str = sr2.ReadToEnd()
                             'Add text to the line box
-                            strLine = strLine & VbCrLf & str
+                            strLine = strLine & str
                         Loop Until str = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -497,11 +495,10 @@ Partial Public Class MainMenu
                 Try
                     sr1 = New StreamReader("\LLOrganizer\" & sd1 & backslash & Physicians)
                     Do
-                        ' This is the same two-pass read, so the text gets a CRLF before and after
-                        ' the file contents.
+                        ' This is the same two-pass read, so the text is the file contents.
                         str = sr1.ReadToEnd()
                         'Add text to the line box
-                        strLine &= VbCrLf & str
+                        strLine &= str
                     Loop Until str = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -543,7 +540,7 @@ Partial Public Class MainMenu
                         Do
                             str = sr2.ReadToEnd()
                             'Add text to the line box
-                            strLine = strLine & VbCrLf & str
+                            strLine = strLine & str
                         Loop Until str = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -623,11 +620,10 @@ Partial Public Class MainMenu
                 Try
                     sr1 = New StreamReader("\LLOrganizer\" & sd1 & backslash & MedInsurance)
                     Do
-                        ' This is the same two-pass read, so the text gets a CRLF before and after
-                        ' the file contents.
+                        ' This is the same two-pass read, so the text is the file contents.
                         str = sr1.ReadToEnd()
                         'Add text to the line box
-                        strLine &= VbCrLf & str
+                        strLine &= str
                     Loop Until str = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -670,7 +666,7 @@ Partial Public Class MainMenu
                         Do
                             str = sr2.ReadToEnd()
                             'Add text to the line box
-                            strLine = strLine & VbCrLf & str
+                            strLine = strLine & str
                         Loop Until str = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -747,11 +743,10 @@ Partial Public Class MainMenu
                 Try
                     sr1 = New StreamReader("\LLOrganizer\" & sd1 & backslash & CellPhone)
                     Do
-                        ' This is the same two-pass read, so the text gets a CRLF before and after
-                        ' the file contents.
+                        ' This is the same two-pass read, so the text is the file contents.
                         str = sr1.ReadToEnd()
                         'Add text to the list box
-                        strLine &= VbCrLf & str
+                        strLine &= str
                     Loop Until str = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -793,7 +788,7 @@ Partial Public Class MainMenu
                         Do
                             str = sr2.ReadToEnd()
                             'Add text to the line box
-                            strLine = strLine & VbCrLf & str
+                            strLine = strLine & str
                         Loop Until str = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)

@@ -68,13 +68,12 @@ Partial Public Class MainMenu
                     File = New System.IO.StreamReader("\LLOrganizer\" & rPrimary & rBackSlash & LGString)
                     ' ReadToEnd returns the whole remaining file, so the first pass takes
                     ' everything. The second pass gets "", which equals Nothing for a VB string
-                    ' and ends the loop. A file holding "abc" yields vbCrLf & "abc" & vbCrLf, and
-                    ' an empty file yields a single vbCrLf.
+                    ' and ends the loop. A file holding "abc" yields "abc".
                     Do
                         'Reads each line of the file until the end of the file.
                         rLG = File.ReadToEnd
                         'Writes the text to the Form
-                        LineString = LineString & vbCrLf & rLG
+                        LineString = LineString & rLG
                     Loop Until rLG = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -125,7 +124,7 @@ Partial Public Class MainMenu
                         File = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGString)
                         Do
                             LG = File.ReadToEnd
-                            LineString = LineString & vbCrLf & LG
+                            LineString = LineString & LG
                         Loop Until LG = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -219,8 +218,7 @@ Partial Public Class MainMenu
         Dim File As New System.IO.StreamWriter("\LLOrganizer\" & NevSharedValue & BackSlash & LGString)
         Try
 
-            ' The text is written exactly as it appears, including the line breaks the open
-            ' handlers added around the file content.
+            ' The text is written exactly as it appears.
             Dim WriteString As String = ViewBox.Text
             File.Write(WriteString)
 
@@ -285,7 +283,7 @@ Partial Public Class MainMenu
                         'Reads each line of the file until the end of the file.
                         rLG = File.ReadToEnd
                         'Writes the text to the Form
-                        LineString = LineString & vbCrLf & rLG
+                        LineString = LineString & rLG
                     Loop Until rLG = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -324,7 +322,7 @@ Partial Public Class MainMenu
                         File = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGString)
                         Do
                             LG = File.ReadToEnd
-                            LineString = LineString & vbCrLf & LG
+                            LineString = LineString & LG
                         Loop Until LG = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -404,7 +402,7 @@ Partial Public Class MainMenu
                         'Reads each line of the file until the end of the file.
                         rLG = File.ReadToEnd
                         'Writes the text to the Form
-                        LineString = LineString & vbCrLf & rLG
+                        LineString = LineString & rLG
                     Loop Until rLG = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -443,7 +441,7 @@ Partial Public Class MainMenu
                         File = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGString)
                         Do
                             LG = File.ReadToEnd
-                            LineString = LineString & vbCrLf & LG
+                            LineString = LineString & LG
                         Loop Until LG = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -523,7 +521,7 @@ Partial Public Class MainMenu
                         'Reads each line of the file until the end of the file.
                         rLG = File.ReadToEnd
                         'Writes the text to the Form
-                        LineString = LineString & vbCrLf & rLG
+                        LineString = LineString & rLG
                     Loop Until rLG = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -562,7 +560,7 @@ Partial Public Class MainMenu
                         File = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGString)
                         Do
                             LG = File.ReadToEnd
-                            LineString = LineString & vbCrLf & LG
+                            LineString = LineString & LG
                         Loop Until LG = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -642,7 +640,7 @@ Partial Public Class MainMenu
                         'Reads each line of the file until the end of the file.
                         rLG = File.ReadToEnd
                         'Writes the text to the Form
-                        LineString = LineString & vbCrLf & rLG
+                        LineString = LineString & rLG
                     Loop Until rLG = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -681,7 +679,7 @@ Partial Public Class MainMenu
                         File = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGString)
                         Do
                             LG = File.ReadToEnd
-                            LineString = LineString & vbCrLf & LG
+                            LineString = LineString & LG
                         Loop Until LG = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -760,7 +758,7 @@ Partial Public Class MainMenu
                         'Reads each line of the file until the end of the file.
                         rLG = File.ReadToEnd
                         'Writes the text to the Form
-                        LineString = LineString & vbCrLf & rLG
+                        LineString = LineString & rLG
                     Loop Until rLG = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -799,7 +797,7 @@ Partial Public Class MainMenu
                         File = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\" & LGString)
                         Do
                             LG = File.ReadToEnd
-                            LineString = LineString & vbCrLf & LG
+                            LineString = LineString & LG
                         Loop Until LG = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)

@@ -45,11 +45,10 @@ Partial Public Class MainMenu
                     sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & SvsFm)
                     ' The first ReadToEnd returns the whole file and the second returns an empty
                     ' string, which VB treats as equal to Nothing, so the loop runs twice. A file
-                    ' holding "Acct 12" becomes CrLf & "Acct 12" & CrLf, and an empty file becomes
-                    ' a single CrLf. The ViewBox text therefore always starts with a line break.
+                    ' holding "Acct 12" becomes "Acct 12", so the ViewBox text is the file as saved.
                     Do
                         sRwTxt = sReader.ReadToEnd
-                        strmFile &= vbCrLf & sRwTxt
+                        strmFile &= sRwTxt
                     Loop While sRwTxt <> Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -93,7 +92,7 @@ Partial Public Class MainMenu
                         sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & SvsFm)
                         Do
                             sRwTxt = sReader.ReadToEnd
-                            strmFile2 &= vbCrLf & sRwTxt
+                            strmFile2 &= sRwTxt
                         Loop While sRwTxt <> Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -166,7 +165,7 @@ Partial Public Class MainMenu
                     sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & BkMscFm)
                     Do
                         sRwTxt = sReader.ReadToEnd
-                        strmFile &= vbCrLf & sRwTxt
+                        strmFile &= sRwTxt
                     Loop While sRwTxt <> Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -200,7 +199,7 @@ Partial Public Class MainMenu
                         sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & BkMscFm)
                         Do
                             sRwTxt = sReader.ReadToEnd
-                            strmFile2 &= vbCrLf & sRwTxt
+                            strmFile2 &= sRwTxt
                         Loop While sRwTxt <> Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -263,7 +262,7 @@ Partial Public Class MainMenu
                     sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & EmpCntrct)
                     Do
                         sRwTxt = sReader.ReadToEnd
-                        strmFile &= vbCrLf & sRwTxt
+                        strmFile &= sRwTxt
                     Loop While sRwTxt <> Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -297,7 +296,7 @@ Partial Public Class MainMenu
                         sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & EmpCntrct)
                         Do
                             sRwTxt = sReader.ReadToEnd
-                            strmFile2 &= vbCrLf & sRwTxt
+                            strmFile2 &= sRwTxt
                         Loop While sRwTxt <> Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -360,7 +359,7 @@ Partial Public Class MainMenu
                     sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & EmpMisc)
                     Do
                         sRwTxt = sReader.ReadToEnd
-                        strmFile &= vbCrLf & sRwTxt
+                        strmFile &= sRwTxt
                     Loop While sRwTxt <> Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -394,7 +393,7 @@ Partial Public Class MainMenu
                         sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & EmpMisc)
                         Do
                             sRwTxt = sReader.ReadToEnd
-                            strmFile2 &= vbCrLf & sRwTxt
+                            strmFile2 &= sRwTxt
                         Loop While sRwTxt <> Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -457,7 +456,7 @@ Partial Public Class MainMenu
                     sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & ContactL)
                     Do
                         sRwTxt = sReader.ReadToEnd
-                        strmFile &= vbCrLf & sRwTxt
+                        strmFile &= sRwTxt
                     Loop While sRwTxt <> Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -491,7 +490,7 @@ Partial Public Class MainMenu
                         sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & ContactL)
                         Do
                             sRwTxt = sReader.ReadToEnd
-                            strmFile2 &= vbCrLf & sRwTxt
+                            strmFile2 &= sRwTxt
                         Loop While sRwTxt <> Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -554,7 +553,7 @@ Partial Public Class MainMenu
                     sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & RlEstteF)
                     Do
                         sRwTxt = sReader.ReadToEnd
-                        strmFile &= vbCrLf & sRwTxt
+                        strmFile &= sRwTxt
                     Loop While sRwTxt <> Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
@@ -588,7 +587,7 @@ Partial Public Class MainMenu
                         sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & RlEstteF)
                         Do
                             sRwTxt = sReader.ReadToEnd
-                            strmFile2 &= vbCrLf & sRwTxt
+                            strmFile2 &= sRwTxt
                         Loop While sRwTxt <> Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)

@@ -49,13 +49,11 @@ Partial Public Class MainMenu
                     sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Church.txt")
                     Dim exportCode As String
                     ' The first pass reads the whole file. The second pass gets an empty string,
-                    ' which VB treats as equal to Nothing, so the loop stops. Each pass adds a
-                    ' CR+LF before its text. A file holding "abc" becomes CR+LF + "abc" + CR+LF,
-                    ' which is 7 characters. An empty file stops after one pass and leaves just
-                    ' CR+LF.
+                    ' which VB treats as equal to Nothing, so the loop stops. A file holding
+                    ' "abc" becomes "abc".
                     Do
                         exportCode = sreader.ReadToEnd()
-                        SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
+                        SaveInfo = SaveInfo + exportCode
 
                     Loop Until exportCode = Nothing
                 Catch ex As Exception
@@ -101,7 +99,7 @@ Partial Public Class MainMenu
                         Dim exportCode As String
                         Do
                             exportCode = sreader.ReadToEnd()
-                            SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
+                            SaveInfo = SaveInfo + exportCode
                         Loop Until exportCode = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -166,10 +164,10 @@ Partial Public Class MainMenu
                     sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Clubs.txt")
                     Dim exportCode As String
                     ' Ends on the second pass, when ReadToEnd returns an empty string. The text
-                    ' gains a CR+LF before the content and another after it.
+                    ' is the file as saved.
                     Do
                         exportCode = sreader.ReadToEnd()
-                        SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
+                        SaveInfo = SaveInfo + exportCode
 
                     Loop Until exportCode = Nothing
                 Catch ex As Exception
@@ -203,7 +201,7 @@ Partial Public Class MainMenu
                         Dim exportCode As String
                         Do
                             exportCode = sreader.ReadToEnd()
-                            SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
+                            SaveInfo = SaveInfo + exportCode
                         Loop Until exportCode = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -264,7 +262,7 @@ Partial Public Class MainMenu
                     Dim exportCode As String
                     Do
                         exportCode = sreader.ReadToEnd()
-                        SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
+                        SaveInfo = SaveInfo + exportCode
 
                     Loop Until exportCode = Nothing
                 Catch ex As Exception
@@ -298,7 +296,7 @@ Partial Public Class MainMenu
                         Dim exportCode As String
                         Do
                             exportCode = sreader.ReadToEnd()
-                            SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
+                            SaveInfo = SaveInfo + exportCode
                         Loop Until exportCode = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -362,7 +360,7 @@ Partial Public Class MainMenu
                     Dim exportCode As String
                     Do
                         exportCode = sreader.ReadToEnd()
-                        SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
+                        SaveInfo = SaveInfo + exportCode
 
                     Loop Until exportCode = Nothing
                 Catch ex As Exception
@@ -398,7 +396,7 @@ Partial Public Class MainMenu
                         Dim exportCode As String
                         Do
                             exportCode = sreader.ReadToEnd()
-                            SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
+                            SaveInfo = SaveInfo + exportCode
                         Loop Until exportCode = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -462,7 +460,7 @@ Partial Public Class MainMenu
                     Dim exportCode As String
                     Do
                         exportCode = sreader.ReadToEnd()
-                        SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
+                        SaveInfo = SaveInfo + exportCode
 
                     Loop Until exportCode = Nothing
                 Catch ex As Exception
@@ -498,7 +496,7 @@ Partial Public Class MainMenu
                         Dim exportCode As String
                         Do
                             exportCode = sreader.ReadToEnd()
-                            SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
+                            SaveInfo = SaveInfo + exportCode
                         Loop Until exportCode = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
@@ -560,7 +558,7 @@ Partial Public Class MainMenu
                     Dim exportCode As String
                     Do
                         exportCode = sreader.ReadToEnd()
-                        SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
+                        SaveInfo = SaveInfo + exportCode
 
                     Loop Until exportCode = Nothing
                 Catch ex As Exception
@@ -594,7 +592,7 @@ Partial Public Class MainMenu
                         Dim exportCode As String
                         Do
                             exportCode = sreader.ReadToEnd()
-                            SaveInfo = SaveInfo + ControlChars.NewLine + exportCode
+                            SaveInfo = SaveInfo + exportCode
                         Loop Until exportCode = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)

@@ -67,6 +67,17 @@ Public Class ProfileTests
     End Sub
 
     <Fact>
+    Public Sub ASavedFormOpenedAndSavedUnchangedKeepsItsFileAsItWas()
+        Fixture.Profile("Smith", "Banking-Checking")
+        Fixture.Activate(Main, "Smith")
+        Dim d As New Dialogs()
+        d.Click("Last Update").Run(AddressOf Main.muBnkChck.PerformClick)
+        d.Click("SaveFile").Run(AddressOf Main.btnTbSv.PerformClick)
+
+        Assert.Equal("Text of Banking-Checking for Smith", File.ReadAllText("/LLOrganizer/Smith/Banking-Checking.txt"))
+    End Sub
+
+    <Fact>
     Public Sub AListedFormWhoseFileIsGoneShowsTheFileErrorAndOpensNothing()
         Fixture.Profile("Smith", "Banking-Checking")
         Fixture.Activate(Main, "Smith")
