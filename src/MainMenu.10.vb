@@ -128,9 +128,10 @@ Partial Public Class MainMenu
                         btnTbSv.Enabled = True
                         muSave.Enabled = True
                     Else
-                        ' No file is opened here, yet the lines after the If still enable Delete
-                        ' and show the close button.
+                        ' No file is opened here, and the handler ends, so Delete and the close
+                        ' button stay as they were.
                         MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     End If
                 End If
             End If
@@ -139,8 +140,8 @@ Partial Public Class MainMenu
             btnTbDel.Enabled = True
         End If
 
-        ' These run on every path, including when no file was found, so Export and Import always
-        ' end off, Delete on and the close button visible.
+        ' These run once a file has opened, so Export and Import end off, Delete on and the
+        ' close button visible.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
         btnTbDel.Enabled = True
@@ -244,6 +245,7 @@ Partial Public Class MainMenu
                         muSave.Enabled = True
                     Else
                         MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     End If
                 End If
             End If
@@ -252,8 +254,7 @@ Partial Public Class MainMenu
             btnTbDel.Enabled = True
         End If
 
-        ' Runs on every path, so Delete is on and the close button visible even when no file was
-        ' found.
+        ' Runs once a file has opened, so Delete is on and the close button visible.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
         btnTbDel.Enabled = True
@@ -357,6 +358,7 @@ Partial Public Class MainMenu
                         muSave.Enabled = True
                     Else
                         MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     End If
                 End If
             End If
@@ -365,8 +367,7 @@ Partial Public Class MainMenu
             btnTbDel.Enabled = True
         End If
 
-        ' Runs on every path, so Delete is on and the close button visible even when no file was
-        ' found.
+        ' Runs once a file has opened, so Delete is on and the close button visible.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
         btnTbDel.Enabled = True
@@ -471,6 +472,7 @@ Partial Public Class MainMenu
                         muSave.Enabled = True
                     Else
                         MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     End If
                 End If
             End If
@@ -479,8 +481,7 @@ Partial Public Class MainMenu
             btnTbDel.Enabled = True
         End If
 
-        ' Runs on every path, so Delete is on and the close button visible even when no file was
-        ' found.
+        ' Runs once a file has opened, so Delete is on and the close button visible.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
         btnTbDel.Enabled = True
@@ -586,6 +587,7 @@ Partial Public Class MainMenu
                         muSave.Enabled = True
                     Else
                         MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     End If
                 End If
             End If
@@ -594,8 +596,7 @@ Partial Public Class MainMenu
             btnTbDel.Enabled = True
         End If
 
-        ' Runs on every path, so Delete is on and the close button visible even when no file was
-        ' found.
+        ' Runs once a file has opened, so Delete is on and the close button visible.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
         btnTbDel.Enabled = True
@@ -699,6 +700,7 @@ Partial Public Class MainMenu
                         muSave.Enabled = True
                     Else
                         MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     End If
                 End If
             End If
@@ -707,8 +709,7 @@ Partial Public Class MainMenu
             btnTbDel.Enabled = True
         End If
 
-        ' Runs on every path, so Delete is on and the close button visible even when no file was
-        ' found.
+        ' Runs once a file has opened, so Delete is on and the close button visible.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
         btnTbDel.Enabled = True

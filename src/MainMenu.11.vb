@@ -123,6 +123,7 @@ Partial Public Class MainMenu
                     ' This is reached only when the name is in neither list. Nothing is read and
                     ' the editor keeps its previous text.
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
 
@@ -132,8 +133,8 @@ Partial Public Class MainMenu
             btnTbDel.Enabled = True
 
         End If
-        ' These run on every path, including the not-found notice. Export and import always end
-        ' disabled, and delete and close always end available, whatever the lookup found.
+        ' These run on every path except the not-found notice. Export and import end disabled,
+        ' and delete and close end available, whichever copy opened.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
 
@@ -239,6 +240,7 @@ Partial Public Class MainMenu
                 Else
                     ' Neither list has the name, so the editor is left untouched.
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
 
@@ -248,7 +250,7 @@ Partial Public Class MainMenu
             btnTbDel.Enabled = True
 
         End If
-        ' These run on every path, including the not-found notice.
+        ' These run on every path except the not-found notice.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
 
@@ -348,6 +350,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
 
@@ -357,7 +360,7 @@ Partial Public Class MainMenu
             btnTbDel.Enabled = True
 
         End If
-        ' These run on every path, including the not-found notice.
+        ' These run on every path except the not-found notice.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
 
@@ -457,6 +460,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
 
@@ -466,7 +470,7 @@ Partial Public Class MainMenu
             btnTbDel.Enabled = True
 
         End If
-        ' These run on every path, including the not-found notice.
+        ' These run on every path except the not-found notice.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
 
@@ -567,6 +571,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
 
@@ -576,7 +581,7 @@ Partial Public Class MainMenu
             btnTbDel.Enabled = True
 
         End If
-        ' These run on every path, including the not-found notice.
+        ' These run on every path except the not-found notice.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
 
@@ -676,6 +681,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
 
@@ -685,7 +691,7 @@ Partial Public Class MainMenu
             btnTbDel.Enabled = True
 
         End If
-        ' These run on every path, including the not-found notice.
+        ' These run on every path except the not-found notice.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
 

@@ -131,6 +131,7 @@ Partial Public Class MainMenu
 					' because they are set outside the branches.
 					MessageBox.Show("The Life Guard File could not be found. " & _
 					 "Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+					Exit Sub
 				End If
 			End If
 
@@ -138,8 +139,8 @@ Partial Public Class MainMenu
 			Me.btnTbImp.Enabled = False
 			Me.btnTbDel.Enabled = True
 		End If
-		' This runs on every path, so export and import end disabled, delete ends enabled and
-		' btnLgClose ends visible.
+		' This runs once a copy has opened, so export and import end disabled, delete ends
+		' enabled and btnLgClose ends visible.
 		Me.btnTbExp.Enabled = False
 		Me.btnTbImp.Enabled = False
 		Me.btnTbDel.Enabled = True
@@ -249,6 +250,7 @@ Partial Public Class MainMenu
 				Else
 					MessageBox.Show("The Life Guard File could not be found. " & _
 					 "Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+					Exit Sub
 				End If
 			End If
 
@@ -361,6 +363,7 @@ Partial Public Class MainMenu
 				Else
 					MessageBox.Show("The Life Guard File could not be found. " & _
 					 "Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+					Exit Sub
 				End If
 			End If
 
@@ -474,6 +477,7 @@ Partial Public Class MainMenu
 				Else
 					MessageBox.Show("The Life Guard File could not be found. " & _
 					 "Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+					Exit Sub
 				End If
 			End If
 
@@ -586,6 +590,7 @@ Partial Public Class MainMenu
 				Else
 					MessageBox.Show("The Life Guard File could not be found. " & _
 					 "Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+					Exit Sub
 				End If
 			End If
 
@@ -698,6 +703,7 @@ Partial Public Class MainMenu
 				Else
 					MessageBox.Show("The Life Guard File could not be found. " & _
 					 "Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+					Exit Sub
 				End If
 			End If
 

@@ -129,7 +129,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					btnLgClose.Visible = True
 					btnTbSv.Enabled = True
 					' Export, Import and Delete are not set in this branch. The lines after the If
-					' set them for every path.
+					' set them for every path that opens a copy.
 					muSave.Enabled = True
 
 				Else
@@ -137,10 +137,11 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					' showed before, and the menu locks are left unchanged.
 					MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", _
 					   "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+					Exit Sub
 				End If
 			End If
-			' These run on every non-empty path, including the not-found notice, so Delete ends up
-			' on and Export and Import off whatever was found.
+			' These run once a copy has opened, not after the not-found notice, so Delete ends up
+			' on and Export and Import off.
 			btnTbExp.Enabled = False
 			btnTbImp.Enabled = False
 			btnTbDel.Enabled = True
@@ -262,6 +263,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 				Else
 					MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", _
 					   "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+					Exit Sub
 				End If
 			End If
 			btnTbExp.Enabled = False
@@ -382,6 +384,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 				Else
 					MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", _
 					   "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+					Exit Sub
 				End If
 			End If
 			btnTbExp.Enabled = False
@@ -502,6 +505,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 				Else
 					MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", _
 					   "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+					Exit Sub
 				End If
 			End If
 			btnTbExp.Enabled = False
@@ -622,6 +626,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 				Else
 					MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", _
 					   "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+					Exit Sub
 				End If
 			End If
 			btnTbExp.Enabled = False
@@ -742,6 +747,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 				Else
 					MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", _
 					   "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+					Exit Sub
 				End If
 			End If
 			btnTbExp.Enabled = False

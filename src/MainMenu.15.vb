@@ -161,6 +161,7 @@ Partial Public Class MainMenu
                 Else
                     ' Nothing is loaded on this path, so ViewBox keeps whatever it showed before.
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
 
                 End If
             End If
@@ -172,8 +173,8 @@ Partial Public Class MainMenu
             btnTbDel.Enabled = True
 
         End If
-        ' These lines run on every path, including after the not-found message. So export and
-        ' import always end disabled, Delete enabled and Close shown once this handler returns.
+        ' These lines run on every path except the not-found message. So export and import
+        ' end disabled, Delete enabled and Close shown once a sheet has opened.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
 
@@ -315,6 +316,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
 
                 End If
             End If
@@ -465,6 +467,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
 
                 End If
             End If
@@ -615,6 +618,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
 
                 End If
             End If
@@ -767,6 +771,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
 
                 End If
             End If
@@ -923,6 +928,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
 
                 End If
             End If

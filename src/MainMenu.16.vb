@@ -137,6 +137,7 @@ Partial Public Class MainMenu
 
                     Else
                         MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     End If
                 End If
             End If
@@ -144,8 +145,8 @@ Partial Public Class MainMenu
             btnTbImp.Enabled = False
             btnTbDel.Enabled = True
         End If
-        ' These lines run on every path, including after the not-found message. Export and Import
-        ' always end up off, and Delete and Close always end up available.
+        ' These lines run on every path except the not-found message. Export and Import end
+        ' up off, and Delete and Close end up available.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
         btnTbDel.Enabled = True
@@ -270,6 +271,7 @@ Partial Public Class MainMenu
 
                     Else
                         MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     End If
                 End If
             End If
@@ -277,7 +279,7 @@ Partial Public Class MainMenu
             btnTbImp.Enabled = False
             btnTbDel.Enabled = True
         End If
-        ' These lines run on every path, including when neither list holds the name.
+        ' These lines run on every path except when neither list holds the name.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
         btnTbDel.Enabled = True

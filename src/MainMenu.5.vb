@@ -398,6 +398,7 @@ Partial Public Class MainMenu
 
                     Else
                         MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     End If
                 End If
                 btnTbExp.Enabled = False
@@ -405,7 +406,7 @@ Partial Public Class MainMenu
                 btnTbDel.Enabled = True
             End If
         End If
-        ' These lines run on every path, including after the not-found message.
+        ' These lines run on every path except the not-found message.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
         btnTbDel.Enabled = True
@@ -462,7 +463,12 @@ Partial Public Class MainMenu
         ' The relative File.Exists and File.CreateText calls below resolve against the current
         ' directory, so ChDir into the profile folder must come first. If TextBox1 holds "Smith",
         ' the folder is C:\LLOrganizer\Smith.
-        ChDir(path)
+        Try
+            ChDir(path)
+        Catch ex As Exception
+            MessageBox.Show("Please Select or Create a Life Line Profile", "LifeLine Informer", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
 
         Dim strx As String
         ' Dir$ with a pattern starts a new enumeration. Dir$() with no argument continues it and

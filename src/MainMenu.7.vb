@@ -279,6 +279,7 @@ Partial Public Class MainMenu
                 Else
                     'Display the message.
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
 
                 End If
             End If
@@ -286,8 +287,8 @@ Partial Public Class MainMenu
             btnTbImp.Enabled = False
             btnTbDel.Enabled = True
         End If
-        ' These lines run on every path, including the not-found message, so export and import
-        ' stay off and close stays visible whichever branch ran.
+        ' These lines run on every path except the not-found message, so export and import
+        ' stay off and close stays visible whichever form opened.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
         btnTbDel.Enabled = True
@@ -440,6 +441,7 @@ Partial Public Class MainMenu
                 Else
                     'Display the message.
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
 
                 End If
             End If
@@ -563,6 +565,7 @@ Partial Public Class MainMenu
                 Else
                     'Display the message.
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
 
                 End If
             End If
@@ -689,6 +692,7 @@ Partial Public Class MainMenu
                 Else
                     'Display the message.
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
 
                 End If
             End If
@@ -811,6 +815,7 @@ Partial Public Class MainMenu
                 Else
                     'Display the message.
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
 
                 End If
             End If

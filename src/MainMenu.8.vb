@@ -148,16 +148,17 @@ Partial Public Class MainMenu
                 Else
                     ' Shown when the name is in neither list. ViewBox is left unchanged.
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
-            ' Runs after both branches and after the not-found message.
+            ' Runs after both branches, not after the not-found message.
             btnTbExp.Enabled = False
             btnTbImp.Enabled = False
             btnTbDel.Enabled = True
         End If
 
-        ' These run on every path, including the not-found message. Delete ends up enabled and
-        ' Close visible even when ViewBox was not filled.
+        ' These run on every path except the not-found message, which leaves the handler, so
+        ' Delete and Close are offered only when ViewBox was filled.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
         btnTbDel.Enabled = True
@@ -343,6 +344,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
             btnTbExp.Enabled = False
@@ -462,6 +464,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
             btnTbExp.Enabled = False
@@ -581,6 +584,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
             btnTbExp.Enabled = False
@@ -700,6 +704,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
             btnTbExp.Enabled = False
@@ -818,6 +823,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
             btnTbExp.Enabled = False

@@ -3,8 +3,8 @@ Partial Public Class MainMenu
 #Region " Banking Forms "
     ''' <summary>
     ''' Opens the savings sheet. The user's saved copy is preferred over the blank template:
-    ''' FormListBox is searched first, and NewFormBox only when the saved copy is not listed. Print,
-    ''' delete and the Close button end up available on every path, even when neither copy exists.
+    ''' FormListBox is searched first, and NewFormBox only when the saved copy is not listed. Delete
+    ''' and the Close button end up available only when one of them opens.
     ''' </summary>
     Private Sub muBnkSav_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles muBnkSav.Click
         ' Print is switched on before the lookup, so it stays on even when the not-found message
@@ -114,21 +114,21 @@ Partial Public Class MainMenu
                     btnTbSv.Enabled = True
                     muSave.Enabled = True
                 Else
-                    ' Shown when neither list has the name. No file is opened and the editing-mode
-                    ' switches are skipped, but the lines after this block still enable delete and
-                    ' show Close.
+                    ' Shown when neither list has the name. No file is opened, and the handler ends
+                    ' here, so delete and Close stay as they were.
                     MessageBox.Show( _
                               "The Life Guard File could not be found. Please create or open an existing Life Line Profile.", _
                               "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
-            ' Runs after every inner branch, including the not-found message.
+            ' Runs after every inner branch except the not-found message.
             btnTbExp.Enabled = False
             btnTbImp.Enabled = False
             btnTbDel.Enabled = True
         End If
-        ' Runs on every path through the handler, so export and import are always off, and delete
-        ' and Close always available, once any sheet is chosen.
+        ' Runs once a sheet has opened, so export and import are off, and delete and Close
+        ' available.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
         btnTbDel.Enabled = True
@@ -222,6 +222,7 @@ Partial Public Class MainMenu
                     MessageBox.Show( _
                               "The Life Guard File could not be found. Please create or open an existing Life Line Profile.", _
                               "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
             btnTbExp.Enabled = False
@@ -319,6 +320,7 @@ Partial Public Class MainMenu
                     MessageBox.Show( _
                               "The Life Guard File could not be found. Please create or open an existing Life Line Profile.", _
                               "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
             btnTbExp.Enabled = False
@@ -416,6 +418,7 @@ Partial Public Class MainMenu
                     MessageBox.Show( _
                               "The Life Guard File could not be found. Please create or open an existing Life Line Profile.", _
                               "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
             btnTbExp.Enabled = False
@@ -513,6 +516,7 @@ Partial Public Class MainMenu
                     MessageBox.Show( _
                               "The Life Guard File could not be found. Please create or open an existing Life Line Profile.", _
                               "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
             btnTbExp.Enabled = False
@@ -610,6 +614,7 @@ Partial Public Class MainMenu
                     MessageBox.Show( _
                               "The Life Guard File could not be found. Please create or open an existing Life Line Profile.", _
                               "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
             btnTbExp.Enabled = False

@@ -122,14 +122,15 @@ Partial Public Class MainMenu
                     ' Neither list holds the name, so nothing is loaded and ViewBox keeps whatever
                     ' it showed before.
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
             btnTbExp.Enabled = False
             btnTbImp.Enabled = False
             btnTbDel.Enabled = True
         End If
-        ' Runs on every path, including the not-found notice. Delete and Close always end up
-        ' available, and Print was already enabled at the top.
+        ' Runs on every path except the not-found notice. Delete and Close end up available,
+        ' and Print was already enabled at the top.
         btnTbExp.Enabled = False
         btnTbImp.Enabled = False
         btnTbDel.Enabled = True
@@ -222,6 +223,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
             btnTbExp.Enabled = False
@@ -317,6 +319,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
             btnTbExp.Enabled = False
@@ -417,6 +420,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
             btnTbExp.Enabled = False
@@ -517,6 +521,7 @@ Partial Public Class MainMenu
                     muSave.Enabled = True
                 Else
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
             btnTbExp.Enabled = False
@@ -612,9 +617,10 @@ Partial Public Class MainMenu
                     btnTbSv.Enabled = True
                     muSave.Enabled = True
                 Else
-                    ' Neither list names the file, so the pane is left unchanged. Print, Delete
-                    ' and Close still end up enabled or visible by the end of the handler.
+                    ' Neither list names the file, so the pane is left unchanged. The handler
+                    ' ends here, so Delete and Close stay as they were; Print was enabled at the top.
                     MessageBox.Show("The Life Guard File could not be found. Please create or open an existing Life Line Profile.", "LLO Informer", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
                 End If
             End If
             btnTbExp.Enabled = False

@@ -91,6 +91,17 @@ Public Class ProfileTests
     End Sub
 
     <Fact>
+    Public Sub BeforeAnyProfileLGToolsAsksForOneAndAFormPickedIsOnlyReportedNotFound()
+        Dim d As New Dialogs()
+        d.Click("LifeLine Informer").Run(AddressOf Main.muTools.PerformSelect)
+        d.Click("LLO Informer").Run(AddressOf Main.muHeader.PerformClick)
+
+        Assert.Contains("Please Select or Create", d.Seen(0))
+        Assert.False(Main.btnLgClose.Visible)
+        Assert.False(Main.btnTbDel.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub DeleteRemovesTheSavedFormAndClosesIt()
         Fixture.Profile("Smith", "Banking-Checking")
         Fixture.Activate(Main, "Smith")
