@@ -133,7 +133,7 @@ Public Class ExportWiZ
 
     ''' <summary>
     ''' The whole export runs as soon as a drive is selected, with no separate confirm step.
-    ''' Each later change of selection runs it again for the same profile.
+    ''' Each later change of selection runs it again for the same profile, until one completes.
     ''' </summary>
     Private Sub ListBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox2.SelectedIndexChanged
 
@@ -183,8 +183,7 @@ Public Class ExportWiZ
         Dim HdrTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjHdr
 
         ' A file added to the profile needs both a block here and a matching copy step further
-        ' down. Otherwise it is not copied, yet it is still removed by the local delete at the
-        ' end.
+        ' down. Otherwise it is not copied, and the local profile is then kept at the end.
         Dim FlObjBnkng As String = "Banking-Checking.txt"
         Dim strBnkng As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjBnkng)
         Dim DcmntBnkng As New IO.FileInfo(strBnkng)
@@ -482,13 +481,14 @@ Public Class ExportWiZ
         Try
             If IO.Directory.Exists(bltHarddrv) Then
                 ' The recursive delete removes every file and subfolder under the profile
-                ' folder on the drive. A failure is only shown in a message box, and the
-                ' export continues into MkDir and the copies.
+                ' folder on the drive. A failure is shown in a message box and ends the
+                ' export before MkDir and the copies.
                 IO.Directory.Delete(bltHarddrv, True)
             End If
 
         Catch Exp As Exception
             MessageBox.Show(Exp.Message)
+            Exit Sub
         End Try
 
         'Recreate the profile folder on the Recording media
@@ -799,12 +799,13 @@ Public Class ExportWiZ
         End If
 
         ' CreateSubdirectory creates the profile folder when it is missing, so it exists at
-        ' this point. The delete below then empties and removes it either way.
+        ' this point. The delete below removes it only when the drive holds a copy of each of
+        ' its .txt files.
         Try
-            If DirLoadSrc.Exists Then
+            If DirLoadSrc.Exists AndAlso DirLoadSrc.GetFiles("*.txt").Length = New IO.DirectoryInfo(bltHarddrv).GetFiles("*.txt").Length Then
 
-                ' Removes the local profile folder with everything in it, including .txt files
-                ' not in the copy list. A failure only shows its message.
+                ' Removes the local profile folder with everything in it. A failure only shows
+                ' its message.
                 DirLoadSrc.Delete(True)
             End If
 
@@ -816,6 +817,8 @@ Public Class ExportWiZ
         ' Set once the steps above have run. It is set even if the local delete showed an
         ' error.
         TextBox1.Text = "Profile Export Complete"
+        ' The local profile may be gone now, so the drive list takes no further choice.
+        ListBox2.Enabled = False
 
 
         ' btnFinish shares btnNext's location, so swapping their visibility replaces one

@@ -1331,12 +1331,13 @@ Public Class ImportWiz
                 Try
                     ' Removes the whole temp tree left by an earlier run, for example after a
                     ' declined replace, so the count below sees only this run's copies. If the
-                    ' delete throws, the message is shown and the import goes on.
+                    ' delete throws, the message is shown and the import stops.
                     If System.IO.Directory.Exists(TempFolder) Then
                         System.IO.Directory.Delete(TempFolder, True)
                     End If
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
+                    Exit Sub
                 End Try
 
                 'create temp folder for the profile
@@ -1628,10 +1629,10 @@ Public Class ImportWiz
                                     ImportedProfile.Delete(True)
                                 End If
                             Catch ex2 As Exception
-                                ' A failed delete is only reported, and the import continues into
-                                ' the copy steps. Any profile file left behind makes the matching
-                                ' copy below throw, because those copies do not overwrite.
+                                ' A failed delete is reported and stops the import before the
+                                ' copy steps, which do not overwrite a profile file left behind.
                                 MessageBox.Show(ex2.Message)
+                                Exit Sub
                             End Try
                         Else
                             Answer = DialogResult.Cancel

@@ -27,25 +27,47 @@ Public Class ExportImportTests
                End Sub
     End Function
 
-    <Fact>
-    Public Sub ExportCopiesTheFormsToTheChosenDriveAndRemovesTheLocalProfile()
-        Fixture.Profile("Smith", Forms)
-        Dim drives As New List(Of String)
+    ''' <summary>Exports Smith to the root folder as its drive, looks at the wizard, then Finish.</summary>
+    Private Sub ExportSmith(ByVal done As Action(Of ExportWiZ))
         Dim d As New Dialogs()
         d.Answer("ExportWiZ", Sub(f)
                                   Dim wizard = DirectCast(f, ExportWiZ)
                                   wizard.ListBox1.SelectedItem = "Smith"
                                   wizard.btnNext.PerformClick()
-                                  drives.AddRange(wizard.ListBox2.Items.Cast(Of String)())
                                   wizard.ListBox2.SelectedItem = "/"
+                                  done(wizard)
                                   wizard.btnFinish.PerformClick()
                               End Sub).Run(AddressOf Main.btnTbExp.PerformClick)
+    End Sub
+
+    <Fact>
+    Public Sub ExportCopiesTheFormsToTheChosenDriveAndRemovesTheLocalProfile()
+        Fixture.Profile("Smith", Forms)
+        Dim drives As New List(Of String)
+        Dim chooseAgain As Boolean = True
+        ExportSmith(Sub(wizard)
+                        drives.AddRange(wizard.ListBox2.Items.Cast(Of String)())
+                        chooseAgain = wizard.ListBox2.Enabled
+                    End Sub)
 
         Assert.Contains("/", drives)
         For Each form In Forms
             Assert.Equal("Text of " & form & " for Smith", File.ReadAllText("/Smith/" & form & ".txt"))
         Next
         Assert.False(Directory.Exists("/LLOrganizer/Smith"))
+        ' The profile has left this computer, so no other drive can be chosen for it.
+        Assert.False(chooseAgain)
+    End Sub
+
+    <Fact>
+    Public Sub ExportKeepsTheLocalProfileWhenItHoldsAFileThatIsNotCopied()
+        Fixture.Profile("Smith", "Header", "Notes")
+        ExportSmith(Sub(wizard)
+                    End Sub)
+
+        Assert.Equal("Text of Header for Smith", File.ReadAllText("/Smith/Header.txt"))
+        Assert.False(File.Exists("/Smith/Notes.txt"))
+        Assert.Equal("Text of Notes for Smith", File.ReadAllText("/LLOrganizer/Smith/Notes.txt"))
     End Sub
 
     <Fact>
