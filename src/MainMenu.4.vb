@@ -830,7 +830,7 @@ Partial Public Class MainMenu
         '
         Me.SaveFileDialog1.DefaultExt = "txt"
         Me.SaveFileDialog1.FileName = "RenderedFile.txt"
-        Me.SaveFileDialog1.Filter = """Text File|*txt"""
+        Me.SaveFileDialog1.Filter = "Text File|*.txt"
         Me.SaveFileDialog1.InitialDirectory = "My Documents"
         Me.SaveFileDialog1.ShowHelp = True
         Me.SaveFileDialog1.Title = "Rendered File Save As"

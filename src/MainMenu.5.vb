@@ -93,13 +93,12 @@ Partial Public Class MainMenu
             writein = ViewBox.Text
             SW.Write(writein)
             SW.Flush()
+            ' SaveFile is shown only when the write raised no error.
+            SF.ShowDialog()
         Catch err As Exception
             MessageBox.Show(err.Message)
         Finally
             SW.Close()
-            ' SaveFile is shown from Finally, after the writer is closed, whether or not the write
-            ' raised an error.
-            SF.ShowDialog()
         End Try
 
     End Sub
@@ -219,6 +218,8 @@ Partial Public Class MainMenu
             SW.Flush()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            ' The form stays open, so its text is not lost with a failed save.
+            Exit Sub
         Finally
             SW.Close()
         End Try

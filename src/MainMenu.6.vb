@@ -44,13 +44,13 @@ Partial Public Class MainMenu
                 ' The recursive delete takes the whole C:\LgProfiles tree, which holds the folder
                 ' of every profile, not just the one being rendered. Every section below is
                 ' written with AppendText, so this delete is what lets Assembler.txt start empty
-                ' for this run. If the delete throws, the message is shown and the run carries on,
-                ' and the appends below then land after whatever the earlier Assembler.txt still
-                ' holds.
+                ' for this run. If the delete throws, the message is shown and the run stops
+                ' before anything is appended to what the earlier Assembler.txt still holds.
                 System.IO.Directory.Delete(sTarget1, True)
             End If
         Catch ex As System.Exception
             MessageBox.Show(ex.Message)
+            Exit Sub
         End Try
         'Now we're going to check if the CProfiles folder exists before creating a subfolder under it that takes the name of Sharelltr
         Dim di1 As New System.IO.DirectoryInfo("\LgProfiles\")

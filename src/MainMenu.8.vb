@@ -224,16 +224,14 @@ Partial Public Class MainMenu
             File.Write(WriteString)
 
             File.Flush()
+            ' Reached only when the write succeeded, so a caught write error shows no
+            ' confirmation.
+            SavedString2.ShowDialog()
         Catch Exc As Exception
             MessageBox.Show(Exc.Message)
         Finally
-            ' Close runs on both the success path and the caught-error path, before the
-            ' confirmation form opens.
+            ' Close runs on both the success path and the caught-error path.
             File.Close()
-
-            ' Placed in Finally, so the confirmation form appears after a caught write error too,
-            ' following the error message.
-            SavedString2.ShowDialog()
         End Try
     End Sub
 

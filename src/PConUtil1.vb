@@ -38,6 +38,7 @@ Public Class PConUtil1
         ' The notice is skipped only on an exact, case-sensitive match with this text.
         If strValue <> "CheckBox Checked" Then
             lgChk.ShowDialog()
+            lgChk.Dispose()
         End If
         '** Retrieves UnPI Info from User Input Box on the PConUtil1 Dialog* *
         Dim llOrg As New DirectoryInfo("\LLOrganizer\")
