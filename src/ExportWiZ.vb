@@ -63,7 +63,6 @@ Public Class ExportWiZ
 
         Dim strInit As String = ListBox1.SelectedItem.ToString
 
-        Dim MyGlobVar As New ShareClass
         ShareClass.ExportValue = strInit
 
         TextBox1.Text = strInit
@@ -142,12 +141,10 @@ Public Class ExportWiZ
         lbTransfer.Visible = False
         ProgressBar1.Visible = True
 
-        Dim MyGlobVar As New ShareClass
 
         ' bs is placed between every part of the source and target paths built below.
         Dim bs As String = ShareClass.BkSlsh
 
-        Dim MyGlobVarExp As New ShareClass
         Dim MyProfCol As String = ShareClass.ExportValue
         ' The drive entry has the form "E:", so targets become drive, bs, profile name, bs,
         ' file name.
@@ -837,7 +834,6 @@ Public Class ExportWiZ
         ProgressBar1.Visible = False
         lbTransfer.Visible = True
 
-        Dim MyGlobVar As New ShareClass
 
         Dim MyProfRet As String = ShareClass.ExportValue
         Me.Close()

@@ -57,7 +57,6 @@ Public Class ImportWiz
     ''' </summary>
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
 
-        Dim SC As New ShareClass
         ' Every path below is joined with LLOStub, including after the literal "C:\LLOTemp\" and
         ' "C:\LLOrganizer\" prefixes. The copy steps therefore depend on LLOStub being the folder
         ' separator.

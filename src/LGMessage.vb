@@ -32,7 +32,6 @@ Partial Class LGMessage
         End If
 
         Dim Val As String = TextBox1.Text
-        Dim sharedVariable As New ShareClass
         ShareClass.LGCheckMark = Val
 
     End Sub

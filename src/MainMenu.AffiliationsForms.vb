@@ -37,9 +37,7 @@ Partial Public Class MainMenu
             If FormIndex <> -1 Then
                 Dim SaveInfo As String = ""
                 Dim sreader As StreamReader = Nothing
-                Dim AssignPath As New ShareClass
                 Dim dbs As String = ShareClass.BkSlsh
-                Dim RemoteSharedvalue As New ShareClass
                 Dim VPNlookup As String = ShareClass.SharedValue
                 Try
                     ' Path is C:\LLOrganizer\ + SharedValue + BkSlsh + file name. With SharedValue
@@ -155,9 +153,7 @@ Partial Public Class MainMenu
             If FormIndex <> -1 Then
                 Dim SaveInfo As String = ""
                 Dim sreader As StreamReader = Nothing
-                Dim AssignPath As New ShareClass
                 Dim dbs As String = ShareClass.BkSlsh
-                Dim RemoteSharedvalue As New ShareClass
                 Dim VPNlookup As String = ShareClass.SharedValue
                 Try
                     ' Must stay identical to the path passed to GetLastWriteTime below, or the
@@ -253,9 +249,7 @@ Partial Public Class MainMenu
             If FormIndex <> -1 Then
                 Dim SaveInfo As String = ""
                 Dim sreader As StreamReader = Nothing
-                Dim AssignPath As New ShareClass
                 Dim dbs As String = ShareClass.BkSlsh
-                Dim RemoteSharedvalue As New ShareClass
                 Dim VPNlookup As String = ShareClass.SharedValue
                 Try
                     ' Profile path with SharedValue and BkSlsh. It must match the GetLastWriteTime
@@ -352,9 +346,7 @@ Partial Public Class MainMenu
             If FormIndex <> -1 Then
                 Dim SaveInfo As String = ""
                 Dim sreader As StreamReader = Nothing
-                Dim AssignPath As New ShareClass
                 Dim dbs As String = ShareClass.BkSlsh
-                Dim RemoteSharedvalue As New ShareClass
                 Dim VPNlookup As String = ShareClass.SharedValue
                 Try
                     ' Reads the copy under the profile folder. The template branch below reads
@@ -453,9 +445,7 @@ Partial Public Class MainMenu
             If FormIndex <> -1 Then
                 Dim SaveInfo As String = ""
                 Dim sreader As StreamReader = Nothing
-                Dim AssignPath As New ShareClass
                 Dim dbs As String = ShareClass.BkSlsh
-                Dim RemoteSharedvalue As New ShareClass
                 Dim VPNlookup As String = ShareClass.SharedValue
                 Try
                     ' The same path is rebuilt for the date lookup below, and both must change
@@ -551,9 +541,7 @@ Partial Public Class MainMenu
             If FormIndex <> -1 Then
                 Dim SaveInfo As String = ""
                 Dim sreader As StreamReader = Nothing
-                Dim AssignPath As New ShareClass
                 Dim dbs As String = ShareClass.BkSlsh
-                Dim RemoteSharedvalue As New ShareClass
                 Dim VPNlookup As String = ShareClass.SharedValue
                 Try
                     ' The path combines the fixed root, SharedValue, BkSlsh and the file name.

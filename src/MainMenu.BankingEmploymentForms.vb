@@ -13,7 +13,6 @@ Partial Public Class MainMenu
         muPrint.Enabled = True
         Dim Selction As String = Nothing
         Dim SvsFm As String = "Banking-Savings.txt"
-        Dim FormNme As New ShareClass
         ' Shared state is set before any file is touched, so ShareClass.LGForm and TextBox3 name
         ' this sheet even when neither copy is found.
         ShareClass.LGForm = SvsFm
@@ -33,9 +32,7 @@ Partial Public Class MainMenu
                 Dim strmFile As String = ""
                 Dim sReader As System.IO.StreamReader
                 Dim sRwTxt As String
-                Dim Fldr As New ShareClass
                 Dim Path As String = ShareClass.BkSlsh
-                Dim CtTit As New ShareClass
                 Dim Categ As String = ShareClass.SharedValue
                 Try
                     ' The path is joined with no separator added between ShareClass.SharedValue,
@@ -143,7 +140,6 @@ Partial Public Class MainMenu
         muPrint.Enabled = True
         Dim Selction As String = Nothing
         Dim BkMscFm As String = "Banking-Misc.txt"
-        Dim FormNme As New ShareClass
         ShareClass.LGForm = BkMscFm
         TextBox3.Clear()
         TextBox3.Text = BkMscFm
@@ -155,9 +151,7 @@ Partial Public Class MainMenu
                 Dim strmFile As String = ""
                 Dim sReader As System.IO.StreamReader
                 Dim sRwTxt As String
-                Dim Fldr As New ShareClass
                 Dim Path As String = ShareClass.BkSlsh
-                Dim CtTit As New ShareClass
                 Dim Categ As String = ShareClass.SharedValue
                 Try
                     ' Saved copy path, built the same way as for the savings sheet and repeated
@@ -242,7 +236,6 @@ Partial Public Class MainMenu
         muPrint.Enabled = True
         Dim Selction As String = Nothing
         Dim EmpCntrct As String = "Employment-Contract.txt"
-        Dim FormNme As New ShareClass
         ShareClass.LGForm = EmpCntrct
         TextBox3.Clear()
         TextBox3.Text = EmpCntrct
@@ -254,9 +247,7 @@ Partial Public Class MainMenu
                 Dim strmFile As String = ""
                 Dim sReader As System.IO.StreamReader
                 Dim sRwTxt As String
-                Dim Fldr As New ShareClass
                 Dim Path As String = ShareClass.BkSlsh
-                Dim CtTit As New ShareClass
                 Dim Categ As String = ShareClass.SharedValue
                 Try
                     ' Saved copy path, which must match the GetLastWriteTime path below.
@@ -340,7 +331,6 @@ Partial Public Class MainMenu
         muPrint.Enabled = True
         Dim Selction As String = Nothing
         Dim EmpMisc As String = "Employment-Misc.txt"
-        Dim FormNme As New ShareClass
         ShareClass.LGForm = EmpMisc
         TextBox3.Clear()
         TextBox3.Text = EmpMisc
@@ -352,9 +342,7 @@ Partial Public Class MainMenu
                 Dim strmFile As String = ""
                 Dim sReader As System.IO.StreamReader
                 Dim sRwTxt As String
-                Dim Fldr As New ShareClass
                 Dim Path As String = ShareClass.BkSlsh
-                Dim CtTit As New ShareClass
                 Dim Categ As String = ShareClass.SharedValue
                 Try
                     ' Saved copy path, which must match the GetLastWriteTime path below.
@@ -438,7 +426,6 @@ Partial Public Class MainMenu
         muPrint.Enabled = True
         Dim Selction As String = Nothing
         Dim ContactL As String = "Contact-List.txt"
-        Dim FormNme As New ShareClass
         ShareClass.LGForm = ContactL
         TextBox3.Clear()
         TextBox3.Text = ContactL
@@ -450,9 +437,7 @@ Partial Public Class MainMenu
                 Dim strmFile As String = ""
                 Dim sReader As System.IO.StreamReader
                 Dim sRwTxt As String
-                Dim Fldr As New ShareClass
                 Dim Path As String = ShareClass.BkSlsh
-                Dim CtTit As New ShareClass
                 Dim Categ As String = ShareClass.SharedValue
                 Try
                     ' Saved copy path, which must match the GetLastWriteTime path below.
@@ -536,7 +521,6 @@ Partial Public Class MainMenu
         muPrint.Enabled = True
         Dim Selction As String = Nothing
         Dim RlEstteF As String = "Investments-RealEstate.txt"
-        Dim FormNme As New ShareClass
         ShareClass.LGForm = RlEstteF
         TextBox3.Clear()
         TextBox3.Text = RlEstteF
@@ -548,9 +532,7 @@ Partial Public Class MainMenu
                 Dim strmFile As String = ""
                 Dim sReader As System.IO.StreamReader
                 Dim sRwTxt As String
-                Dim Fldr As New ShareClass
                 Dim Path As String = ShareClass.BkSlsh
-                Dim CtTit As New ShareClass
                 Dim Categ As String = ShareClass.SharedValue
                 Try
                     ' Saved copy path, which must match the GetLastWriteTime path below.

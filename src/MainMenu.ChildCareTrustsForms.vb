@@ -21,7 +21,6 @@ Partial Public Class MainMenu
         muPrint.Enabled = True
 
         Dim LGFileName As String = ("Legal-ChildCare.txt")
-        Dim sharedVariable As New ShareClass
         ' Sets the current form name in ShareClass before anything is loaded.
         ShareClass.LGForm = LGFileName
 
@@ -39,9 +38,7 @@ Partial Public Class MainMenu
                 Dim SharedBSl As String
                 Dim SharedVal As String
 
-                Dim sProfCaseShare As New ShareClass
                 SharedBSl = ShareClass.BkSlsh
-                Dim sProfSharing As New ShareClass
                 SharedVal = ShareClass.SharedValue
 
                 'watch the path used here - sets design app and may conflict with others.
@@ -163,7 +160,6 @@ Partial Public Class MainMenu
         muPrint.Enabled = True
 
         Dim LGFileName As String = ("Investments-Trusts.txt")
-        Dim sharedVariable As New ShareClass
         ShareClass.LGForm = LGFileName
 
 
@@ -181,9 +177,7 @@ Partial Public Class MainMenu
                 Dim SharedBSl As String
                 Dim SharedVal As String
 
-                Dim sProfCaseShare As New ShareClass
                 SharedBSl = ShareClass.BkSlsh
-                Dim sProfSharing As New ShareClass
                 SharedVal = ShareClass.SharedValue
 
                 'watch the path used here - sets design app and may conflict with others.

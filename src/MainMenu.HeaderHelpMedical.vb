@@ -21,14 +21,12 @@ Partial Public Class MainMenu
         ViewBox.Clear()
         ViewBox.Visible = False
         Dim mystring As String
-        Dim shareobject1 As New ShareClass
         Dim bkslash As String = ShareClass.BkSlsh
         Dim strFile As String
         Dim vpath As String
         Dim subdir As DirectoryInfo
         Dim myprofile As String
         Dim sdir As String
-        Dim shareobject4 As New ShareClass
         sdir = ShareClass.SharedValue
         vpath = "\LgProfiles\"
 
@@ -168,7 +166,6 @@ Partial Public Class MainMenu
 
         'Clear the title bar box
         Dim Formname As String
-        Dim shareobject As New ShareClass
         ' LGForm is set before the lookup, so it names this form even when neither list has it and
         ' only the not-found message appears.
         ShareClass.LGForm = LLHead
@@ -191,9 +188,7 @@ Partial Public Class MainMenu
             If FoundInArray1 <> -1 Then
                 Dim strLine As String = ""
                 Dim str As String
-                Dim shareobject2 As New ShareClass
                 Dim backslash As String = ShareClass.BkSlsh
-                Dim shareobject4 As New ShareClass
                 Dim sd1 As String = ShareClass.SharedValue
                 Dim sr1 As StreamReader
                 Try
@@ -341,7 +336,6 @@ Partial Public Class MainMenu
 
         'Clear the title bar box
         Dim Formname As String
-        Dim shareobject As New ShareClass
         ShareClass.LGForm = Medication
         TextBox3.Clear()
         TextBox3.Text = Medication
@@ -362,9 +356,7 @@ Partial Public Class MainMenu
             If FoundInArray1 <> -1 Then
                 Dim strLine As String = ""
                 Dim str As String
-                Dim shareobject2 As New ShareClass
                 Dim backslash As String = ShareClass.BkSlsh
-                Dim shareobject4 As New ShareClass
                 Dim sd1 As String = ShareClass.SharedValue
                 Dim sr1 As StreamReader
                 Try
@@ -468,7 +460,6 @@ Partial Public Class MainMenu
 
         'Clear the title bar box
         Dim Formname As String
-        Dim shareobject As New ShareClass
         ShareClass.LGForm = Physicians
         TextBox3.Clear()
         TextBox3.Text = Physicians
@@ -489,9 +480,7 @@ Partial Public Class MainMenu
             If FoundInArray1 <> -1 Then
                 Dim strLine As String = ""
                 Dim str As String
-                Dim shareobject2 As New ShareClass
                 Dim backslash As String = ShareClass.BkSlsh
-                Dim shareobject4 As New ShareClass
                 Dim sd1 As String = ShareClass.SharedValue
                 Dim sr1 As StreamReader
                 Try
@@ -594,7 +583,6 @@ Partial Public Class MainMenu
 
         'CLEAR THE TITLE BAR BOX
         Dim Formname As String
-        Dim shareobject As New ShareClass
         ShareClass.LGForm = MedInsurance
         TextBox3.Clear()
         TextBox3.Text = MedInsurance
@@ -615,9 +603,7 @@ Partial Public Class MainMenu
             If FoundInArray1 <> -1 Then
                 Dim strLine As String = ""
                 Dim str As String
-                Dim shareobject2 As New ShareClass
                 Dim backslash As String = ShareClass.BkSlsh
-                Dim shareobject4 As New ShareClass
                 Dim sd1 As String = ShareClass.SharedValue
                 Dim sr1 As StreamReader
                 Try
@@ -719,7 +705,6 @@ Partial Public Class MainMenu
 
         'Clear the title bar box
         Dim Formname As String
-        Dim shareobject As New ShareClass
         ShareClass.LGForm = CellPhone
         TextBox3.Clear()
         TextBox3.Text = CellPhone
@@ -739,9 +724,7 @@ Partial Public Class MainMenu
             If FoundInArray1 <> -1 Then
                 Dim strLine As String = ""
                 Dim str As String
-                Dim shareobject2 As New ShareClass
                 Dim backslash As String = ShareClass.BkSlsh
-                Dim shareobject4 As New ShareClass
                 Dim sd1 As String = ShareClass.SharedValue
                 Dim sr1 As StreamReader
                 Try

@@ -23,7 +23,6 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 		' This one name is both the list item text that is searched for and the file name on disk,
 		' so the two must match.
 		DayLgForm = "Household-HomeownersAssns.txt"
-		Dim LgformName As New ShareClass
 		' LGForm is Shared, so the name of the open record is kept after this handler returns.
 		ShareClass.LGForm = DayLgForm
 
@@ -48,10 +47,8 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 			If ListCt <> -1 Then
 				Dim TextFld As String = ""
 				'open existing BK file
-				Dim ThisSlsh As New ShareClass
 				Dim ThisText As String
 				Dim UseSlash As String = ShareClass.BkSlsh
-				Dim ThisSSID As New ShareClass
 				Dim ThisBGSSID As String = ShareClass.SharedValue
 				Try
 					' The path is built as "C:\LLOrganizer\" & SharedValue & BkSlsh & file name.
@@ -173,7 +170,6 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 		' Must match the list item text and the file names in both the profile folder and the
 		' template folder.
 		DayLgForm = "Household-Utilities.txt"
-		Dim LgformName As New ShareClass
 		ShareClass.LGForm = DayLgForm
 
 		'Clear the Text Field using TextBox3
@@ -194,10 +190,8 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 			If ListCt <> -1 Then
 				Dim TextFld As String = ""
 				'open existing BK file
-				Dim ThisSlsh As New ShareClass
 				Dim ThisText As String
 				Dim UseSlash As String = ShareClass.BkSlsh
-				Dim ThisSSID As New ShareClass
 				Dim ThisBGSSID As String = ShareClass.SharedValue
 				Try
 					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
@@ -295,7 +289,6 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 		' Must match the list item text and the file names in both the profile folder and the
 		' template folder.
 		DayLgForm = "Household-Misc.txt"
-		Dim LgformName As New ShareClass
 		ShareClass.LGForm = DayLgForm
 
 		'Clear the Text Field using TextBox3
@@ -316,10 +309,8 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 			If ListCt <> -1 Then
 				Dim TextFld As String = ""
 				'open existing BK file
-				Dim ThisSlsh As New ShareClass
 				Dim ThisText As String
 				Dim UseSlash As String = ShareClass.BkSlsh
-				Dim ThisSSID As New ShareClass
 				Dim ThisBGSSID As String = ShareClass.SharedValue
 				Try
 					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
@@ -416,7 +407,6 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 		' Must match the list item text and the file names in both the profile folder and the
 		' template folder.
 		DayLgForm = "Liabilities-Loans.txt"
-		Dim LgformName As New ShareClass
 		ShareClass.LGForm = DayLgForm
 
 		'Clear the Text Field using TextBox3
@@ -437,10 +427,8 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 			If ListCt <> -1 Then
 				Dim TextFld As String = ""
 				'open existing BK file
-				Dim ThisSlsh As New ShareClass
 				Dim ThisText As String
 				Dim UseSlash As String = ShareClass.BkSlsh
-				Dim ThisSSID As New ShareClass
 				Dim ThisBGSSID As String = ShareClass.SharedValue
 				Try
 					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
@@ -537,7 +525,6 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 		' Must match the list item text and the file names in both the profile folder and the
 		' template folder.
 		DayLgForm = "Taxes-Gov.txt"
-		Dim LgformName As New ShareClass
 		ShareClass.LGForm = DayLgForm
 
 		'Clear the Text Field using TextBox3
@@ -558,10 +545,8 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 			If ListCt <> -1 Then
 				Dim TextFld As String = ""
 				'open existing BK file
-				Dim ThisSlsh As New ShareClass
 				Dim ThisText As String
 				Dim UseSlash As String = ShareClass.BkSlsh
-				Dim ThisSSID As New ShareClass
 				Dim ThisBGSSID As String = ShareClass.SharedValue
 				Try
 					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
@@ -658,7 +643,6 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 		' Must match the list item text and the file names in both the profile folder and the
 		' template folder.
 		DayLgForm = "Liabilities-Legal.txt"
-		Dim LgformName As New ShareClass
 		ShareClass.LGForm = DayLgForm
 
 		'Clear the Text Field using TextBox3
@@ -679,10 +663,8 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 			If ListCt <> -1 Then
 				Dim TextFld As String = ""
 				'open existing BK file
-				Dim ThisSlsh As New ShareClass
 				Dim ThisText As String
 				Dim UseSlash As String = ShareClass.BkSlsh
-				Dim ThisSSID As New ShareClass
 				Dim ThisBGSSID As String = ShareClass.SharedValue
 				Try
 					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))

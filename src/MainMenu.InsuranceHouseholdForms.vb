@@ -19,7 +19,6 @@ Partial Public Class MainMenu
         ' built from this name does not change it.
         Dim SelectedForm As String = "Insurance-Auto.txt"
         Dim FN As String
-        Dim ShrCls As New ShareClass
         ' This is set before the lookup, so it keeps this name even when no file is found.
         ShareClass.LGForm = SelectedForm 'sets the LGForm flag which determines what gets printed
         TextBox3.Clear()
@@ -36,9 +35,7 @@ Partial Public Class MainMenu
             ' the same name.
             If index <> -1 Then
                 Dim strFileText As String = ""
-                Dim BkShr As New ShareClass
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim OrgShr As New ShareClass
                 Dim LLOrg As String = ShareClass.SharedValue
                 Dim strmReader As StreamReader
                 Try
@@ -154,7 +151,6 @@ Partial Public Class MainMenu
         ' and the templates folder.
         Dim SelectedForm As String = "Insurance-Recreational.txt"
         Dim FN As String
-        Dim ShrCls As New ShareClass
         ShareClass.LGForm = SelectedForm 'sets the LGForm flag which determines what gets printed
         TextBox3.Clear()
         TextBox3.Text = SelectedForm
@@ -166,9 +162,7 @@ Partial Public Class MainMenu
             ' The profile copy is tested first and hides any template of the same name.
             If index <> -1 Then
                 Dim strFileText As String = ""
-                Dim BkShr As New ShareClass
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim OrgShr As New ShareClass
                 Dim LLOrg As String = ShareClass.SharedValue
                 Dim strmReader As StreamReader
                 Try
@@ -267,7 +261,6 @@ Partial Public Class MainMenu
         ' This must match the list entries and the file names in both folders.
         Dim SelectedForm As String = "Investments-Misc.txt"
         Dim FN As String
-        Dim ShrCls As New ShareClass
         ShareClass.LGForm = SelectedForm 'sets the LGForm flag which determines what gets printed
         TextBox3.Clear()
         TextBox3.Text = SelectedForm
@@ -279,9 +272,7 @@ Partial Public Class MainMenu
             ' The profile copy is tested first and hides the template.
             If index <> -1 Then
                 Dim strFileText As String = ""
-                Dim BkShr As New ShareClass
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim OrgShr As New ShareClass
                 Dim LLOrg As String = ShareClass.SharedValue
                 Dim strmReader As StreamReader
                 Try
@@ -377,7 +368,6 @@ Partial Public Class MainMenu
         ' This must match the list entries and the file names in both folders.
         Dim SelectedForm As String = "Household-Subscriptions.txt"
         Dim FN As String
-        Dim ShrCls As New ShareClass
         ShareClass.LGForm = SelectedForm 'sets the LGForm flag which determines what gets printed
         TextBox3.Clear()
         TextBox3.Text = SelectedForm
@@ -389,9 +379,7 @@ Partial Public Class MainMenu
             ' The profile copy is tested first and hides the template.
             If index <> -1 Then
                 Dim strFileText As String = ""
-                Dim BkShr As New ShareClass
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim OrgShr As New ShareClass
                 Dim LLOrg As String = ShareClass.SharedValue
                 Dim strmReader As StreamReader
                 Try
@@ -488,7 +476,6 @@ Partial Public Class MainMenu
         ' This must match the list entries and the file names in both folders.
         Dim SelectedForm As String = "Household-PestControl.txt"
         Dim FN As String
-        Dim ShrCls As New ShareClass
         ShareClass.LGForm = SelectedForm 'sets the LGForm flag which determines what gets printed
         TextBox3.Clear()
         TextBox3.Text = SelectedForm
@@ -500,9 +487,7 @@ Partial Public Class MainMenu
             ' The profile copy is tested first and hides the template.
             If index <> -1 Then
                 Dim strFileText As String = ""
-                Dim BkShr As New ShareClass
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim OrgShr As New ShareClass
                 Dim LLOrg As String = ShareClass.SharedValue
                 Dim strmReader As StreamReader
                 Try
@@ -598,7 +583,6 @@ Partial Public Class MainMenu
         ' This must match the list entries and the file names in both folders.
         Dim SelectedForm As String = "Personal-Misc.txt"
         Dim FN As String
-        Dim ShrCls As New ShareClass
         ShareClass.LGForm = SelectedForm 'sets the LGForm flag which determines what gets printed
         TextBox3.Clear()
         TextBox3.Text = SelectedForm
@@ -610,9 +594,7 @@ Partial Public Class MainMenu
             ' The profile copy is tested first and hides the template.
             If index <> -1 Then
                 Dim strFileText As String = ""
-                Dim BkShr As New ShareClass
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim OrgShr As New ShareClass
                 Dim LLOrg As String = ShareClass.SharedValue
                 Dim strmReader As StreamReader
                 Try

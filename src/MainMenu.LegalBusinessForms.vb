@@ -21,7 +21,6 @@ Partial Public Class MainMenu
 		' This name has to match a list item and the file name in both folders, though the list
 		' match ignores case.
 		LgFile = "Legal-Divorce.txt"
-		Dim clsStoreLgForm As New ShareClass
 		' This is stored in a shared member, so the chosen name outlives this handler. It is set
 		' before either list is searched, so it holds the name even when neither folder supplies
 		' the file.
@@ -42,9 +41,7 @@ Partial Public Class MainMenu
 			If Finder <> -1 Then
 				Dim FileContents As String = ""
 
-				Dim SelectedDir As New ShareClass
 				Dim BkSlsh As String = ShareClass.BkSlsh
-				Dim clsReadFile As New ShareClass
 				' SharedValue is read at click time, so the folder follows whatever value is
 				' current when the menu item is chosen.
 				Dim LLName As String = ShareClass.SharedValue
@@ -163,7 +160,6 @@ Partial Public Class MainMenu
 
 		Dim LgFile As String
 		LgFile = "Legal-Pending.txt"
-		Dim clsStoreLgForm As New ShareClass
 		ShareClass.LGForm = LgFile
 
 		TextBox3.Clear()
@@ -180,9 +176,7 @@ Partial Public Class MainMenu
 			If Finder <> -1 Then
 				Dim FileContents As String = ""
 
-				Dim SelectedDir As New ShareClass
 				Dim BkSlsh As String = ShareClass.BkSlsh
-				Dim clsReadFile As New ShareClass
 				Dim LLName As String = ShareClass.SharedValue
 
 				Dim SR As StreamReader
@@ -276,7 +270,6 @@ Partial Public Class MainMenu
 
 		Dim LgFile As String
 		LgFile = "Legal-TitlesDeeds.txt"
-		Dim clsStoreLgForm As New ShareClass
 		ShareClass.LGForm = LgFile
 
 		TextBox3.Clear()
@@ -293,9 +286,7 @@ Partial Public Class MainMenu
 			If Finder <> -1 Then
 				Dim FileContents As String = ""
 
-				Dim SelectedDir As New ShareClass
 				Dim BkSlsh As String = ShareClass.BkSlsh
-				Dim clsReadFile As New ShareClass
 				Dim LLName As String = ShareClass.SharedValue
 
 				Dim SR As StreamReader
@@ -390,7 +381,6 @@ Partial Public Class MainMenu
 
 		Dim LgFile As String
 		LgFile = "Household-Contracts.txt"
-		Dim clsStoreLgForm As New ShareClass
 		ShareClass.LGForm = LgFile
 
 		TextBox3.Clear()
@@ -407,9 +397,7 @@ Partial Public Class MainMenu
 			If Finder <> -1 Then
 				Dim FileContents As String = ""
 
-				Dim SelectedDir As New ShareClass
 				Dim BkSlsh As String = ShareClass.BkSlsh
-				Dim clsReadFile As New ShareClass
 				Dim LLName As String = ShareClass.SharedValue
 
 				Dim SR As StreamReader
@@ -503,7 +491,6 @@ Partial Public Class MainMenu
 
 		Dim LgFile As String
 		LgFile = "Business-Ownerships.txt"
-		Dim clsStoreLgForm As New ShareClass
 		ShareClass.LGForm = LgFile
 
 		TextBox3.Clear()
@@ -520,9 +507,7 @@ Partial Public Class MainMenu
 			If Finder <> -1 Then
 				Dim FileContents As String = ""
 
-				Dim SelectedDir As New ShareClass
 				Dim BkSlsh As String = ShareClass.BkSlsh
-				Dim clsReadFile As New ShareClass
 				Dim LLName As String = ShareClass.SharedValue
 
 				Dim SR As StreamReader
@@ -616,7 +601,6 @@ Partial Public Class MainMenu
 
 		Dim LgFile As String
 		LgFile = "Business-Partnerships.txt"
-		Dim clsStoreLgForm As New ShareClass
 		ShareClass.LGForm = LgFile
 
 		TextBox3.Clear()
@@ -633,9 +617,7 @@ Partial Public Class MainMenu
 			If Finder <> -1 Then
 				Dim FileContents As String = ""
 
-				Dim SelectedDir As New ShareClass
 				Dim BkSlsh As String = ShareClass.BkSlsh
-				Dim clsReadFile As New ShareClass
 				Dim LLName As String = ShareClass.SharedValue
 
 				Dim SR As StreamReader

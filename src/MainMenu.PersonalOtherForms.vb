@@ -21,7 +21,6 @@ Partial Public Class MainMenu
 
         Dim LGFile As String = "Personal-Obit.txt"
         Dim FileName As String
-        Dim strValue As New ShareClass()
         ' LGForm is Shared, so the name stays set after this handler returns, and each menu item
         ' overwrites it.
         ShareClass.LGForm = LGFile
@@ -41,9 +40,7 @@ Partial Public Class MainMenu
             ' record and never the template.
             If index <> -1 Then
                 Dim SrM As String = ""
-                Dim BkSlshV As New ShareClass()
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim StrDatV As New ShareClass()
                 Dim StrDat As String = ShareClass.SharedValue
                 Dim objReader As System.IO.StreamReader
                 Dim sLine As String
@@ -158,7 +155,6 @@ Partial Public Class MainMenu
 
         Dim LGFile As String = "Investments-Valuables.txt"
         Dim FileName As String
-        Dim strValue As New ShareClass()
         ' Shared, so this overwrites whatever file name the last menu item left there.
         ShareClass.LGForm = LGFile
 
@@ -173,9 +169,7 @@ Partial Public Class MainMenu
             Newindex = NewFormBox.FindStringExact(FileName)
             If index <> -1 Then
                 Dim SrM As String = ""
-                Dim BkSlshV As New ShareClass()
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim StrDatV As New ShareClass()
                 Dim StrDat As String = ShareClass.SharedValue
                 Dim objReader As System.IO.StreamReader
                 Dim sLine As String
@@ -271,7 +265,6 @@ Partial Public Class MainMenu
 
         Dim LGFile As String = "Liabilities-Mortgage.txt"
         Dim FileName As String
-        Dim strValue As New ShareClass()
         ' Shared, so this overwrites whatever file name the last menu item left there.
         ShareClass.LGForm = LGFile
 
@@ -286,9 +279,7 @@ Partial Public Class MainMenu
             Newindex = NewFormBox.FindStringExact(FileName)
             If index <> -1 Then
                 Dim SrM As String = ""
-                Dim BkSlshV As New ShareClass()
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim StrDatV As New ShareClass()
                 Dim StrDat As String = ShareClass.SharedValue
                 Dim objReader As System.IO.StreamReader
                 Dim sLine As String
@@ -385,7 +376,6 @@ Partial Public Class MainMenu
 
         Dim LGFile As String = "Other-MiscA.txt"
         Dim FileName As String
-        Dim strValue As New ShareClass()
         ' Shared, so this overwrites whatever file name the last menu item left there.
         ShareClass.LGForm = LGFile
 
@@ -400,9 +390,7 @@ Partial Public Class MainMenu
             Newindex = NewFormBox.FindStringExact(FileName)
             If index <> -1 Then
                 Dim SrM As String = ""
-                Dim BkSlshV As New ShareClass()
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim StrDatV As New ShareClass()
                 Dim StrDat As String = ShareClass.SharedValue
                 Dim objReader As System.IO.StreamReader
                 Dim sLine As String
@@ -500,7 +488,6 @@ Partial Public Class MainMenu
 
         Dim LGFile As String = "Other-MiscB.txt"
         Dim FileName As String
-        Dim strValue As New ShareClass()
         ' Shared, so this overwrites whatever file name the last menu item left there.
         ShareClass.LGForm = LGFile
 
@@ -515,9 +502,7 @@ Partial Public Class MainMenu
             Newindex = NewFormBox.FindStringExact(FileName)
             If index <> -1 Then
                 Dim SrM As String = ""
-                Dim BkSlshV As New ShareClass()
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim StrDatV As New ShareClass()
                 Dim StrDat As String = ShareClass.SharedValue
                 Dim objReader As System.IO.StreamReader
                 Dim sLine As String
@@ -613,7 +598,6 @@ Partial Public Class MainMenu
 
         Dim LGFile As String = "Other-MiscC.txt"
         Dim FileName As String
-        Dim strValue As New ShareClass()
         ' Shared, so this overwrites whatever file name the last menu item left there.
         ShareClass.LGForm = LGFile
 
@@ -628,9 +612,7 @@ Partial Public Class MainMenu
             Newindex = NewFormBox.FindStringExact(FileName)
             If index <> -1 Then
                 Dim SrM As String = ""
-                Dim BkSlshV As New ShareClass()
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim StrDatV As New ShareClass()
                 Dim StrDat As String = ShareClass.SharedValue
                 Dim objReader As System.IO.StreamReader
                 Dim sLine As String

@@ -19,7 +19,6 @@ Partial Public Class MainMenu
 
         Dim LGfrmName As String = "Taxes-Real.txt" ' Defining form name to be used for LGfrom property and FindStringExact argument
 
-        Dim BookCls As New ShareClass()
         ' LGForm is set through the class name, so it is a Shared member. The name set here
         ' outlives this handler and is kept even when neither list holds the sheet.
         ShareClass.LGForm = LGfrmName
@@ -52,9 +51,7 @@ Partial Public Class MainMenu
 
                 Dim Readresult As String = ""
 
-                Dim BckSlsh As New ShareClass()
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim FrmNme As New ShareClass()
                 Dim ClntNme As String = ShareClass.SharedValue
 
                 Dim textReader As StreamReader
@@ -195,7 +192,6 @@ Partial Public Class MainMenu
 
         Dim LGfrmName As String = "Income-Sundry.txt" ' Defining form name to be used for LGfrom property and FindStringExact argument
 
-        Dim BookCls As New ShareClass()
         ShareClass.LGForm = LGfrmName
 
         TextBox3.Clear()
@@ -222,9 +218,7 @@ Partial Public Class MainMenu
 
                 Dim Readresult As String = ""
 
-                Dim BckSlsh As New ShareClass()
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim FrmNme As New ShareClass()
                 Dim ClntNme As String = ShareClass.SharedValue
 
                 Dim textReader As StreamReader
@@ -347,7 +341,6 @@ Partial Public Class MainMenu
 
         Dim LGfrmName As String = "Income-SocSec.txt" ' Defining form name to be used for LGfrom property and FindStringExact argument
 
-        Dim BookCls As New ShareClass()
         ShareClass.LGForm = LGfrmName
 
         TextBox3.Clear()
@@ -374,9 +367,7 @@ Partial Public Class MainMenu
 
                 Dim Readresult As String = ""
 
-                Dim BckSlsh As New ShareClass()
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim FrmNme As New ShareClass()
                 Dim ClntNme As String = ShareClass.SharedValue
 
                 Dim textReader As StreamReader
@@ -498,7 +489,6 @@ Partial Public Class MainMenu
 
         Dim LGfrmName As String = "Legal-LifeLine.txt" ' Defining form name to be used for LGfrom property and FindStringExact argument
 
-        Dim BookCls As New ShareClass()
         ShareClass.LGForm = LGfrmName
 
         TextBox3.Clear()
@@ -525,9 +515,7 @@ Partial Public Class MainMenu
 
                 Dim Readresult As String = ""
 
-                Dim BckSlsh As New ShareClass()
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim FrmNme As New ShareClass()
                 Dim ClntNme As String = ShareClass.SharedValue
 
                 Dim textReader As StreamReader
@@ -649,7 +637,6 @@ Partial Public Class MainMenu
 
         Dim LGfrmName As String = "Insurance-Life.txt" 'Defining form name to be used for LGfrom property 
 
-        Dim BookCls As New ShareClass()
         ShareClass.LGForm = LGfrmName
 
         TextBox3.Clear()
@@ -677,9 +664,7 @@ Partial Public Class MainMenu
 
                 Dim Readresult As String = ""
 
-                Dim BckSlsh As New ShareClass()
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim FrmNme As New ShareClass()
                 Dim ClntNme As String = ShareClass.SharedValue
 
                 Dim textReader As StreamReader
@@ -803,7 +788,6 @@ Partial Public Class MainMenu
         Dim LGfrmName As String = "Investments-Financial.txt" ' Defining a var for the form to be loaded
 
 
-        Dim BookCls As New ShareClass()
         ShareClass.LGForm = LGfrmName 'Capture LG form name before saving in user directory
 
         TextBox3.Clear()
@@ -829,9 +813,7 @@ Partial Public Class MainMenu
 
                 Dim Readresult As String = ""
 
-                Dim BckSlsh As New ShareClass()
                 Dim BkSlsh As String = ShareClass.BkSlsh
-                Dim FrmNme As New ShareClass()
                 Dim ClntNme As String = ShareClass.SharedValue
                 Dim textReader As StreamReader
 
@@ -957,7 +939,6 @@ Partial Public Class MainMenu
 
         Dim profWzdName As String = ""
 
-        Dim BookCls As New ShareClass()
         ShareClass.SharedValue = profWzdName
 
         TextBox1.Clear()

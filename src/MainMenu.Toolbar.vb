@@ -55,7 +55,6 @@ Partial Public Class MainMenu
     End Sub
 
     Private Sub MainMenu_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.EnabledChanged
-        Dim shr As New ShareClass
         Dim sharedvariable As String
         sharedvariable = ShareClass.SharedValue
         ' Activated fires each time this window regains focus, including when a dialog opened from
@@ -73,12 +72,9 @@ Partial Public Class MainMenu
         Dim SF As New SaveFile
         Dim BSlsh As String
         Dim shrbck As String
-        Dim sh As New ShareClass
         BSlsh = ShareClass.BkSlsh
-        Dim shrdvr As New ShareClass
         shrbck = ShareClass.SharedValue
 
-        Dim SR As New ShareClass
         Dim lgform As String
         lgform = ShareClass.LGForm
 
@@ -106,15 +102,12 @@ Partial Public Class MainMenu
     Private Sub btnLbDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTbDel.Click
 
 
-        Dim SR As New ShareClass
         Dim lgform As String
         lgform = ShareClass.LGForm
 
         Dim BSlsh As String
-        Dim sh As New ShareClass
         BSlsh = ShareClass.BkSlsh
 
-        Dim shrdvr As New ShareClass
         Dim shrbck As String
         shrbck = ShareClass.SharedValue
 
@@ -198,12 +191,9 @@ Partial Public Class MainMenu
         Dim PSF As New SaveFile
         Dim BSlsh As String
         Dim shrbck As String
-        Dim sh As New ShareClass
         BSlsh = ShareClass.BkSlsh
-        Dim shrdvr As New ShareClass
         shrbck = ShareClass.SharedValue
 
-        Dim SR As New ShareClass
         Dim lgform As String
         lgform = ShareClass.LGForm
 
@@ -297,7 +287,6 @@ Partial Public Class MainMenu
         muPrint.Enabled = True
 
         Dim FIL As String = "Banking-Checking.txt"
-        Dim LGF As New ShareClass
         ' LGForm is set first because save, close and delete all build their file path from it.
         ShareClass.LGForm = FIL
         TextBox3.Clear()
@@ -315,9 +304,7 @@ Partial Public Class MainMenu
             ' template.
             If Not AvForm = -1 Then
                 Dim SbLns As String = ""
-                Dim bkslsh As New ShareClass
                 Dim BSlsh As String = ShareClass.BkSlsh
-                Dim shrbck As New ShareClass
                 Dim srhdwn As String = ShareClass.SharedValue
                 Dim SR As StreamReader
                 Dim RdLn As String
@@ -420,7 +407,6 @@ Partial Public Class MainMenu
 
     Private Sub btnTbExp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTbExp.Click
         Dim RetLn1 As String = Nothing
-        Dim shr As New ShareClass
         ' Clearing SharedValue and TextBox1 means Activated does not restore the old profile name
         ' when the wizard closes, unless a new value has been stored.
         ShareClass.SharedValue = RetLn1
@@ -436,7 +422,6 @@ Partial Public Class MainMenu
 
     Private Sub btnTbImp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTbImp.Click
         Dim RetLn1 As String = Nothing
-        Dim shr As New ShareClass
         ShareClass.SharedValue = RetLn1
         TextBox1.Clear()
 

@@ -32,7 +32,6 @@ Public Class PConUtil1
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         Dim lgChk As New LGMessage
-        Dim TestProfile As New ShareClass
         Dim strValue As String
         strValue = ShareClass.LGCheckMark
         ' The notice is skipped only on an exact, case-sensitive match with this text.
@@ -52,7 +51,6 @@ Public Class PConUtil1
             Exit Sub
         End If
         Dim strUnPi As String = UnPiBox.Text
-        Dim NewUnPI As New ShareClass
         ShareClass.SharedValue = strUnPi
         Dim dirInfo As DirectoryInfo = llOrg.CreateSubdirectory(strUnPi)
         Try
