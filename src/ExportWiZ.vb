@@ -331,10 +331,10 @@ Public Class ExportWiZ
         Dim DcmntIncmSun As New IO.FileInfo(strIncmSun)
         Dim IncmSunTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjIncmSun
 
-        Dim FlObjIncmSecSec As String = "Income-SocSec.txt"
-        Dim strIncmSocSec As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjIncmSecSec)
-        Dim DcmntIncmSecSec As New IO.FileInfo(strIncmSocSec)
-        Dim IncmSockSexTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjIncmSecSec
+        Dim FlObjIncmSocSec As String = "Income-SocSec.txt"
+        Dim strIncmSocSec As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjIncmSocSec)
+        Dim DcmntIncmSocSec As New IO.FileInfo(strIncmSocSec)
+        Dim IncmSocSecTarg As String = MyDrvCol & bs & MyProfCol & bs & FlObjIncmSocSec
 
         Dim FlObjLeg As String = "Legal-LifeLine.txt"
         Dim strLeg As String = ("\LLOrganizer\" & MyProfCol & bs & FlObjLeg)
@@ -471,16 +471,16 @@ Public Class ExportWiZ
         End Try
 
         'Delete the Entire subTree under the Destination Drive/Recording Media 
-        Dim bltHarddrv As String = MyDrvCol & bs & MyProfCol & bs
+        Dim DriveProfileFolder As String = MyDrvCol & bs & MyProfCol & bs
 
         ' An earlier export of the same profile on the drive is removed as a whole tree, so
         ' files no longer present locally do not linger there.
         Try
-            If IO.Directory.Exists(bltHarddrv) Then
+            If IO.Directory.Exists(DriveProfileFolder) Then
                 ' The recursive delete removes every file and subfolder under the profile
                 ' folder on the drive. A failure is shown in a message box and ends the
                 ' export before MkDir and the copies.
-                IO.Directory.Delete(bltHarddrv, True)
+                IO.Directory.Delete(DriveProfileFolder, True)
             End If
 
         Catch Exp As Exception
@@ -489,7 +489,7 @@ Public Class ExportWiZ
         End Try
 
         'Recreate the profile folder on the Recording media
-        MkDir(bltHarddrv)
+        MkDir(DriveProfileFolder)
 
         'First copy code for each of the files in the source tree
         'The process copies the source Profile files onto the Recording media
@@ -651,8 +651,8 @@ Public Class ExportWiZ
             ProgressBar1.PerformStep()
         End If
 
-        If DcmntIncmSecSec.Exists Then
-            IO.File.Copy(strIncmSocSec, IncmSockSexTarg, True)
+        If DcmntIncmSocSec.Exists Then
+            IO.File.Copy(strIncmSocSec, IncmSocSecTarg, True)
             ProgressBar1.PerformStep()
         End If
 
@@ -799,7 +799,7 @@ Public Class ExportWiZ
         ' this point. The delete below removes it only when the drive holds a copy of each of
         ' its .txt files.
         Try
-            If DirLoadSrc.Exists AndAlso DirLoadSrc.GetFiles("*.txt").Length = New IO.DirectoryInfo(bltHarddrv).GetFiles("*.txt").Length Then
+            If DirLoadSrc.Exists AndAlso DirLoadSrc.GetFiles("*.txt").Length = New IO.DirectoryInfo(DriveProfileFolder).GetFiles("*.txt").Length Then
 
                 ' Removes the local profile folder with everything in it. A failure only shows
                 ' its message.

@@ -38,22 +38,22 @@ Partial Public Class MainMenu
                 Dim SaveInfo As String = ""
                 Dim sreader As StreamReader = Nothing
                 Dim dbs As String = ShareClass.BkSlsh
-                Dim VPNlookup As String = ShareClass.SharedValue
+                Dim ProfileName As String = ShareClass.SharedValue
                 Try
                     ' Path is C:\LLOrganizer\ + SharedValue + BkSlsh + file name. With SharedValue
                     ' "Profile1" and BkSlsh "\", this reads
                     ' C:\LLOrganizer\Profile1\Affiliations-Church.txt. The date lookup below must
                     ' build the same string.
-                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Church.txt")
-                    Dim exportCode As String
+                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + ProfileName + dbs + "Affiliations-Church.txt")
+                    Dim ReadChunk As String
                     ' The first pass reads the whole file. The second pass gets an empty string,
                     ' which VB treats as equal to Nothing, so the loop stops. A file holding
                     ' "abc" becomes "abc".
                     Do
-                        exportCode = sreader.ReadToEnd()
-                        SaveInfo = SaveInfo + exportCode
+                        ReadChunk = sreader.ReadToEnd()
+                        SaveInfo = SaveInfo + ReadChunk
 
-                    Loop Until exportCode = Nothing
+                    Loop Until ReadChunk = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                     Exit Sub
@@ -64,7 +64,7 @@ Partial Public Class MainMenu
                 End Try
                 ' Runs only after a successful read, so the file exists and the time is its real
                 ' last write, in local time.
-                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Church.txt")
+                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + ProfileName + dbs + "Affiliations-Church.txt")
                 ' CStr formats the date with the current culture. The box is modal, so the pane
                 ' below is filled only after the user dismisses it.
                 MessageBox.Show(CStr(FileDate), "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -94,11 +94,11 @@ Partial Public Class MainMenu
                         ' Templates come from one fixed shared folder, not from the profile
                         ' folder. Edits saved later do not change this file.
                         sreader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\Affiliations-Church.txt")
-                        Dim exportCode As String
+                        Dim ReadChunk As String
                         Do
-                            exportCode = sreader.ReadToEnd()
-                            SaveInfo = SaveInfo + exportCode
-                        Loop Until exportCode = Nothing
+                            ReadChunk = sreader.ReadToEnd()
+                            SaveInfo = SaveInfo + ReadChunk
+                        Loop Until ReadChunk = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                         Exit Sub
@@ -154,26 +154,26 @@ Partial Public Class MainMenu
                 Dim SaveInfo As String = ""
                 Dim sreader As StreamReader = Nothing
                 Dim dbs As String = ShareClass.BkSlsh
-                Dim VPNlookup As String = ShareClass.SharedValue
+                Dim ProfileName As String = ShareClass.SharedValue
                 Try
                     ' Must stay identical to the path passed to GetLastWriteTime below, or the
                     ' date shown belongs to a different file.
-                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Clubs.txt")
-                    Dim exportCode As String
+                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + ProfileName + dbs + "Affiliations-Clubs.txt")
+                    Dim ReadChunk As String
                     ' Ends on the second pass, when ReadToEnd returns an empty string. The text
                     ' is the file as saved.
                     Do
-                        exportCode = sreader.ReadToEnd()
-                        SaveInfo = SaveInfo + exportCode
+                        ReadChunk = sreader.ReadToEnd()
+                        SaveInfo = SaveInfo + ReadChunk
 
-                    Loop Until exportCode = Nothing
+                    Loop Until ReadChunk = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                     Exit Sub
                 Finally
                     If Not sreader Is Nothing Then sreader.Close()
                 End Try
-                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Clubs.txt")
+                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + ProfileName + dbs + "Affiliations-Clubs.txt")
                 MessageBox.Show(CStr(FileDate), "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -195,11 +195,11 @@ Partial Public Class MainMenu
                     Dim sreader As StreamReader = Nothing
                     Try
                         sreader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\Affiliations-Clubs.txt")
-                        Dim exportCode As String
+                        Dim ReadChunk As String
                         Do
-                            exportCode = sreader.ReadToEnd()
-                            SaveInfo = SaveInfo + exportCode
-                        Loop Until exportCode = Nothing
+                            ReadChunk = sreader.ReadToEnd()
+                            SaveInfo = SaveInfo + ReadChunk
+                        Loop Until ReadChunk = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                         Exit Sub
@@ -250,24 +250,24 @@ Partial Public Class MainMenu
                 Dim SaveInfo As String = ""
                 Dim sreader As StreamReader = Nothing
                 Dim dbs As String = ShareClass.BkSlsh
-                Dim VPNlookup As String = ShareClass.SharedValue
+                Dim ProfileName As String = ShareClass.SharedValue
                 Try
                     ' Profile path with SharedValue and BkSlsh. It must match the GetLastWriteTime
                     ' path below.
-                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Assns.txt")
-                    Dim exportCode As String
+                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + ProfileName + dbs + "Affiliations-Assns.txt")
+                    Dim ReadChunk As String
                     Do
-                        exportCode = sreader.ReadToEnd()
-                        SaveInfo = SaveInfo + exportCode
+                        ReadChunk = sreader.ReadToEnd()
+                        SaveInfo = SaveInfo + ReadChunk
 
-                    Loop Until exportCode = Nothing
+                    Loop Until ReadChunk = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                     Exit Sub
                 Finally
                     If Not sreader Is Nothing Then sreader.Close()
                 End Try
-                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + VPNlookup + dbs + "Affiliations-Assns.txt")
+                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + ProfileName + dbs + "Affiliations-Assns.txt")
                 MessageBox.Show(CStr(FileDate), "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -289,11 +289,11 @@ Partial Public Class MainMenu
                     Dim sreader As StreamReader = Nothing
                     Try
                         sreader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\Affiliations-Assns.txt")
-                        Dim exportCode As String
+                        Dim ReadChunk As String
                         Do
-                            exportCode = sreader.ReadToEnd()
-                            SaveInfo = SaveInfo + exportCode
-                        Loop Until exportCode = Nothing
+                            ReadChunk = sreader.ReadToEnd()
+                            SaveInfo = SaveInfo + ReadChunk
+                        Loop Until ReadChunk = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                         Exit Sub
@@ -347,17 +347,17 @@ Partial Public Class MainMenu
                 Dim SaveInfo As String = ""
                 Dim sreader As StreamReader = Nothing
                 Dim dbs As String = ShareClass.BkSlsh
-                Dim VPNlookup As String = ShareClass.SharedValue
+                Dim ProfileName As String = ShareClass.SharedValue
                 Try
                     ' Reads the copy under the profile folder. The template branch below reads
                     ' from the shared template folder instead.
-                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + VPNlookup + dbs + "Personal-Burial.txt")
-                    Dim exportCode As String
+                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + ProfileName + dbs + "Personal-Burial.txt")
+                    Dim ReadChunk As String
                     Do
-                        exportCode = sreader.ReadToEnd()
-                        SaveInfo = SaveInfo + exportCode
+                        ReadChunk = sreader.ReadToEnd()
+                        SaveInfo = SaveInfo + ReadChunk
 
-                    Loop Until exportCode = Nothing
+                    Loop Until ReadChunk = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                     Exit Sub
@@ -366,7 +366,7 @@ Partial Public Class MainMenu
                 End Try
                 ' Only reached after the read succeeded, so the date is the real last write of
                 ' this file.
-                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + VPNlookup + dbs + "Personal-Burial.txt")
+                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + ProfileName + dbs + "Personal-Burial.txt")
                 MessageBox.Show(CStr(FileDate), "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -388,11 +388,11 @@ Partial Public Class MainMenu
                     Dim sreader As StreamReader = Nothing
                     Try
                         sreader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\Personal-Burial.txt")
-                        Dim exportCode As String
+                        Dim ReadChunk As String
                         Do
-                            exportCode = sreader.ReadToEnd()
-                            SaveInfo = SaveInfo + exportCode
-                        Loop Until exportCode = Nothing
+                            ReadChunk = sreader.ReadToEnd()
+                            SaveInfo = SaveInfo + ReadChunk
+                        Loop Until ReadChunk = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                         Exit Sub
@@ -446,24 +446,24 @@ Partial Public Class MainMenu
                 Dim SaveInfo As String = ""
                 Dim sreader As StreamReader = Nothing
                 Dim dbs As String = ShareClass.BkSlsh
-                Dim VPNlookup As String = ShareClass.SharedValue
+                Dim ProfileName As String = ShareClass.SharedValue
                 Try
                     ' The same path is rebuilt for the date lookup below, and both must change
                     ' together.
-                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + VPNlookup + dbs + "Insurance-Misc.txt")
-                    Dim exportCode As String
+                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + ProfileName + dbs + "Insurance-Misc.txt")
+                    Dim ReadChunk As String
                     Do
-                        exportCode = sreader.ReadToEnd()
-                        SaveInfo = SaveInfo + exportCode
+                        ReadChunk = sreader.ReadToEnd()
+                        SaveInfo = SaveInfo + ReadChunk
 
-                    Loop Until exportCode = Nothing
+                    Loop Until ReadChunk = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                     Exit Sub
                 Finally
                     If Not sreader Is Nothing Then sreader.Close()
                 End Try
-                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + VPNlookup + dbs + "Insurance-Misc.txt")
+                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + ProfileName + dbs + "Insurance-Misc.txt")
                 MessageBox.Show(CStr(FileDate), "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -487,11 +487,11 @@ Partial Public Class MainMenu
                     Dim sreader As StreamReader = Nothing
                     Try
                         sreader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\Insurance-Misc.txt")
-                        Dim exportCode As String
+                        Dim ReadChunk As String
                         Do
-                            exportCode = sreader.ReadToEnd()
-                            SaveInfo = SaveInfo + exportCode
-                        Loop Until exportCode = Nothing
+                            ReadChunk = sreader.ReadToEnd()
+                            SaveInfo = SaveInfo + ReadChunk
+                        Loop Until ReadChunk = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                         Exit Sub
@@ -542,25 +542,25 @@ Partial Public Class MainMenu
                 Dim SaveInfo As String = ""
                 Dim sreader As StreamReader = Nothing
                 Dim dbs As String = ShareClass.BkSlsh
-                Dim VPNlookup As String = ShareClass.SharedValue
+                Dim ProfileName As String = ShareClass.SharedValue
                 Try
                     ' The path combines the fixed root, SharedValue, BkSlsh and the file name.
                     ' With SharedValue "Profile1" and BkSlsh "\", this reads
                     ' C:\LLOrganizer\Profile1\Insurance-Homeowners.txt.
-                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + VPNlookup + dbs + "Insurance-Homeowners.txt")
-                    Dim exportCode As String
+                    sreader = New System.IO.StreamReader("\LLOrganizer" + "\" + ProfileName + dbs + "Insurance-Homeowners.txt")
+                    Dim ReadChunk As String
                     Do
-                        exportCode = sreader.ReadToEnd()
-                        SaveInfo = SaveInfo + exportCode
+                        ReadChunk = sreader.ReadToEnd()
+                        SaveInfo = SaveInfo + ReadChunk
 
-                    Loop Until exportCode = Nothing
+                    Loop Until ReadChunk = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                     Exit Sub
                 Finally
                     If Not sreader Is Nothing Then sreader.Close()
                 End Try
-                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + VPNlookup + dbs + "Insurance-Homeowners.txt")
+                Dim FileDate As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" + "\" + ProfileName + dbs + "Insurance-Homeowners.txt")
                 MessageBox.Show(CStr(FileDate), "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -582,11 +582,11 @@ Partial Public Class MainMenu
                     Dim sreader As StreamReader = Nothing
                     Try
                         sreader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates\Insurance-Homeowners.txt")
-                        Dim exportCode As String
+                        Dim ReadChunk As String
                         Do
-                            exportCode = sreader.ReadToEnd()
-                            SaveInfo = SaveInfo + exportCode
-                        Loop Until exportCode = Nothing
+                            ReadChunk = sreader.ReadToEnd()
+                            SaveInfo = SaveInfo + ReadChunk
+                        Loop Until ReadChunk = Nothing
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                         Exit Sub

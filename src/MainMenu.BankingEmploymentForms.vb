@@ -32,14 +32,14 @@ Partial Public Class MainMenu
                 Dim strmFile As String = ""
                 Dim sReader As System.IO.StreamReader
                 Dim sRwTxt As String
-                Dim Path As String = ShareClass.BkSlsh
-                Dim Categ As String = ShareClass.SharedValue
+                Dim BkSlsh As String = ShareClass.BkSlsh
+                Dim ProfileName As String = ShareClass.SharedValue
                 Try
                     ' The path is joined with no separator added between ShareClass.SharedValue,
                     ' ShareClass.BkSlsh and the file name, so any separator between them must come
                     ' from those shared values. The same string is repeated for GetLastWriteTime
                     ' below and has to stay identical.
-                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & SvsFm)
+                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & ProfileName & BkSlsh & SvsFm)
                     ' The first ReadToEnd returns the whole file and the second returns an empty
                     ' string, which VB treats as equal to Nothing, so the loop runs twice. A file
                     ' holding "Acct 12" becomes "Acct 12", so the ViewBox text is the file as saved.
@@ -56,7 +56,7 @@ Partial Public Class MainMenu
                     If Not sReader Is Nothing Then sReader.Close()
                 End Try
                 ' GetLastWriteTime gives the last write in local time.
-                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & SvsFm)
+                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & ProfileName & BkSlsh & SvsFm)
                 ' The message box is modal, so the date is shown and dismissed before the sheet
                 ' text appears. Dt becomes text by implicit conversion in the current culture's
                 ' format.
@@ -84,7 +84,7 @@ Partial Public Class MainMenu
                     Dim sReader As System.IO.StreamReader
                     Dim sRwTxt As String
                     Try
-                        ' Templates come from one fixed folder with no category part, unlike saved
+                        ' Templates come from one fixed folder with no profile part, unlike saved
                         ' copies.
                         sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & SvsFm)
                         Do
@@ -151,12 +151,12 @@ Partial Public Class MainMenu
                 Dim strmFile As String = ""
                 Dim sReader As System.IO.StreamReader
                 Dim sRwTxt As String
-                Dim Path As String = ShareClass.BkSlsh
-                Dim Categ As String = ShareClass.SharedValue
+                Dim BkSlsh As String = ShareClass.BkSlsh
+                Dim ProfileName As String = ShareClass.SharedValue
                 Try
                     ' Saved copy path, built the same way as for the savings sheet and repeated
                     ' for the timestamp below.
-                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & BkMscFm)
+                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & ProfileName & BkSlsh & BkMscFm)
                     Do
                         sRwTxt = sReader.ReadToEnd
                         strmFile &= sRwTxt
@@ -167,7 +167,7 @@ Partial Public Class MainMenu
                 Finally
                     If Not sReader Is Nothing Then sReader.Close()
                 End Try
-                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & BkMscFm)
+                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & ProfileName & BkSlsh & BkMscFm)
                 MessageBox.Show(Dt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -189,7 +189,7 @@ Partial Public Class MainMenu
                     Dim sReader As System.IO.StreamReader
                     Dim sRwTxt As String
                     Try
-                        ' Template path from the fixed folder, without a category part.
+                        ' Template path from the fixed folder, without a profile part.
                         sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & BkMscFm)
                         Do
                             sRwTxt = sReader.ReadToEnd
@@ -247,11 +247,11 @@ Partial Public Class MainMenu
                 Dim strmFile As String = ""
                 Dim sReader As System.IO.StreamReader
                 Dim sRwTxt As String
-                Dim Path As String = ShareClass.BkSlsh
-                Dim Categ As String = ShareClass.SharedValue
+                Dim BkSlsh As String = ShareClass.BkSlsh
+                Dim ProfileName As String = ShareClass.SharedValue
                 Try
                     ' Saved copy path, which must match the GetLastWriteTime path below.
-                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & EmpCntrct)
+                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & ProfileName & BkSlsh & EmpCntrct)
                     Do
                         sRwTxt = sReader.ReadToEnd
                         strmFile &= sRwTxt
@@ -262,7 +262,7 @@ Partial Public Class MainMenu
                 Finally
                     If Not sReader Is Nothing Then sReader.Close()
                 End Try
-                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & EmpCntrct)
+                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & ProfileName & BkSlsh & EmpCntrct)
                 MessageBox.Show(Dt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -284,7 +284,7 @@ Partial Public Class MainMenu
                     Dim sReader As System.IO.StreamReader
                     Dim sRwTxt As String
                     Try
-                        ' Template path from the fixed folder, without a category part.
+                        ' Template path from the fixed folder, without a profile part.
                         sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & EmpCntrct)
                         Do
                             sRwTxt = sReader.ReadToEnd
@@ -342,11 +342,11 @@ Partial Public Class MainMenu
                 Dim strmFile As String = ""
                 Dim sReader As System.IO.StreamReader
                 Dim sRwTxt As String
-                Dim Path As String = ShareClass.BkSlsh
-                Dim Categ As String = ShareClass.SharedValue
+                Dim BkSlsh As String = ShareClass.BkSlsh
+                Dim ProfileName As String = ShareClass.SharedValue
                 Try
                     ' Saved copy path, which must match the GetLastWriteTime path below.
-                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & EmpMisc)
+                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & ProfileName & BkSlsh & EmpMisc)
                     Do
                         sRwTxt = sReader.ReadToEnd
                         strmFile &= sRwTxt
@@ -357,7 +357,7 @@ Partial Public Class MainMenu
                 Finally
                     If Not sReader Is Nothing Then sReader.Close()
                 End Try
-                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & EmpMisc)
+                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & ProfileName & BkSlsh & EmpMisc)
                 MessageBox.Show(Dt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -379,7 +379,7 @@ Partial Public Class MainMenu
                     Dim sReader As System.IO.StreamReader
                     Dim sRwTxt As String
                     Try
-                        ' Template path from the fixed folder, without a category part.
+                        ' Template path from the fixed folder, without a profile part.
                         sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & EmpMisc)
                         Do
                             sRwTxt = sReader.ReadToEnd
@@ -437,11 +437,11 @@ Partial Public Class MainMenu
                 Dim strmFile As String = ""
                 Dim sReader As System.IO.StreamReader
                 Dim sRwTxt As String
-                Dim Path As String = ShareClass.BkSlsh
-                Dim Categ As String = ShareClass.SharedValue
+                Dim BkSlsh As String = ShareClass.BkSlsh
+                Dim ProfileName As String = ShareClass.SharedValue
                 Try
                     ' Saved copy path, which must match the GetLastWriteTime path below.
-                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & ContactL)
+                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & ProfileName & BkSlsh & ContactL)
                     Do
                         sRwTxt = sReader.ReadToEnd
                         strmFile &= sRwTxt
@@ -452,7 +452,7 @@ Partial Public Class MainMenu
                 Finally
                     If Not sReader Is Nothing Then sReader.Close()
                 End Try
-                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & ContactL)
+                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & ProfileName & BkSlsh & ContactL)
                 MessageBox.Show(Dt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -474,7 +474,7 @@ Partial Public Class MainMenu
                     Dim sReader As System.IO.StreamReader
                     Dim sRwTxt As String
                     Try
-                        ' Template path from the fixed folder, without a category part.
+                        ' Template path from the fixed folder, without a profile part.
                         sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & ContactL)
                         Do
                             sRwTxt = sReader.ReadToEnd
@@ -532,11 +532,11 @@ Partial Public Class MainMenu
                 Dim strmFile As String = ""
                 Dim sReader As System.IO.StreamReader
                 Dim sRwTxt As String
-                Dim Path As String = ShareClass.BkSlsh
-                Dim Categ As String = ShareClass.SharedValue
+                Dim BkSlsh As String = ShareClass.BkSlsh
+                Dim ProfileName As String = ShareClass.SharedValue
                 Try
                     ' Saved copy path, which must match the GetLastWriteTime path below.
-                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & Categ & Path & RlEstteF)
+                    sReader = New System.IO.StreamReader("\LLOrganizer" & "\" & ProfileName & BkSlsh & RlEstteF)
                     Do
                         sRwTxt = sReader.ReadToEnd
                         strmFile &= sRwTxt
@@ -547,7 +547,7 @@ Partial Public Class MainMenu
                 Finally
                     If Not sReader Is Nothing Then sReader.Close()
                 End Try
-                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & Categ & Path & RlEstteF)
+                Dim Dt As Date = System.IO.File.GetLastWriteTime("\LLOrganizer" & "\" & ProfileName & BkSlsh & RlEstteF)
                 MessageBox.Show(Dt, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ViewBox.Clear()
                 ViewBox.Visible = True
@@ -569,7 +569,7 @@ Partial Public Class MainMenu
                     Dim sReader As System.IO.StreamReader
                     Dim sRwTxt As String
                     Try
-                        ' Template path from the fixed folder, without a category part.
+                        ' Template path from the fixed folder, without a profile part.
                         sReader = New System.IO.StreamReader("\Program Files\Common Files\LG Templates" & "\" & RlEstteF)
                         Do
                             sRwTxt = sReader.ReadToEnd

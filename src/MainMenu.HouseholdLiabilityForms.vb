@@ -49,12 +49,12 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 				'open existing BK file
 				Dim ThisText As String
 				Dim UseSlash As String = ShareClass.BkSlsh
-				Dim ThisBGSSID As String = ShareClass.SharedValue
+				Dim ProfileName As String = ShareClass.SharedValue
 				Try
 					' The path is built as "C:\LLOrganizer\" & SharedValue & BkSlsh & file name.
 					' Nothing else separates the profile folder from the file name, so BkSlsh has
 					' to supply it.
-					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+					tr = New System.IO.StreamReader("\LLOrganizer\" & ProfileName & (UseSlash & DayLgForm))
 					' The first ReadToEnd returns the whole file and the second returns "", which
 					' compares equal to vbNullString and ends the loop. A file holding "abc" ends
 					' up as "abc".
@@ -73,7 +73,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 
 				' The date is the file's last write time in local time, so it shows the last save,
 				' not the last viewing.
-				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ProfileName & (UseSlash & DayLgForm))
 				' The Date is turned into text with the current culture. The box is modal, so the
 				' record text appears only after it is dismissed.
 				MessageBox.Show(DateLastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -192,9 +192,9 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 				'open existing BK file
 				Dim ThisText As String
 				Dim UseSlash As String = ShareClass.BkSlsh
-				Dim ThisBGSSID As String = ShareClass.SharedValue
+				Dim ProfileName As String = ShareClass.SharedValue
 				Try
-					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+					tr = New System.IO.StreamReader("\LLOrganizer\" & ProfileName & (UseSlash & DayLgForm))
 					' The read gives the file as saved, as in the Homeowners Associations record.
 					Do
 						ThisText = tr.ReadToEnd
@@ -207,7 +207,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					If Not tr Is Nothing Then tr.Close()
 				End Try
 
-				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ProfileName & (UseSlash & DayLgForm))
 				MessageBox.Show(DateLastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 				ViewBox.Clear()
@@ -311,9 +311,9 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 				'open existing BK file
 				Dim ThisText As String
 				Dim UseSlash As String = ShareClass.BkSlsh
-				Dim ThisBGSSID As String = ShareClass.SharedValue
+				Dim ProfileName As String = ShareClass.SharedValue
 				Try
-					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+					tr = New System.IO.StreamReader("\LLOrganizer\" & ProfileName & (UseSlash & DayLgForm))
 					Do
 						ThisText = tr.ReadToEnd
 						TextFld = TextFld + ThisText
@@ -325,7 +325,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					If Not tr Is Nothing Then tr.Close()
 				End Try
 
-				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ProfileName & (UseSlash & DayLgForm))
 				MessageBox.Show(DateLastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 				ViewBox.Clear()
@@ -429,9 +429,9 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 				'open existing BK file
 				Dim ThisText As String
 				Dim UseSlash As String = ShareClass.BkSlsh
-				Dim ThisBGSSID As String = ShareClass.SharedValue
+				Dim ProfileName As String = ShareClass.SharedValue
 				Try
-					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+					tr = New System.IO.StreamReader("\LLOrganizer\" & ProfileName & (UseSlash & DayLgForm))
 					Do
 						ThisText = tr.ReadToEnd
 						TextFld = TextFld + ThisText
@@ -443,7 +443,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					If Not tr Is Nothing Then tr.Close()
 				End Try
 
-				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ProfileName & (UseSlash & DayLgForm))
 				MessageBox.Show(DateLastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 				ViewBox.Clear()
@@ -547,9 +547,9 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 				'open existing BK file
 				Dim ThisText As String
 				Dim UseSlash As String = ShareClass.BkSlsh
-				Dim ThisBGSSID As String = ShareClass.SharedValue
+				Dim ProfileName As String = ShareClass.SharedValue
 				Try
-					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+					tr = New System.IO.StreamReader("\LLOrganizer\" & ProfileName & (UseSlash & DayLgForm))
 					Do
 						ThisText = tr.ReadToEnd
 						TextFld = TextFld + ThisText
@@ -561,7 +561,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					If Not tr Is Nothing Then tr.Close()
 				End Try
 
-				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ProfileName & (UseSlash & DayLgForm))
 				MessageBox.Show(DateLastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 				ViewBox.Clear()
@@ -665,9 +665,9 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 				'open existing BK file
 				Dim ThisText As String
 				Dim UseSlash As String = ShareClass.BkSlsh
-				Dim ThisBGSSID As String = ShareClass.SharedValue
+				Dim ProfileName As String = ShareClass.SharedValue
 				Try
-					tr = New System.IO.StreamReader("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+					tr = New System.IO.StreamReader("\LLOrganizer\" & ProfileName & (UseSlash & DayLgForm))
 					Do
 						ThisText = tr.ReadToEnd
 						TextFld = TextFld + ThisText
@@ -679,7 +679,7 @@ Partial Public Class MainMenu : Inherits System.Windows.Forms.Form
 					If Not tr Is Nothing Then tr.Close()
 				End Try
 
-				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ThisBGSSID & (UseSlash & DayLgForm))
+				DateLastUpd = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ProfileName & (UseSlash & DayLgForm))
 				MessageBox.Show(DateLastUpd, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 				ViewBox.Clear()

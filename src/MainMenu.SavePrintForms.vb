@@ -205,8 +205,8 @@ Partial Public Class MainMenu
         Dim BackSlash As String
         BackSlash = sFile.BkSlsh
         Dim oSharedValue As New ShareClass
-        Dim NevSharedValue As String
-        NevSharedValue = oSharedValue.SharedValue
+        Dim ProfileName As String
+        ProfileName = oSharedValue.SharedValue
         Dim oLR As New ShareClass
         Dim LGString As String
         ' LGForm is the name set by the last menu handler that ran. That handler fixes which file
@@ -216,7 +216,7 @@ Partial Public Class MainMenu
         ' This StreamWriter constructor replaces any existing file. The writer is created outside
         ' the Try, so an error opening the path leaves this handler without passing through the
         ' Catch below.
-        Dim File As New System.IO.StreamWriter("\LLOrganizer\" & NevSharedValue & BackSlash & LGString)
+        Dim File As New System.IO.StreamWriter("\LLOrganizer\" & ProfileName & BackSlash & LGString)
         Try
 
             ' The text is written exactly as it appears.

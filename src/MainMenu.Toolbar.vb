@@ -71,9 +71,9 @@ Partial Public Class MainMenu
     Private Sub btnTbSv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTbSv.Click
         Dim SF As New SaveFile
         Dim BSlsh As String
-        Dim shrbck As String
+        Dim ProfileName As String
         BSlsh = ShareClass.BkSlsh
-        shrbck = ShareClass.SharedValue
+        ProfileName = ShareClass.SharedValue
 
         Dim lgform As String
         lgform = ShareClass.LGForm
@@ -83,7 +83,7 @@ Partial Public Class MainMenu
         ' example, SharedValue "Smith" and LGForm "Banking-Checking.txt" give
         ' C:\LLOrganizer\Smith, then BkSlsh, then Banking-Checking.txt. A StreamWriter opened with
         ' only a path replaces any existing content.
-        SW = New StreamWriter("\LLOrganizer\" & shrbck & BSlsh & lgform)
+        SW = New StreamWriter("\LLOrganizer\" & ProfileName & BSlsh & lgform)
         Try
             Dim writein As String
             writein = ViewBox.Text
@@ -108,12 +108,12 @@ Partial Public Class MainMenu
         Dim BSlsh As String
         BSlsh = ShareClass.BkSlsh
 
-        Dim shrbck As String
-        shrbck = ShareClass.SharedValue
+        Dim ProfileName As String
+        ProfileName = ShareClass.SharedValue
 
         ' Uses the same path as saving. Delete removes only this form file and leaves the profile
         ' folder and its other forms in place.
-        Dim delpath As String = ("\LLOrganizer\" & shrbck & BSlsh & lgform)
+        Dim delpath As String = ("\LLOrganizer\" & ProfileName & BSlsh & lgform)
 
         Dim delfile As New FileInfo(delpath)
 
@@ -164,16 +164,16 @@ Partial Public Class MainMenu
             FormListBox.Items.Add(strx)
             strx = Dir$()
         End While
-        Dim harch As String = "Header.txt"
+        Dim HeaderFile As String = "Header.txt"
         Try
             ' Creates or empties a file named Riptide, with no extension, inside the current
             ' directory set by ChDir.
-            Dim hjabbox As StreamWriter = File.CreateText(rip)
-            hjabbox.Close()
-            If File.Exists(harch) Then
+            Dim RiptideFile As StreamWriter = File.CreateText(rip)
+            RiptideFile.Close()
+            If File.Exists(HeaderFile) Then
 
             Else
-                NewFormBox.Items.Add(harch)
+                NewFormBox.Items.Add(HeaderFile)
             End If
 
         Catch ex As Exception
@@ -190,9 +190,9 @@ Partial Public Class MainMenu
 
         Dim PSF As New SaveFile
         Dim BSlsh As String
-        Dim shrbck As String
+        Dim ProfileName As String
         BSlsh = ShareClass.BkSlsh
-        shrbck = ShareClass.SharedValue
+        ProfileName = ShareClass.SharedValue
 
         Dim lgform As String
         lgform = ShareClass.LGForm
@@ -200,7 +200,7 @@ Partial Public Class MainMenu
         Dim SW As StreamWriter
         ' Closing saves first, using the same path and overwrite as btnTbSv, and then resets the
         ' window to the no-form state.
-        SW = New StreamWriter("\LLOrganizer\" & shrbck & BSlsh & lgform)
+        SW = New StreamWriter("\LLOrganizer\" & ProfileName & BSlsh & lgform)
         Try
             Dim writein As String
             writein = ViewBox.Text
@@ -251,16 +251,16 @@ Partial Public Class MainMenu
             foundfile = Dir$()
         End While
 
-        Dim newdir As String = "Header.txt"
+        Dim HeaderFile As String = "Header.txt"
         Try
-            Dim hduh2 As StreamWriter = File.CreateText(rip)
-            If File.Exists(newdir) Then
+            Dim RiptideFile As StreamWriter = File.CreateText(rip)
+            If File.Exists(HeaderFile) Then
 
             Else
-                NewFormBox.Items.Add(newdir)
+                NewFormBox.Items.Add(HeaderFile)
 
             End If
-            hduh2.Close()
+            RiptideFile.Close()
 
 
         Catch ex As Exception
@@ -305,11 +305,11 @@ Partial Public Class MainMenu
             If Not AvForm = -1 Then
                 Dim SbLns As String = ""
                 Dim BSlsh As String = ShareClass.BkSlsh
-                Dim srhdwn As String = ShareClass.SharedValue
+                Dim ProfileName As String = ShareClass.SharedValue
                 Dim SR As StreamReader
                 Dim RdLn As String
                 Try
-                    SR = New StreamReader("\LLOrganizer\" & srhdwn & BSlsh & FIL)
+                    SR = New StreamReader("\LLOrganizer\" & ProfileName & BSlsh & FIL)
                     ' ReadToEnd returns the whole file on the first pass and an empty string on
                     ' the second. An empty string equals vbNullString in a VB comparison, so the
                     ' loop ends. A file holding "abc" therefore loads as "abc", exactly as saved.
@@ -326,7 +326,7 @@ Partial Public Class MainMenu
                 Dim flmdte As Date
                 ' The last write time is read after the reader is closed, and it is shown before
                 ' the form appears.
-                flmdte = System.IO.File.GetLastWriteTime("\LLOrganizer\" & srhdwn & BSlsh & FIL)
+                flmdte = System.IO.File.GetLastWriteTime("\LLOrganizer\" & ProfileName & BSlsh & FIL)
 
                 MessageBox.Show(flmdte, "Last Update", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -466,7 +466,7 @@ Partial Public Class MainMenu
         End While
         ' Adding a form needs both a name here and a matching File.Exists block below. A name that
         ' is missing from either place never shows as missing.
-        Dim harch As String = "Header.txt"
+        Dim HeaderFile As String = "Header.txt"
         Dim baforn As String = "Banking-Checking.txt"
         Dim baforn2 As String = "Banking-SafetyDepBox.txt"
         Dim baforn3 As String = "Banking-CreditCard.txt"
@@ -542,15 +542,15 @@ Partial Public Class MainMenu
             ' With no profile in TextBox1, CreateText("") throws and the Catch shows the
             ' select-profile prompt. Otherwise it creates or empties a file named after the
             ' profile. That file has no extension, so it never appears in the *.txt listing.
-            Dim jabbox As StreamWriter = File.CreateText(userentry)
+            Dim ProfileFile As StreamWriter = File.CreateText(userentry)
 
-            jabbox.Close()
+            ProfileFile.Close()
             ' Each form name is added to NewFormBox only when its file is absent, so NewFormBox
             ' lists the forms the profile still lacks, in the order checked here. An exception
             ' partway through stops the scan and leaves the list partly filled.
-            If File.Exists(harch) Then
+            If File.Exists(HeaderFile) Then
             Else
-                NewFormBox.Items.Add(harch)
+                NewFormBox.Items.Add(HeaderFile)
 
             End If
 
