@@ -95,10 +95,9 @@ Public Class ExportWiZ
         Dim strArr As Char()
         strArr = MyStrng.ToCharArray
         Dim strArray() As String = Nothing
-        ' Option Strict Off converts the string to 15. This is the most parts Split will
-        ' return. With more than 15 drives, the 15th part holds the rest of the string
-        ' unsplit.
-        Dim IntProcessCount As Integer = "15"
+        ' This is the most parts Split will return. With more than 15 drives, the 15th part
+        ' holds the rest of the string unsplit.
+        Dim IntProcessCount As Integer = 15
 
         Dim AllDriv As String
         For Each MyDriv In MyFSO.Drives

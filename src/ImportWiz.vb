@@ -72,10 +72,9 @@ Public Class ImportWiz
             MessageBox.Show("Please browse back to the input device and make a Profile selection.", "LLO Advisor", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             Dim ProFile As String = Me.TextBox2.Text
-            ' The string "20" is converted to the Integer 20 at run time. This check is the only
-            ' length limit applied, since TextBox2.MaxLength does not limit text assigned from
-            ' code.
-            Dim MaxFNL As Integer = "20"
+            ' This check is the only length limit applied, since TextBox2.MaxLength does not limit
+            ' text assigned from code.
+            Dim MaxFNL As Integer = 20
             'check that the profile name is within the length limit and made of letters only
             If Len(ProFile) > MaxFNL Then
                 ' Example: a 21-letter name is rejected here. The form stays open so the user can
