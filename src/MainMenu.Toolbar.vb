@@ -418,6 +418,7 @@ Partial Public Class MainMenu
 
         Dim EWz As New ExportWiZ
         EWz.ShowDialog()
+        EWz.Dispose()
     End Sub
 
     Private Sub btnTbImp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTbImp.Click
@@ -431,6 +432,7 @@ Partial Public Class MainMenu
 
         Dim IWz As New ImportWiz
         IWz.ShowDialog()
+        IWz.Dispose()
     End Sub
 
     Private Sub muTools_Select(ByVal sender As Object, ByVal e As System.EventArgs) Handles muTools.Select

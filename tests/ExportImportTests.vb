@@ -90,6 +90,8 @@ Public Class ExportImportTests
             Assert.Equal("Exported " & form, File.ReadAllText("/LLOrganizer/Smith/" & form & ".txt"))
         Next
         Assert.False(Directory.Exists("/LLOTemp"))
+        ' A wizard left undisposed is finalized later, and its notice's owner ends the program then.
+        Assert.True(wizard.IsDisposed)
     End Sub
 
     <Fact>
