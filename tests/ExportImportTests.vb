@@ -90,7 +90,7 @@ Public Class ExportImportTests
             Assert.Equal("Exported " & form, File.ReadAllText("/LLOrganizer/Smith/" & form & ".txt"))
         Next
         Assert.False(Directory.Exists("/LLOTemp"))
-        ' A wizard left undisposed is finalized later, and its notice's owner ends the program then.
+        ' Under Mono, a wizard left undisposed ends the program when it is finalized later.
         Assert.True(wizard.IsDisposed)
     End Sub
 
