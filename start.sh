@@ -9,4 +9,4 @@ export MONO_IOMAP=all MONO_HELP_VIEWER=xchm
 if [ -n "${DISPLAY:-}" ]; then
   exec mono build/LLOPro.exe
 fi
-exec xvfb-run -a -e /dev/stderr mono build/LLOPro.exe
+exec xvfb-run -a -e /dev/stderr -s "-screen 0 1280x1024x24 -noreset" mono build/LLOPro.exe
